@@ -1,0 +1,995 @@
+Imports System.Data.OleDb
+Imports System.Threading
+
+Public Class MainForm2
+
+    Dim Data As Date
+    Dim _contagem As Integer
+    Dim _indice As Integer
+    Dim Actualizacao As String
+
+    Sub New()
+        InitializeComponent()
+    End Sub
+
+    Public Sub RunBackup(Pass As String, Activar As String, Nome As String, DataDias As Integer, Automatico As Boolean)
+        Dim FileStream As IO.FileStream = Nothing
+        Dim BinaryWriter As IO.BinaryWriter = Nothing
+        Dim Ficheiro As String
+
+        Try
+
+            ' The sleeps block the UI thread, so each Refresh forces the progress window to paint
+            ' before the wait. About five seconds pass before any folder is checked.
+            frmPassword.Show()
+            frmPassword.Refresh() : Thread.Sleep(2000)
+            frmPassword.LabelTitulo.Text = StringResources.GetString(587050160) & Nome
+            frmPassword.LabelMensagem.Text = StringResources.GetString(587027478)
+            frmPassword.Refresh() : Thread.Sleep(3000)
+
+            'Verifica se as directorias existem
+            If Not IO.Directory.Exists(String.Empty & Activar & String.Empty) Then
+                frmPassword.LabelEstado.Text = StringResources.GetString(587027710)
+                frmPassword.LabelDetalhe.Text = StringResources.GetString(587027622)
+                frmPassword.Refresh() : Thread.Sleep(5000)
+                frmPassword.Close()
+                Exit Sub
+            End If
+
+            ' There are three cases. If the sub folder is missing, it is created along with the
+            ' user folder. If only the user folder is missing, it is created. If both exist, the
+            ' files matching the pattern are deleted, so the destination holds only the latest
+            ' copy.
+            If Not IO.Directory.Exists(String.Empty & Activar & StringResources.GetString(587027587)) Then
+                IO.Directory.CreateDirectory(String.Empty & Activar & StringResources.GetString(587027587))
+                If Not IO.Directory.Exists(String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229)) Then IO.Directory.CreateDirectory(String.Empty & Activar & StringResources.GetString(587027615) & Pass & String.Empty)
+            ElseIf Not IO.Directory.Exists(String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229)) Then
+                IO.Directory.CreateDirectory(String.Empty & Activar & StringResources.GetString(587027615) & Pass & String.Empty)
+            Else
+                'Esvazia directoria de backup
+                For Each Ficheiro In IO.Directory.GetFiles(String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027836))
+                    IO.File.Delete(String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+                Next
+            End If
+
+            'Copia os ficheiros para a directoria de backup
+            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027782))
+                FileCopy(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+            Next
+
+            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027794))
+                FileCopy(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+            Next
+
+            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027806))
+                FileCopy(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+            Next
+
+
+            Ficheiro = StringResources.GetString(587027754) & Pass & StringResources.GetString(587027742) & Nome & String.Empty
+            frmPassword.LabelEstado.Text = StringResources.GetString(587027953)
+            frmPassword.Refresh() : Thread.Sleep(1000)
+            frmPassword.LabelDetalhe.Text = Ficheiro
+            frmPassword.Refresh() : Thread.Sleep(2000)
+            ' The progress window closes before the register is written, so a failure while
+            ' writing it reports into a window that is already closed.
+            frmPassword.Close()
+
+            ' The register is rewritten only after all three copy loops have finished. If a copy
+            ' throws, the old date stays and the job is due again at the next check.
+            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325)) = True Then IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325))
+            FileStream = New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325), IO.FileMode.Create, IO.FileAccess.Write)
+            BinaryWriter = New IO.BinaryWriter(FileStream)
+
+            ' This field order (three strings, Int32 days, Double date, Boolean) is the register
+            ' format that RunScheduledBackups reads back in the same order. Reordering or retyping
+            ' a field breaks every register file already on disk.
+            BinaryWriter.Write(String.Empty & Pass & String.Empty)
+            BinaryWriter.Write(String.Empty & Nome & String.Empty)
+            BinaryWriter.Write(String.Empty & Activar & String.Empty)
+            BinaryWriter.Write(DataDias)
+            ' Only the date part is stored, as an OLE Automation double, so the schedule counts
+            ' whole days. The time of day has no effect.
+            BinaryWriter.Write(Now.Date.ToOADate)
+            BinaryWriter.Write(Automatico)
+            BinaryWriter.Dispose()
+            FileStream.Dispose()
+
+        Catch ex As Exception
+            frmPassword.LabelEstado.Text = StringResources.GetString(587027916)
+            frmPassword.Refresh() : Thread.Sleep(5000)
+            frmPassword.Close()
+            ' The exception is not rethrown. RunScheduledBackups therefore moves on to the next
+            ' folder, and this job keeps its old register.
+            Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Each work subfolder matching the pattern counts as one job, but only when it holds a
+    ''' register file. Jobs marked automatic run at once; the others ask first.
+    ''' </summary>
+    Public Sub RunScheduledBackups()
+        Dim Ficheiro As String
+        Dim Ficheiros() As String
+        Dim Backup As Integer = 0
+        Dim tableDate As Date
+        Dim Automatico As Boolean
+        Dim Nome As String = String.Empty
+        Dim Pass As String = String.Empty
+        Dim Activar As String = String.Empty
+        Dim FileStream As IO.FileStream = Nothing
+        Dim BinaryReader As IO.BinaryReader = Nothing
+
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            ' Ficheiro holds a folder path here. The register file name is appended to it
+            ' directly.
+            Ficheiros = IO.Directory.GetDirectories(ReportDataBridge.WorkFolder, StringResources.GetString(587040529))
+            For Each Ficheiro In Ficheiros
+
+                'verifica se já existe o ficheiro de registo e lê a última vez que foi executado
+                If IO.File.Exists(String.Empty & Ficheiro & StringResources.GetString(587027325)) = True Then
+                    FileStream = New IO.FileStream(String.Empty & Ficheiro & StringResources.GetString(587027325), IO.FileMode.Open, IO.FileAccess.Read)
+                    BinaryReader = New IO.BinaryReader(FileStream)
+                    ' An empty register file is skipped, and no backup runs for that folder.
+                    If FileStream.Length > 0 Then
+                        ' The reads must mirror the writes in RunBackup exactly. The strings are
+                        ' length-prefixed by BinaryWriter, so one field out of place shifts all
+                        ' the others or throws at end of stream.
+                        Pass = BinaryReader.ReadString
+                        Nome = BinaryReader.ReadString
+                        Activar = BinaryReader.ReadString
+                        Backup = BinaryReader.ReadInt32
+                        tableDate = Date.FromOADate(BinaryReader.ReadDouble)
+                        Automatico = BinaryReader.ReadBoolean
+                        BinaryReader.Dispose()
+                        FileStream.Dispose()
+
+                        'se passar a data do último backup mais o nº de dias faz o backup
+                        If tableDate.AddDays(Backup) <= Now.Date Then
+                            If Automatico = True Then
+                                RunBackup(Pass, Activar, Nome, Backup, Automatico)
+                            Else
+                                ' Answering No leaves the register unchanged, so the same question
+                                ' comes back at the next check.
+                                If MessageBox.Show(StringResources.GetString(587050112) _
+                                            & Pass & StringResources.GetString(587027742) & Nome & StringResources.GetString(587020285) _
+                                            , ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+
+                                    RunBackup(Pass, Activar, Nome, Backup, Automatico)
+                                End If
+                            End If
+                        End If
+                    End If
+                End If
+            Next
+
+            Me.Cursor = Cursors.Default
+
+        Catch ex As Exception
+            ' Any exception ends the whole pass. Folders after the failing one are not checked
+            ' this session.
+            Me.Cursor = Cursors.Default
+            If BinaryReader IsNot Nothing Then BinaryReader.Dispose()
+            If FileStream IsNot Nothing Then FileStream.Dispose()
+            MessageBox.Show(StringResources.GetString(587050312) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        Finally
+
+        End Try
+    End Sub
+
+
+    ''' <summary>
+    ''' This walks the due records returned for today's date. A record dated before the year in
+    ''' YearComboBox only raises a message. One dated after the year in DataSourceName is skipped.
+    ''' Every other record opens FEstadoGestao modally, one at a time.
+    ''' </summary>
+    Public Sub LoadExpiringRecords()
+
+        Dim DtReader As OleDbDataReader
+        Dim DtCommand As OleDbCommand
+        Dim ConexaoDb As OleDbConnection
+
+        Dim strProvider As String
+        Dim DataMovimento As Date
+
+        strProvider = String.Empty
+        DtCommand = New OleDbCommand
+        ConexaoDb = Nothing
+
+        Try
+
+            strProvider = StringResources.GetString(587013842) & ReportDataBridge.CompanyName & StringResources.GetString(587013998)
+            ConexaoDb = New OleDbConnection(strProvider)
+            ConexaoDb.Open()
+            DtCommand.Connection = ConexaoDb
+
+            ' Today's date is inserted into the SQL text through this format string. The format
+            ' therefore decides how the provider reads the date.
+            DtCommand.CommandText = StringResources.GetString(587050334) & Format(Now.Date, StringResources.GetString(587050261)) & StringResources.GetString(587050466)
+
+            'Leitura de Todos os Campos
+            DtReader = DtCommand.ExecuteReader()
+
+            If DtReader.HasRows Then
+
+                While DtReader.Read
+
+                    DataMovimento = CDate(DtReader(StringResources.GetString(587009655)))
+                    ' YearComboBox.Text must parse as an integer. Empty or non-numeric text
+                    ' throws, the message is shown, and the remaining rows are not processed.
+                    If DataMovimento.Year < CType(YearComboBox.Text, Integer) Then
+                        MessageBox.Show(StringResources.GetString(587050489) & CStr(DtReader(StringResources.GetString(587043671))) & StringResources.GetString(587050400), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Else
+                        DataMovimento = CDate(DtReader(StringResources.GetString(587009655)))
+                        ' DataSourceName holds the year as text. It is set in
+                        ' YearComboBox_SelectedIndexChanged and must be numeric for CDbl. With
+                        ' year Y selected, a record in Y+1 is skipped here.
+                        If DataMovimento.Year > CDbl(ReportDataBridge.DataSourceName) Then
+                            Continue While
+                        End If
+
+                        FEstadoGestao.Movimento = CLng(DtReader(StringResources.GetString(587043622)))
+                        FEstadoGestao.Termos.Text = CStr(DtReader(StringResources.GetString(587043671)))
+                        CType(FEstadoGestao.Entrada, C1.Win.C1Input.C1TextBox).Value = CDate(DtReader(StringResources.GetString(587009655)))
+                        FEstadoGestao.Tipos = CInt(DtReader(StringResources.GetString(587043496)))
+                        FEstadoGestao.Automatico = CBool(DtReader(StringResources.GetString(587049567)))
+                        ' ShowDialog blocks until the dialog is closed, and the reader stays open
+                        ' meanwhile. The next row loads only after the user closes this one.
+                        FEstadoGestao.ShowDialog()
+                    End If
+
+                End While
+
+            End If
+
+            If Not DtReader.IsClosed Then DtReader.Close()
+
+            DataAccess.Connection.CloseConnection()
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Public Sub OpenRecordWindow(Automatico As Boolean, Id As String, IdBens As String, Preco As String, DataTexto As String)
+
+        FBensCasa.MdiParent = Me
+        FBensCasa.WindowState = FormWindowState.Maximized
+
+        Try
+            If Automatico = True Then
+                FBensCasa.filterString = StringResources.GetString(587036235)
+                ' Id and IdBens must be numeric text. A failed conversion is caught, and the
+                ' window is not shown.
+                FBensCasa.Activo = CType(Id, Long)
+                FBensCasa.IdWhere = CType(IdBens, Long)
+            Else
+                FBensCasa.filterString = StringResources.GetString(587049516)
+                FBensCasa.Preco = Preco
+                FBensCasa.data = DataTexto
+            End If
+            FBensCasa.Text = StringResources.GetString(587054074)
+            FBensCasa.Show()
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+
+    End Sub
+
+#Region "Carregamento MdiChilds"
+
+    Private Sub SettingsItem_Click(sender As Object, e As EventArgs) Handles SettingsItem.Click
+        PrintButton_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' This is public and also called from NewItem_Click, so its signature must stay compatible
+    ''' with the Click handlers.
+    ''' </summary>
+    Public Sub OpenCupForm(sender As Object, e As EventArgs) Handles SaveButton.Click
+        FNovoRegisto.MdiParent = Me
+        FNovoRegisto.WindowState = FormWindowState.Maximized
+        FNovoRegisto.Text = StringResources.GetString(587023624)
+        FNovoRegisto.Show()
+    End Sub
+
+    Private Sub PrintButton_Click(sender As Object, e As EventArgs) Handles PrintButton.Click
+        FPainelGeral.MdiParent = Me
+        ' The form is hidden before its state changes and then shown again. SettingsItem and
+        ' Ctrl+Enter also come through here.
+        FPainelGeral.Hide()
+        FPainelGeral.Text = StringResources.GetString(587014380)
+        FPainelGeral.WindowState = FormWindowState.Maximized
+        FPainelGeral.Show()
+    End Sub
+
+    Private Sub YearComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles YearComboBox.SelectedIndexChanged
+        Try
+            ' Each year has its own database path, built from the work folder, the user name and
+            ' the selected year. DataSourceName keeps that year as text for later numeric
+            ' comparison.
+            ReportDataBridge.ConnectionPart = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & YearComboBox.Text & StringResources.GetString(587020251)
+            ReportDataBridge.DataSourceName = YearComboBox.Text
+            ' If this constructor throws, ConnectionPart and DataSourceName already point at the
+            ' new year while ActiveConnection keeps the previous database.
+            DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub PreviewButton_Click(sender As Object, e As EventArgs) Handles PreviewButton.Click
+        FCopiaSeguranca.Show()
+    End Sub
+
+    Private Sub ExportItem_Click(sender As Object, e As EventArgs) Handles ExportItem.Click
+        FExportacao.Show()
+    End Sub
+
+    Private Sub RestoreItem_Click(sender As Object, e As EventArgs) Handles RestoreItem.Click
+        FCalculadoraReceitas.Show()
+        ' When ShowShellOnFinish is set, FBensCasa is closed once the calculator window has been
+        ' shown.
+        If ReportDataBridge.ShowShellOnFinish = True Then FBensCasa.Close()
+    End Sub
+
+    Private Sub BackupOpenItem_Click(sender As Object, e As EventArgs) Handles BackupOpenItem.Click
+        FAbrirCopia.Show()
+    End Sub
+
+    Private Sub SearchButton_Click(sender As Object, e As EventArgs) Handles SearchButton.Click
+        FPesquisa.Show()
+    End Sub
+
+    Private Sub AboutItem_Click(sender As Object, e As EventArgs) Handles AboutItem.Click
+        FAcercaDe.MdiParent = Me
+        FAcercaDe.WindowState = FormWindowState.Maximized
+        FAcercaDe.Text = StringResources.GetString(587011401)
+        FAcercaDe.Show()
+    End Sub
+
+    Private Sub BackupNowItem_Click(sender As Object, e As EventArgs) Handles BackupNowItem.Click
+        FCopiaSeguranca.Show()
+    End Sub
+
+    Private Sub NewButton_Click(sender As Object, e As EventArgs) Handles NewButton.Click
+        ' Closing the main form runs MainForm2_FormClosing, which ends the process.
+        Close()
+    End Sub
+
+    Private Sub NewItem_Click(sender As Object, e As EventArgs) Handles NewItem.Click
+        OpenCupForm(sender, e)
+    End Sub
+
+    Private Sub CompactItem_Click(sender As Object, e As EventArgs) Handles CompactItem.Click
+        FPesquisa.Show()
+    End Sub
+
+    Private Sub FilterButton_Click(sender As Object, e As EventArgs) Handles FilterButton.Click
+        FHistorico.MdiParent = Me
+        FHistorico.WindowState = FormWindowState.Maximized
+        FHistorico.Text = StringResources.GetString(587020583)
+        FHistorico.Show()
+    End Sub
+
+    ''' <summary>
+    ''' This first checks the licence, then renumbers rows. A missing or empty licence file shows a
+    ''' message and stops.
+    ''' </summary>
+    Private Sub RepairItem_Click(sender As Object, e As EventArgs) Handles RepairItem.Click
+        Dim Leitor As OleDbDataReader
+        Dim Conexao As OleDbConnection
+        Dim BinaryReader As IO.BinaryReader
+        Dim Comando As OleDbCommand
+        Dim strProvider As String
+        Dim Contador As Long
+        Dim Resultado As Integer
+        Dim IdAnterior As Long = 0
+
+        Contador = 0
+        Resultado = 0
+        Comando = New OleDbCommand
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+
+            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) > 0 Then
+                    ' The licence is decrypted to a second file, read, and that file is deleted
+                    ' before the comparison, so it is removed whichever way the check ends.
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
+                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+                    BinaryReader = New IO.BinaryReader(FileStream)
+                    ' The decrypted licence holds at least three strings. The first two are
+                    ' skipped and the third is the machine id.
+                    BinaryReader.ReadString()
+                    BinaryReader.ReadString()
+                    Dim Maquina As String = BinaryReader.ReadString()
+                    BinaryReader.Dispose()
+                    FileStream.Dispose()
+                    IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301))
+                    ' On a mismatch the licence file is deleted and End stops the process at once.
+                    ' No further code runs, including the Finally that resets the cursor.
+                    If Maquina <> MachineIdentity.BuildMachineId() Then
+                        IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281))
+                        End
+                    End If
+                Else
+                    MessageBox.Show(StringResources.GetString(587049529), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
+                End If
+            Else
+                MessageBox.Show(StringResources.GetString(587049529), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
+            strProvider = StringResources.GetString(587013842) & ReportDataBridge.ConnectionPart & StringResources.GetString(587013998)
+            Conexao = New OleDbConnection(strProvider)
+            Conexao.Open()
+            Comando.Connection = Conexao
+            Comando.CommandText = StringResources.GetString(587049671)
+            Leitor = Comando.ExecuteReader()
+
+            If Leitor.HasRows Then
+                While Leitor.Read
+                    ' A new number is given each time the id differs from the previous row, so
+                    ' equal ids share one number only when they are adjacent in the reader's
+                    ' order. For ids 5, 5, 8 the updates use 1, then 2. Because IdAnterior starts
+                    ' at 0, a first id of 0 gets no number.
+                    If CInt(Leitor(StringResources.GetString(587036302))) <> IdAnterior Then
+                        IdAnterior = CInt(Leitor(StringResources.GetString(587036302)))
+                        Contador += 1
+                        Resultado = DataAccess.ActiveConnection.RunNonQuery(StringResources.GetString(587049608) & CStr(Contador) & StringResources.GetString(587049829) & CStr(CLng(Leitor(StringResources.GetString(587030998)))) & String.Empty, String.Empty)
+                        ' Zero affected rows only raises a message. The loop goes on with the next
+                        ' id.
+                        If Resultado = 0 Then
+                            MessageBox.Show(StringResources.GetString(587049851), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        End If
+                    End If
+                End While
+
+                If Not Leitor.IsClosed Then Leitor.Close()
+                If Conexao.State = ConnectionState.Open Then Conexao.Close()
+
+                ' FBensCasa reloads its list here so that it shows the new numbering.
+                If ReportDataBridge.ShowShellOnFinish = True Then
+                    FBensCasa.CarregaFicheiros()
+                End If
+
+                ' The completion message appears only when the reader returned at least one row.
+                MessageBox.Show(StringResources.GetString(587035179), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    Private Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
+        FRegistoEventos.MdiParent = Me
+        FRegistoEventos.WindowState = FormWindowState.Maximized
+        FRegistoEventos.Text = StringResources.GetString(587053182)
+        FRegistoEventos.Show()
+    End Sub
+
+    Private Sub HistoryItem_Click(sender As Object, e As EventArgs) Handles HistoryItem.Click
+        FilterButton_Click(sender, e)
+    End Sub
+
+    Private Sub MainForm2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+
+    End Sub
+
+    Private Sub MainForm2_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.F1 Then
+            Help.ShowHelp(CType(Me, Control), StringResources.GetString(587011206), HelpNavigator.TopicId, StringResources.GetString(587014974))
+            Exit Sub
+        End If
+        ' Modifiers must be exactly Control, so Ctrl+Shift+Enter does not match. KeyPreview lets
+        ' the form see the key before the focused child control does.
+        If e.KeyCode = Keys.Enter And e.Modifiers = Keys.Control Then
+            Call PrintButton_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub MainForm2_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        ' Shown fires once, after the window is first visible. The timer is already running, so
+        ' the backup check can start while these modal dialogs are open.
+        LoadExpiringRecords()
+    End Sub
+
+    Private Sub ImportItem_Click(sender As Object, e As EventArgs) Handles ImportItem.Click
+        FImportacaoBase.Show()
+    End Sub
+
+    Private Sub LogItem_Click(sender As Object, e As EventArgs) Handles LogItem.Click
+        RefreshButton_Click(sender, e)
+    End Sub
+
+    Private Sub StatisticsItem_Click(sender As Object, e As EventArgs) Handles StatisticsItem.Click
+        FEstatisticas.MdiParent = Me
+        FEstatisticas.WindowState = FormWindowState.Maximized
+        FEstatisticas.Text = StringResources.GetString(587049813)
+        FEstatisticas.Show()
+    End Sub
+
+    Private Sub PrintItem_Click(sender As Object, e As EventArgs) Handles PrintItem.Click
+        NextButton_Click(sender, e)
+    End Sub
+
+    Private Sub ContentsItem_Click(sender As Object, e As EventArgs) Handles ContentsItem.Click
+        FConteudos.MdiParent = Me
+        FConteudos.WindowState = FormWindowState.Maximized
+        FConteudos.Text = StringResources.GetString(587043935)
+        FConteudos.Show()
+    End Sub
+
+    Private Sub IndexItem_Click(sender As Object, e As EventArgs) Handles IndexItem.Click
+        PreviousButton_Click(sender, e)
+    End Sub
+
+    Private Sub PreviousButton_Click(sender As Object, e As EventArgs) Handles PreviousButton.Click
+        FIndice.MdiParent = Me
+        FIndice.WindowState = FormWindowState.Maximized
+        FIndice.Text = StringResources.GetString(587053522)
+        FIndice.Show()
+    End Sub
+
+    Private Sub NextButton_Click(sender As Object, e As EventArgs) Handles NextButton.Click
+        FImpressao.MdiParent = Me
+        FImpressao.WindowState = FormWindowState.Maximized
+        FImpressao.Text = StringResources.GetString(587053400)
+        FImpressao.Show()
+    End Sub
+
+    Private Sub UploadItem_Click(sender As Object, e As EventArgs) Handles UploadItem.Click
+        FEnvio.MdiParent = Me
+        FEnvio.WindowState = FormWindowState.Maximized
+        FEnvio.Text = StringResources.GetString(587033522)
+        FEnvio.Show()
+    End Sub
+
+    Private Sub DownloadItem_Click(sender As Object, e As EventArgs) Handles DownloadItem.Click
+        FTransferencia.MdiParent = Me
+        FTransferencia.WindowState = FormWindowState.Maximized
+        FTransferencia.Text = StringResources.GetString(587053783)
+        FTransferencia.Show()
+    End Sub
+
+    Private Sub CleanItem_Click(sender As Object, e As EventArgs) Handles CleanItem.Click
+        FLimpeza.MdiParent = Me
+        FLimpeza.WindowState = FormWindowState.Maximized
+        FLimpeza.Text = StringResources.GetString(587033208)
+        FLimpeza.Show()
+    End Sub
+
+    Private Sub ReminderItem_Click(sender As Object, e As EventArgs) Handles ReminderItem.Click
+        FLembretes.MdiParent = Me
+        FLembretes.WindowState = FormWindowState.Maximized
+        FLembretes.Text = StringResources.GetString(587018091)
+        FLembretes.Show()
+    End Sub
+
+    Private Sub DataFormItem_Click(sender As Object, e As EventArgs) Handles DataFormItem.Click
+        FDados.MdiParent = Me
+        FDados.WindowState = FormWindowState.Maximized
+        FDados.Text = StringResources.GetString(587034317)
+        FDados.Show()
+    End Sub
+
+    Private Sub YearComboBox_Click(sender As Object, e As EventArgs) Handles YearComboBox.Click
+
+    End Sub
+
+    Private Sub NotificationsItem_Click(sender As Object, e As EventArgs) Handles NotificationsItem.Click
+        FNotificacoes.MdiParent = Me
+        FNotificacoes.Hide()
+        FNotificacoes.Text = StringResources.GetString(587020968)
+        FNotificacoes.WindowState = FormWindowState.Maximized
+        ' Yes sets NotificarAbertura to True. No never resets it, so an earlier True stays.
+        If MessageBox.Show(StringResources.GetString(587049788), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            FNotificacoes.NotificarAbertura = True
+        End If
+        FNotificacoes.Show()
+    End Sub
+
+    Private Sub PasswordItem_Click(sender As Object, e As EventArgs) Handles PasswordItem.Click
+        FLoginAlterarPassword.MdiParent = Me
+        FLoginAlterarPassword.WindowState = FormWindowState.Maximized
+        FLoginAlterarPassword.Text = StringResources.GetString(587042364)
+        FLoginAlterarPassword.Show()
+    End Sub
+
+    Private Sub AuditItem_Click(sender As Object, e As EventArgs) Handles AuditItem.Click
+        FImportador.MdiParent = Me
+        FImportador.WindowState = FormWindowState.Maximized
+        FImportador.Text = StringResources.GetString(587049964)
+        FImportador.LabelOrigem.Text = StringResources.GetString(587012208)
+        FImportador.LabelDestino.Text = StringResources.GetString(587012208)
+        FImportador.Show()
+    End Sub
+
+    Private Sub LicenseItem_Click(sender As Object, e As EventArgs) Handles LicenseItem.Click
+        Dim Ficheiro As String
+
+        Try
+            With OpenFileDialog
+                .Filter = StringResources.GetString(587049936)
+                .FilterIndex = 1
+                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .FileName = StringResources.GetString(587027794)
+                .ShowDialog()
+                Ficheiro = .FileName
+                ' A chosen file always comes back as a full path, so an unchanged preset means the
+                ' dialog was cancelled.
+                If Ficheiro = StringResources.GetString(587027794) Then Exit Sub
+
+                FImportador.MdiParent = Me
+                FImportador.WindowState = FormWindowState.Maximized
+                FImportador.Text = StringResources.GetString(587049869)
+                FImportador.LabelOrigem.Text = StringResources.GetString(587012208)
+                FImportador.LabelDestino.Text = StringResources.GetString(587012208)
+                FImportador.Show()
+                FImportador.CarregarFicheiro(Ficheiro)
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub ActivateItem_Click(sender As Object, e As EventArgs) Handles ActivateItem.Click
+        Dim Ficheiro As String
+        Dim NomeFicheiro As String = String.Empty
+
+        Try
+            With OpenFileDialog
+                .Filter = StringResources.GetString(587049936)
+                .FilterIndex = 1
+                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .FileName = String.Empty
+                .ShowDialog()
+                Ficheiro = .FileName
+                NomeFicheiro = .SafeFileName
+                ' An empty FileName means the dialog was cancelled. The file is deleted only after
+                ' the user answers Yes.
+                If Ficheiro = String.Empty Then Exit Sub
+
+                If MessageBox.Show(StringResources.GetString(587049077) & NomeFicheiro & StringResources.GetString(587022747), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                    IO.File.Delete(Ficheiro)
+                End If
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub FrenchItem_Click(sender As Object, e As EventArgs) Handles FrenchItem.Click
+        FImportador.MdiParent = Me
+        FImportador.WindowState = FormWindowState.Maximized
+        FImportador.Text = StringResources.GetString(587049016)
+        FImportador.LabelOrigem.Text = StringResources.GetString(587012145)
+        FImportador.LabelDestino.Text = StringResources.GetString(587012145)
+        FImportador.Show()
+    End Sub
+
+    Private Sub GermanItem_Click(sender As Object, e As EventArgs) Handles GermanItem.Click
+        Dim Ficheiro As String
+
+        Try
+            With OpenFileDialog
+                .Filter = StringResources.GetString(587048987)
+                .FilterIndex = 1
+                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .FileName = StringResources.GetString(587027806)
+                .ShowDialog()
+                Ficheiro = .FileName
+                ' A chosen file always comes back as a full path, so an unchanged preset means the
+                ' dialog was cancelled.
+                If Ficheiro = StringResources.GetString(587027806) Then Exit Sub
+
+                FImportador.MdiParent = Me
+                FImportador.WindowState = FormWindowState.Maximized
+                FImportador.Text = StringResources.GetString(587049175)
+                FImportador.LabelOrigem.Text = StringResources.GetString(587012145)
+                FImportador.LabelDestino.Text = StringResources.GetString(587012145)
+                FImportador.Show()
+                FImportador.CarregarFicheiroAlternativo(Ficheiro)
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub SpanishItem_Click(sender As Object, e As EventArgs) Handles SpanishItem.Click
+        Dim Ficheiro As String
+        Dim NomeFicheiro As String = String.Empty
+
+        Try
+            With OpenFileDialog
+                .Filter = StringResources.GetString(587048987)
+                .FilterIndex = 1
+                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .FileName = String.Empty
+                .ShowDialog()
+                Ficheiro = .FileName
+                NomeFicheiro = .SafeFileName
+                ' An empty FileName means the dialog was cancelled. The file is deleted only after
+                ' the user answers Yes.
+                If Ficheiro = String.Empty Then Exit Sub
+
+                If MessageBox.Show(StringResources.GetString(587049077) & NomeFicheiro & StringResources.GetString(587022747), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                    IO.File.Delete(Ficheiro)
+                End If
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub UserItem_Click(sender As Object, e As EventArgs) Handles UserItem.Click
+        Dim Ficheiro As String
+        Dim BinaryReader As IO.BinaryReader
+        Dim Inicio As Integer = 0
+        Dim Fim As Integer = 0
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+
+            ' This is the same licence check as in RepairItem_Click. A mismatch deletes the
+            ' licence file and ends the process.
+            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) > 0 Then
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
+                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+                    BinaryReader = New IO.BinaryReader(FileStream)
+                    BinaryReader.ReadString()
+                    BinaryReader.ReadString()
+                    Dim Maquina As String = BinaryReader.ReadString()
+                    BinaryReader.Dispose()
+                    FileStream.Dispose()
+                    IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301))
+                    If Maquina <> MachineIdentity.BuildMachineId() Then
+                        IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281))
+                        End
+                    End If
+                Else
+                    MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
+                End If
+            Else
+                MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
+            With OpenFileDialog
+                .Filter = StringResources.GetString(587049936)
+                .FilterIndex = 1
+                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .FileName = StringResources.GetString(587027794)
+                .ShowDialog()
+                Ficheiro = .FileName
+                ' The dialog result is ignored. A chosen file always comes back as a full path, so
+                ' only a cancelled dialog leaves the preset name.
+                If Ficheiro = StringResources.GetString(587027794) Then Exit Sub
+
+                ' Inicio is just after the last separator, and Fim is the last index of the second
+                ' marker. If that marker is missing or comes before Inicio, Substring throws and
+                ' the catch shows the message.
+                Inicio = Ficheiro.LastIndexOf(StringResources.GetString(587020229)) + 1
+                Fim = Ficheiro.LastIndexOf(StringResources.GetString(587009927))
+
+                FImportadorMovimentos.MdiParent = Me
+                FImportadorMovimentos.WindowState = FormWindowState.Maximized
+                FImportadorMovimentos.Text = StringResources.GetString(587049304)
+                FImportadorMovimentos.Show()
+                FImportadorMovimentos.TextBoxBanco.Text = Ficheiro.Substring(Inicio, Fim - Inicio)
+                FImportadorMovimentos.Conta = StringResources.GetString(587018317)
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Me.DefaultCursor
+        End Try
+    End Sub
+
+    Private Sub EnglishItem_Click(sender As Object, e As EventArgs) Handles EnglishItem.Click
+        Dim Ficheiro As String
+        Dim BinaryReader As IO.BinaryReader
+        Dim Inicio As Integer = 0
+        Dim Fim As Integer = 0
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+
+            ' This is the same licence check as in RepairItem_Click. A mismatch deletes the
+            ' licence file and ends the process.
+            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) > 0 Then
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
+                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+                    BinaryReader = New IO.BinaryReader(FileStream)
+                    BinaryReader.ReadString()
+                    BinaryReader.ReadString()
+                    Dim Maquina As String = BinaryReader.ReadString()
+                    BinaryReader.Dispose()
+                    FileStream.Dispose()
+                    IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301))
+                    If Maquina <> MachineIdentity.BuildMachineId() Then
+                        IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281))
+                        End
+                    End If
+                Else
+                    MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
+                End If
+            Else
+                MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
+            With OpenFileDialog
+                .Filter = StringResources.GetString(587049216)
+                .FilterIndex = 1
+                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .FileName = StringResources.GetString(587027806)
+                .ShowDialog()
+                Ficheiro = .FileName
+                If Ficheiro = StringResources.GetString(587027806) Then Exit Sub
+
+                ' Inicio is just after the last separator, and Fim is the last index of the second
+                ' marker. If that marker is missing or comes before Inicio, Substring throws and
+                ' the catch shows the message.
+                Inicio = Ficheiro.LastIndexOf(StringResources.GetString(587020229)) + 1
+                Fim = Ficheiro.LastIndexOf(StringResources.GetString(587009927))
+
+                FImportadorMovimentos.MdiParent = Me
+                FImportadorMovimentos.WindowState = FormWindowState.Maximized
+                FImportadorMovimentos.Text = StringResources.GetString(587049468)
+                FImportadorMovimentos.Show()
+                FImportadorMovimentos.TextBoxBanco.Text = Ficheiro.Substring(Inicio, Fim - Inicio)
+                FImportadorMovimentos.Conta = StringResources.GetString(587024072)
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    Private Sub ImportButton_Click(sender As Object, e As EventArgs) Handles ImportButton.Click
+        NotificationsItem_Click(sender, e)
+    End Sub
+
+    Private Sub ArchiveButton_Click(sender As Object, e As EventArgs) Handles ArchiveButton.Click
+        PasswordItem_Click(sender, e)
+    End Sub
+
+    Private Sub ExportButton_Click(sender As Object, e As EventArgs) Handles ExportButton.Click
+        DataFormItem_Click(sender, e)
+    End Sub
+
+    Private Sub OptionsItem_Click(sender As Object, e As EventArgs) Handles OptionsItem.Click
+        FOpcoes.WindowState = FormWindowState.Normal
+        FOpcoes.Show()
+    End Sub
+
+    Private Sub PageSetupItem_Click(sender As Object, e As EventArgs) Handles PageSetupItem.Click
+        FConfigurarPagina.WindowState = FormWindowState.Normal
+        FConfigurarPagina.Show()
+    End Sub
+
+#End Region
+
+    Private Sub MainForm2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' LastErrorMessage receives the current culture's currency decimal separator once, at
+        ' load. A later culture change in this session is not picked up.
+        ReportDataBridge.LastErrorMessage = Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+
+        ' SaveSetting writes under the per-user Visual Basic program settings key in the registry.
+        ' The value is overwritten with the current time on every load.
+        SaveSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), StringResources.GetString(587009655), Format(Now, StringResources.GetString(587010999)))
+        ' This starts the countdown to the single scheduled-backup check.
+        RefreshTimer.Enabled = True
+    End Sub
+
+    Private Sub DeleteRecordItem_Click(sender As Object, e As EventArgs) Handles DeleteRecordItem.Click
+        FApagarRegisto.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The timer is disabled before the pass because its message boxes pump messages, and another
+    ''' tick could otherwise start a second pass. As a result the check runs once per session, 8000
+    ''' ms after Load.
+    ''' </summary>
+    Private Sub RefreshTimer_Tick(sender As Object, e As EventArgs) Handles RefreshTimer.Tick
+        RefreshTimer.Enabled = False
+        RunScheduledBackups()
+    End Sub
+
+    Private Sub LinkItem_Click(sender As Object, e As EventArgs) Handles LinkItem.Click
+        FLigacoes.Show()
+    End Sub
+
+    Private Sub NewRecordItem_Click(sender As Object, e As EventArgs) Handles NewRecordItem.Click
+        FNovoMovimento.Show()
+    End Sub
+
+    Private Sub SummaryItem_Click(sender As Object, e As EventArgs) Handles SummaryItem.Click
+        FResumo.Show()
+    End Sub
+
+    Private Sub InfoItem_Click(sender As Object, e As EventArgs) Handles InfoItem.Click
+        FInformacao.Show()
+    End Sub
+
+    Private Sub CheckItem_Click(sender As Object, e As EventArgs) Handles CheckItem.Click
+        Try
+            Dim Resultado As Integer = DataAccess.Connection.RunNonQuery(StringResources.GetString(587049379), String.Empty)
+            If Resultado = 1 Then
+                MessageBox.Show(StringResources.GetString(587049367), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(StringResources.GetString(587019225), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub HelpItem_Click(sender As Object, e As EventArgs) Handles HelpItem.Click
+        FAjuda.Show()
+    End Sub
+
+    Private Sub PrintButtonTwo_Click(sender As Object, e As EventArgs) Handles PrintButtonTwo.Click
+        FAjuda.Show()
+    End Sub
+
+    Private Sub SaveAsButton_Click(sender As Object, e As EventArgs) Handles SaveAsButton.Click
+        FApagarRegisto.Show()
+    End Sub
+
+    Private Sub CloseItem_Click(sender As Object, e As EventArgs) Handles CloseItem.Click
+        FFecho.Show()
+    End Sub
+
+    Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
+        Help.ShowHelp(CType(Me, Control), StringResources.GetString(587011206), HelpNavigator.TopicId, StringResources.GetString(587010891))
+    End Sub
+
+    Private Sub ManualItem_Click(sender As Object, e As EventArgs) Handles ManualItem.Click
+        Help.ShowHelp(CType(Me, Control), StringResources.GetString(587011206), HelpNavigator.TopicId, StringResources.GetString(587010891))
+    End Sub
+
+    Private Sub QuitItem_Click(sender As Object, e As EventArgs) Handles QuitItem.Click
+        FSaida.Show()
+    End Sub
+
+    Private Sub SendItem_Click(sender As Object, e As EventArgs) Handles SendItem.Click
+        FEnviar.Show()
+    End Sub
+
+    Private Sub LogOutItem_Click(sender As Object, e As EventArgs) Handles LogOutItem.Click
+        FLogin.Show()
+    End Sub
+
+    Private Sub SwitchItem_Click(sender As Object, e As EventArgs) Handles SwitchItem.Click
+        Help.ShowHelp(CType(Me, Control), StringResources.GetString(587011206), HelpNavigator.TopicId, StringResources.GetString(587048574))
+    End Sub
+
+    Private Sub MainForm2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        End
+    End Sub
+
+End Class

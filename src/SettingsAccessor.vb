@@ -1,0 +1,9 @@
+<HideModuleName()>
+<DebuggerNonUserCode()>
+Friend Module SettingsAccessor
+
+    Friend Function GetSettings() As My.MySettings
+        Return My.MySettings.Default
+    End Function
+
+End Module
