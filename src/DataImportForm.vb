@@ -55,12 +55,12 @@ Public Class DataImportForm
 
             Me.Cursor = Cursors.WaitCursor
 
-            If File.Exists(ReportDataBridge.WorkFolder & "") = True Then
-                If FileLen(ReportDataBridge.WorkFolder & "") > 0 Then
+            If File.Exists(ReportDataBridge.ExportFolder & "") = True Then
+                If FileLen(ReportDataBridge.ExportFolder & "") > 0 Then
                     ' The database file must decrypt and carry this machine's id as its third
                     ' length-prefixed string. The first two strings are read only to skip them.
-                    CryptoFiles.DecryptFile(ReportDataBridge.WorkFolder & "", ReportDataBridge.WorkFolder & "", DatabaseHelpers.ReadVersionFromFile())
-                    Fluxo = New FileStream(ReportDataBridge.WorkFolder & "", FileMode.Open, FileAccess.Read)
+                    CryptoFiles.DecryptFile(ReportDataBridge.ExportFolder & "", ReportDataBridge.ExportFolder & "", DatabaseHelpers.ReadVersionFromFile())
+                    Fluxo = New FileStream(ReportDataBridge.ExportFolder & "", FileMode.Open, FileAccess.Read)
                     Leitor = New BinaryReader(Fluxo)
                     Leitor.ReadString()
                     Leitor.ReadString()
@@ -69,24 +69,24 @@ Public Class DataImportForm
                     Fluxo.Dispose()
                     ' The decrypted copy is deleted before the comparison, so it is not left on
                     ' disk whether or not the id matches.
-                    File.Delete(ReportDataBridge.WorkFolder & "")
+                    File.Delete(ReportDataBridge.ExportFolder & "")
                     If Tipo_Banco <> MachineIdentity.BuildMachineId() Then
-                        File.Delete(ReportDataBridge.WorkFolder & "")
+                        File.Delete(ReportDataBridge.ExportFolder & "")
                         End
                     End If
                 Else
                     ' An empty file is reported the same way as a missing one.
-                    MessageBox.Show("Arquivo de Banco de Dados não encontrado", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Arquivo de Banco de Dados não encontrado", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
-                MessageBox.Show("Arquivo de Banco de Dados não encontrado", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Arquivo de Banco de Dados não encontrado", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
             If Me.rbTodas.Checked = True Then
                 Me.Cursor = Cursors.WaitCursor
-                Caminho = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ReportDataBridge.ConnectionPart & ";"
+                Caminho = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ReportDataBridge.ReportTitle & ";"
                 ' The reader stays open while updates run, so it uses its own connection and the
                 ' updates go through DataAccess.ActiveConnection.
                 ConexaoBD = New OleDbConnection(Caminho)
@@ -107,25 +107,25 @@ Public Class DataImportForm
                             ' A zero row count is reported, but the loop goes on with the next
                             ' account.
                             If Cancelar = 0 Then
-                                MessageBox.Show("Ocorreu um erro durante a alteração do Registro", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                MessageBox.Show("Ocorreu um erro durante a alteração do Registro", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
                         End If
                     Loop
                     If Not Registros.IsClosed Then Registros.Close()
                     If ConexaoBD.State = ConnectionState.Open Then ConexaoBD.Close()
                     ' The main form is refreshed only when ShowShellOnFinish is set.
-                    If ReportDataBridge.ShowShellOnFinish = True Then My.Forms.frmPrincipal.cBackup_de_Visao()
-                    MessageBox.Show("Valor Inicial da Conta alterado com sucesso!", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If ReportDataBridge.IsGridVisible = True Then My.Forms.frmPrincipal.cBackup_de_Visao()
+                    MessageBox.Show("Valor Inicial da Conta alterado com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
                 If Me.txtContaInicial.Text = "" Then
-                    MessageBox.Show("Digite o Código do início do intervalo de Contas", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Digite o Código do início do intervalo de Contas", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.txtContaInicial.Focus()
                     Exit Sub
                 Else
                     If Me.txtContaFinal.Text = "" Then
-                        MessageBox.Show("Digite o Código do final do intervalo de Contas", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Digite o Código do final do intervalo de Contas", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.txtContaFinal.Focus()
                         Exit Sub
                     End If
@@ -134,22 +134,22 @@ Public Class DataImportForm
                 ' exist and the target code must not, so two accounts never end up sharing a code.
                 Codigo = DataAccess.ActiveConnection.QueryLong("SELECT * FROM Conta WHERE Codigo = " & Me.txtContaInicial.Text & "")
                 If Codigo = -1 Then
-                    MessageBox.Show("Não existe no Banco de Dados a Conta de Código " & Me.txtContaInicial.Text & "", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Não existe no Banco de Dados a Conta de Código " & Me.txtContaInicial.Text & "", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.txtContaInicial.Focus()
                     Exit Sub
                 Else
                     Codigo = DataAccess.ActiveConnection.QueryLong("SELECT * FROM Conta WHERE Codigo = " & Me.txtContaFinal.Text & "")
                     If Codigo <> -1 Then
-                        MessageBox.Show("Já existe no Banco de Dados a Conta de Código " & Me.txtContaFinal.Text & ". Redigite o Valor Inicial da Conta!", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Já existe no Banco de Dados a Conta de Código " & Me.txtContaFinal.Text & ". Redigite o Valor Inicial da Conta!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.txtContaFinal.Focus()
                         Exit Sub
                     Else
                         Cancelar = DataAccess.ActiveConnection.RunNonQuery("UPDATE Conta SET Codigo=" & Me.txtContaFinal.Text & " WHERE Codigo = " & Me.txtContaInicial.Text & "", "")
                         If Cancelar = 0 Then
-                            MessageBox.Show("Ocorreu um erro durante a alteração do Valor Inicial da Conta", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Ocorreu um erro durante a alteração do Valor Inicial da Conta", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
                         Else
-                            MessageBox.Show("Valor Inicial da Conta alterado com sucesso!", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Valor Inicial da Conta alterado com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             ' The fields are cleared and the dialog stays open for the next move.
                             Me.txtContaInicial.Value = Nothing
                             Me.txtContaFinal.Value = Nothing
@@ -160,7 +160,7 @@ Public Class DataImportForm
             End If
             Exit Sub
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         Finally
             ' This also runs on every Exit Sub inside the Try, so the wait cursor is always reset.

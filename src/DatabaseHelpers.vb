@@ -220,10 +220,10 @@ Friend Module DatabaseHelpers
         'das queries
         '
         'receitas
-        income = DataAccess.QueryGateway.cws(StringResources.GetString(587013208) & filter & StringResources.GetString(587013138))
+        income = DataAccess.QueryGateway.QueryFloat(StringResources.GetString(587013208) & filter & StringResources.GetString(587013138))
         '
         'despesas
-        expenses = DataAccess.QueryGateway.cws(StringResources.GetString(587013208) & filter & StringResources.GetString(587013351))
+        expenses = DataAccess.QueryGateway.QueryFloat(StringResources.GetString(587013208) & filter & StringResources.GetString(587013351))
 
         'verificando se os valores estao nulos 
         If income = -1 Then
@@ -490,11 +490,11 @@ Friend Module DatabaseHelpers
 
 
             'primeiro recupera a chave vinculada ao registro 
-            linkedId = DataAccess.ActiveConnection.cwp(StringResources.GetString(587013597) & recordId & String.Empty)
+            linkedId = DataAccess.ActiveConnection.QueryLong(StringResources.GetString(587013597) & recordId & String.Empty)
             If linkedId <> -1 Then
 
                 'realiza a query do registro vinculado 
-                datarec = DataAccess.QueryGateway.cwt(StringResources.GetString(587013513) & linkedId & String.Empty)
+                datarec = DataAccess.QueryGateway.QueryReader(StringResources.GetString(587013513) & linkedId & String.Empty)
 
                 'caso encontre um campo ele lê e delete  
                 If datarec.HasRows = True Then
@@ -507,7 +507,7 @@ Friend Module DatabaseHelpers
                     If CStr(datarec.Item(StringResources.GetString(587012674))) = StringResources.GetString(587012685) Then
                         datarec.Close()
                         'caso seja ele n pode deletar 
-                        datarec = DataAccess.QueryGateway.cwt(StringResources.GetString(587012693) & relatedId & String.Empty)
+                        datarec = DataAccess.QueryGateway.QueryReader(StringResources.GetString(587012693) & relatedId & String.Empty)
                         If datarec.HasRows Then
 
                             MessageBox.Show(StringResources.GetString(587012608), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -519,7 +519,7 @@ Friend Module DatabaseHelpers
 
                             datarec.Close()
                             'delete
-                            deleteResult = DataAccess.QueryGateway.bon(StringResources.GetString(587012943) & linkedId & String.Empty, String.Empty)
+                            deleteResult = DataAccess.QueryGateway.RunNonQuery(StringResources.GetString(587012943) & linkedId & String.Empty, String.Empty)
 
                             'verificando se houve erro 
                             If deleteResult = -1 Then
@@ -533,7 +533,7 @@ Friend Module DatabaseHelpers
                     Else
                         datarec.Close()
                         'delete
-                        deleteResult = DataAccess.QueryGateway.bon(StringResources.GetString(587012943) & linkedId & String.Empty, String.Empty)
+                        deleteResult = DataAccess.QueryGateway.RunNonQuery(StringResources.GetString(587012943) & linkedId & String.Empty, String.Empty)
 
                         'verificando se houve erro 
                         If deleteResult = -1 Then
@@ -563,7 +563,7 @@ Friend Module DatabaseHelpers
 
             'deletando
             'delete a fonte 
-            EnsureUniqueRecord = DataAccess.ActiveConnection.bon(StringResources.GetString(587013075) & recordId & String.Empty, String.Empty)
+            EnsureUniqueRecord = DataAccess.ActiveConnection.RunNonQuery(StringResources.GetString(587013075) & recordId & String.Empty, String.Empty)
 
 
 
@@ -715,7 +715,7 @@ Friend Module DatabaseHelpers
 
                 'verificando se esse valor nao existe 
                 'sql 
-                If DataAccess.ActiveConnection.cwp(StringResources.GetString(587012157) & newId & String.Empty) = -1 Then
+                If DataAccess.ActiveConnection.QueryLong(StringResources.GetString(587012157) & newId & String.Empty) = -1 Then
 
                     'nao existe 
                     'saindo do loop 
@@ -758,7 +758,7 @@ Friend Module DatabaseHelpers
                 newId = CLng(Rnd() * 2000000000 + 1)
 
                 'verificando se a tabela esta vazia 
-                Dim datarec As OleDbDataReader = DataAccess.Connection.cwt(StringResources.GetString(587012329))
+                Dim datarec As OleDbDataReader = DataAccess.Connection.QueryReader(StringResources.GetString(587012329))
                 datarec.Read()
 
                 If IsDBNull(datarec.Item(StringResources.GetString(587012261))) Then
@@ -770,7 +770,7 @@ Friend Module DatabaseHelpers
 
                 'verificando se esse valor nao existe 
                 'sql 
-                If DataAccess.Connection.cwp(StringResources.GetString(587012274) & newId & String.Empty) = -1 Then
+                If DataAccess.Connection.QueryLong(StringResources.GetString(587012274) & newId & String.Empty) = -1 Then
 
                     'nao existe 
                     'saindo do loop 
@@ -801,7 +801,7 @@ Friend Module DatabaseHelpers
 
         Try
 
-            datarec = DataAccess.ActiveConnection.cwt(StringResources.GetString(587012461))
+            datarec = DataAccess.ActiveConnection.QueryReader(StringResources.GetString(587012461))
 
 
             datarec.Read()
@@ -827,7 +827,7 @@ Friend Module DatabaseHelpers
         Finally
 
             'fechando 
-            DataAccess.ActiveConnection.cwo()
+            DataAccess.ActiveConnection.CloseConnection()
 
         End Try
 
@@ -849,8 +849,8 @@ Friend Module DatabaseHelpers
         '
         Try
 
-            firstValue = DataAccess.ActiveConnection.cwr(StringResources.GetString(587012390) & filter & StringResources.GetString(587013677))
-            secondValue = DataAccess.ActiveConnection.cwr(StringResources.GetString(587012379) & filter & StringResources.GetString(587013677))
+            firstValue = DataAccess.ActiveConnection.QueryDouble(StringResources.GetString(587012390) & filter & StringResources.GetString(587013677))
+            secondValue = DataAccess.ActiveConnection.QueryDouble(StringResources.GetString(587012379) & filter & StringResources.GetString(587013677))
 
 
             difference = firstValue - secondValue

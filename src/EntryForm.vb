@@ -116,15 +116,15 @@ Partial Public NotInheritable Class EntryForm
                     ' paid gives 70, and a pass-2 row with 10 received and 50 paid gives 40.
                     For xx = 1 To 2
                         If xx = 1 Then
-                            rrconta = DataAccess.Connection.OpenReader(StringResources.GetString(587019270))
+                            rrconta = DataAccess.Connection.QueryReader(StringResources.GetString(587019270))
                         Else
-                            rrconta = DataAccess.Connection.OpenReader(StringResources.GetString(587019425))
+                            rrconta = DataAccess.Connection.QueryReader(StringResources.GetString(587019425))
                         End If
                         If rrconta.HasRows = True Then
                             While rrconta.Read()
                                 ' The outer reader stays open while this per-row query runs, and
                                 ' LerLista is closed on every row before the next Read.
-                                LerLista = DataAccess.ActiveConnection.OpenReader(StringResources.GetString(587019616) + CStr(rrconta.Item(StringResources.GetString(587013685))) + StringResources.GetString(587013677))
+                                LerLista = DataAccess.ActiveConnection.QueryReader(StringResources.GetString(587019616) + CStr(rrconta.Item(StringResources.GetString(587013685))) + StringResources.GetString(587013677))
                                 If LerLista.HasRows = True Then
                                     LerLista.Read()
                                     ' Reset on every row, so a NULL column counts as 0 and not as
@@ -185,7 +185,7 @@ Partial Public NotInheritable Class EntryForm
                     dbConexao.Close()
                     ' The refresh runs before the main list is switched to the target account, so
                     ' that account is shown with the reloaded table.
-                    DataAccess.ActiveConnection.RefreshTable()
+                    DataAccess.ActiveConnection.CloseConnection()
                     ObjectProviders.GetFormsInstance().MainForm.AccountCombo.Text = ItemCombo.Text
                     Me.Close()
                 End If
@@ -228,13 +228,13 @@ Partial Public NotInheritable Class EntryForm
                     nMudarIDConta = 1
                     For xx = 1 To 2
                         If xx = 1 Then
-                            rrconta = DataAccess.Connection.OpenReader(StringResources.GetString(587019270))
+                            rrconta = DataAccess.Connection.QueryReader(StringResources.GetString(587019270))
                         Else
-                            rrconta = DataAccess.Connection.OpenReader(StringResources.GetString(587019425))
+                            rrconta = DataAccess.Connection.QueryReader(StringResources.GetString(587019425))
                         End If
                         If rrconta.HasRows = True Then
                             While rrconta.Read()
-                                LerLista = DataAccess.ActiveConnection.OpenReader(StringResources.GetString(587019616) + CStr(rrconta.Item(StringResources.GetString(587013685))) + StringResources.GetString(587013677))
+                                LerLista = DataAccess.ActiveConnection.QueryReader(StringResources.GetString(587019616) + CStr(rrconta.Item(StringResources.GetString(587013685))) + StringResources.GetString(587013677))
                                 If LerLista.HasRows = True Then
                                     LerLista.Read()
                                     VlrRece = 0
@@ -275,7 +275,7 @@ Partial Public NotInheritable Class EntryForm
                     End If
                     Dim nLinhas4 As Short = cmaux.ExecuteNonQuery()
                     dbConexao.Close()
-                    DataAccess.ActiveConnection.RefreshTable()
+                    DataAccess.ActiveConnection.CloseConnection()
                     ObjectProviders.GetFormsInstance().MainForm.AccountCombo.Text = NewCodeBox.Text
                     Me.Close()
                 End If

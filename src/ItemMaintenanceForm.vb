@@ -36,7 +36,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
 
@@ -75,7 +75,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
     End Sub
@@ -104,7 +104,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
     End Sub
@@ -174,7 +174,7 @@ Public Class ItemMaintenanceForm
             With Me.C1gradeMeses
 
                 If SelectorCombo.SelectedIndex = -1 Then
-                    MessageBox.Show("Selecionar o mês para realizar esta operação", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Selecionar o mês para realizar esta operação", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     SelectorCombo.Focus()
                     Exit Sub
                 Else
@@ -182,7 +182,7 @@ Public Class ItemMaintenanceForm
                 End If
 
                 If CodeTextBox.Text = String.Empty Then
-                    MessageBox.Show("Digite a descrição", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Digite a descrição", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     CodeTextBox.Focus()
                     Exit Sub
                 End If
@@ -190,7 +190,7 @@ Public Class ItemMaintenanceForm
                 ' Quotes are doubled so the text stays inside the SQL literal. The entry is
                 ' refused only when the returned description equals the typed text exactly.
                 If CodeTextBox.Text = DataAccess.Connection.QueryString("select desc from Conta_Meses where desc like '" & CodeTextBox.Text.Replace("'", "''") & "'") Then
-                    MessageBox.Show("Esta descrição já existe nesta tabela, digite outra descrição...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Esta descrição já existe nesta tabela, digite outra descrição...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     CodeTextBox.Focus()
                     Exit Sub
                 End If
@@ -208,7 +208,7 @@ Public Class ItemMaintenanceForm
                                                                    & id + 1 & ",'" _
                                                                    & CodeTextBox.Text.Replace("'", "''") & "')", String.Empty)
                 If v = 0 Then
-                    MessageBox.Show("Não foi efetivada a inclusão desta descrição, verifique...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Não foi efetivada a inclusão desta descrição, verifique...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
 
                     ' Reassigning the same SelectedIndex raises no SelectedIndexChanged. Going
@@ -226,7 +226,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
     End Sub
@@ -247,21 +247,21 @@ Public Class ItemMaintenanceForm
                     codigoDB = CInt(CStr(.Item(.Row, 1)).Substring(1, 5))
 
                     If codigoDB < 9 Then
-                        MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     Else
 
                         ' Deletion needs zero rows in Conta_Efeito_Meses that refer to this code.
                         v = DataAccess.Connection.QueryInt("select count(*) from Conta_Efeito_Meses where Conta_Meses_id=" & codigoDB & "")
                         If v > 0 Then
-                            MessageBox.Show("Existem vínculos com esta descrição, verifique...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Existem vínculos com esta descrição, verifique...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
                         Else
-                            If MessageBox.Show("Confirma exclusão -> " & CStr(.Item(.Row, 0)) & " ?", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                            If MessageBox.Show("Confirma exclusão -> " & CStr(.Item(.Row, 0)) & " ?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                                 v = DataAccess.Connection.RunNonQuery("delete from Conta_Meses where codigo=" & codigoDB & "", String.Empty)
                                 If v = 0 Then
-                                    MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Else
 
                                     SelectorCombo.SelectedIndex = -1
@@ -281,7 +281,7 @@ Public Class ItemMaintenanceForm
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -314,28 +314,28 @@ Public Class ItemMaintenanceForm
 
                     ' Codes below 9 cannot be renamed.
                     If codigoDB < 9 Then
-                        MessageBox.Show("Este registro não pode ser alterado...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Este registro não pode ser alterado...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
 
                     If CodeTextBox.Text = String.Empty Then
-                        MessageBox.Show("Digite a descrição", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Digite a descrição", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         CodeTextBox.Focus()
                         Exit Sub
                     End If
 
                     If CodeTextBox.Text = DataAccess.Connection.QueryString("select desc from Conta_Meses where desc like '" & CodeTextBox.Text.Replace("'", "''") & "'") Then
-                        MessageBox.Show("Esta descrição já existe nesta tabela, digite outra descrição...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Esta descrição já existe nesta tabela, digite outra descrição...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         CodeTextBox.Focus()
                         Exit Sub
                     End If
 
-                    If MessageBox.Show("Confirma alteração -> " & CStr(.Item(.Row, 0)) & " ?", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    If MessageBox.Show("Confirma alteração -> " & CStr(.Item(.Row, 0)) & " ?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                         v = DataAccess.Connection.RunNonQuery("update Conta_Meses set desc='" & CodeTextBox.Text.Replace("'", "''") & "' where codigo=" & codigoDB & "", String.Empty)
 
                         If v = 0 Then
-                            MessageBox.Show("Este registro não pode ser alterado...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Este registro não pode ser alterado...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
                             SelectorCombo.SelectedIndex = -1
                             SelectorCombo.SelectedIndex = p
@@ -350,7 +350,7 @@ Public Class ItemMaintenanceForm
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -363,7 +363,7 @@ Public Class ItemMaintenanceForm
             With Me.DataGrid
 
                 If SelectorCombo.SelectedIndex = -1 Then
-                    MessageBox.Show("Selecionar o mês para realizar esta operação", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Selecionar o mês para realizar esta operação", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     SelectorCombo.Focus()
                     Exit Sub
                 Else
@@ -373,19 +373,19 @@ Public Class ItemMaintenanceForm
                 ' Column 1 of the selected combo row must hold text. Its characters 2 to 6 become
                 ' the account number in the insert below.
                 If ItemCombo.GetItemText(ItemCombo.SelectedIndex, 1) = String.Empty Then
-                    MessageBox.Show("Selecionar o conta do mês para realizar esta operação", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Selecionar o conta do mês para realizar esta operação", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ItemCombo.Focus()
                     Exit Sub
                 End If
 
                 If NameTextBox.Text = String.Empty Then
-                    MessageBox.Show("Digite a descrição", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Digite a descrição", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     NameTextBox.Focus()
                     Exit Sub
                 End If
 
                 If NameTextBox.Text = DataAccess.Connection.QueryString("select desc from Conta_Efeito_Meses where desc like '" & NameTextBox.Text.Replace("'", "''") & "'") Then
-                    MessageBox.Show("Esta descrição já existe nesta tabela, digite outra descrição...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Esta descrição já existe nesta tabela, digite outra descrição...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     NameTextBox.Focus()
                     Exit Sub
                 End If
@@ -404,7 +404,7 @@ Public Class ItemMaintenanceForm
                                                                    & id + 1 & ",'" _
                                                                    & NameTextBox.Text.Replace("'", "''") & "')", String.Empty)
                 If v = 0 Then
-                    MessageBox.Show("Não foi efetivada a inclusão desta descrição, verifique...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Não foi efetivada a inclusão desta descrição, verifique...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
 
                     SelectorCombo.SelectedIndex = -1
@@ -422,7 +422,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
 
@@ -446,7 +446,7 @@ Public Class ItemMaintenanceForm
                     codigoDB = CInt(CStr(.Item(.Row, 2)).Substring(6, 6))
 
                     If codigoDB < 3 Then
-                        MessageBox.Show("Este registro não pode ser alterado...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Este registro não pode ser alterado...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
 
@@ -455,16 +455,16 @@ Public Class ItemMaintenanceForm
                     ' as before any row is clicked, makes Substring throw, and the handler shows
                     ' the exception text.
                     If SelectedItemLabel.Text.Substring(0, 6) <> ItemCombo.GetItemText(ItemCombo.SelectedIndex, 1).Substring(0, 6) Then
-                        MessageBox.Show("Este mês é diferente do cadastrado, procure o outro mês...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Este mês é diferente do cadastrado, procure o outro mês...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
 
-                    If MessageBox.Show("Confirma exclusão -> " & CStr(.Item(.Row, 1)) & " ?", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    If MessageBox.Show("Confirma exclusão -> " & CStr(.Item(.Row, 1)) & " ?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                         v = DataAccess.Connection.RunNonQuery("update Conta_Efeito_Meses set desc='" & NameTextBox.Text.Replace("'", "''") & "' where codigo=" & codigoDB & "", String.Empty)
 
                         If v = 0 Then
-                            MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
                             SelectorCombo.SelectedIndex = -1
                             SelectorCombo.SelectedIndex = p
@@ -482,7 +482,7 @@ Public Class ItemMaintenanceForm
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -505,7 +505,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
     End Sub
@@ -527,7 +527,7 @@ Public Class ItemMaintenanceForm
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
     End Sub
@@ -550,7 +550,7 @@ Public Class ItemMaintenanceForm
         p = 0
         bcm = String.Empty
         Dim path As String = String.Empty
-        Dim dbAlteravel As String = ReportDataBridge.ConnectionPart
+        Dim dbAlteravel As String = ReportDataBridge.ReportTitle
 
         Try
             With Me.DataGrid
@@ -561,11 +561,11 @@ Public Class ItemMaintenanceForm
                     codigoDB = CInt(CStr(.Item(.Row, 2)).Substring(6, 6))
 
                     If codigoDB < 3 Then
-                        MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
 
-                    path = ReportDataBridge.WorkFolder & "\" & ReportDataBridge.UserName
+                    path = ReportDataBridge.ExportFolder & "\" & ReportDataBridge.UserName
 
                     files = Nothing
                     s = Nothing
@@ -578,13 +578,13 @@ Public Class ItemMaintenanceForm
                         ' returns -1 and Substring throws. The outer handler shows the message and
                         ' the Finally block still restores the connection.
                         bcm = s.Substring(s.LastIndexOf("05") - 4, 4)
-                        ReportDataBridge.ConnectionPart = ReportDataBridge.WorkFolder & "\" & ReportDataBridge.UserName & "\" & bcm & ".pcs"
-                        DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+                        ReportDataBridge.ReportTitle = ReportDataBridge.ExportFolder & "\" & ReportDataBridge.UserName & "\" & bcm & ".pcs"
+                        DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                         rsA = DataAccess.ActiveConnection.QueryReader("select * from Conta_Efeito_Mes where IDConta='" & CStr(.Item(.Row, 2)) & "'")
                         If rsA.HasRows Then
                             ' One match in any monthly database ends the whole deletion; later
                             ' files are not checked.
-                            MessageBox.Show(" consta registro no banco do mês de " & bcm & "05", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(" consta registro no banco do mês de " & bcm & "05", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
                         End If
                         Call DataAccess.ActiveConnection.CloseConnection()
@@ -595,41 +595,41 @@ Public Class ItemMaintenanceForm
                     Try
                         rsA = DataAccess.Connection.QueryReader("select * from Conta_Movimentos where IDConta='" & CStr(.Item(.Row, 2)) & "'")
                         If rsA.HasRows Then
-                            MessageBox.Show(" consta registro no banco principal, verifique", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(" consta registro no banco principal, verifique", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
                         Else
                             Call DataAccess.Connection.CloseConnection()
                         End If
                     Catch ex As Exception
-                        MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Try
 
                     Try
                         rsA = DataAccess.Connection.QueryReader("select * from Conta_Resumo_Mes where IDConta_Movimentos_Meses='" & CStr(.Item(.Row, 2)) & "'")
                         If rsA.HasRows Then
-                            MessageBox.Show(" consta registro no banco do resumo, verifique", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(" consta registro no banco do resumo, verifique", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Call DataAccess.ActiveConnection.CloseConnection()
                             Exit Sub
                         Else
                             Call DataAccess.Connection.CloseConnection()
                         End If
                     Catch ex As Exception
-                        MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Try
 
                     ' Restores the saved connection part before the confirmation, the same way the
                     ' Finally block does.
-                    ReportDataBridge.ConnectionPart = dbAlteravel
-                    DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+                    ReportDataBridge.ReportTitle = dbAlteravel
+                    DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
 
-                    If MessageBox.Show("Confirma exclusão -> " & CStr(.Item(.Row, 1)) & " ?", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    If MessageBox.Show("Confirma exclusão -> " & CStr(.Item(.Row, 1)) & " ?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                         ' The filter is IDConta, so every Conta_Movimentos_Meses row for this
                         ' account is removed, not only the selected row.
                         dsc = DataAccess.Connection.RunNonQuery("delete from Conta_Movimentos_Meses where IDConta=" & codigoDB & "", String.Empty)
 
                         If dsc = 0 Then
-                            MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Este registro não pode ser excluído...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
 
                             SelectorCombo.SelectedIndex = -1
@@ -649,12 +649,12 @@ Public Class ItemMaintenanceForm
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             ' Finally also runs after each Exit Sub above, so no early return leaves
             ' ActiveConnection on a monthly .pcs file.
-            ReportDataBridge.ConnectionPart = dbAlteravel
-            DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+            ReportDataBridge.ReportTitle = dbAlteravel
+            DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
         End Try
     End Sub
 
@@ -691,7 +691,7 @@ Public Class ItemMaintenanceForm
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Finally
             ' Restores the cursor after a cancel, a print, or an error.
@@ -724,7 +724,7 @@ Public Class ItemMaintenanceForm
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Finally
             Me.Cursor = Cursors.Default

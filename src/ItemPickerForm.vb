@@ -19,7 +19,7 @@ Public NotInheritable Class ItemPickerForm
         c6 = False
 
         Try
-            MyDataReader5 = DataAccess.Connection.ExecuteReader("SELECT * FROM Contas ;")
+            MyDataReader5 = DataAccess.Connection.QueryReader("SELECT * FROM Contas ;")
             ' With no rows, the combo is not cleared and keeps its previous items.
             If MyDataReader5.HasRows Then
                 tcp = Me.TableCombo

@@ -24,7 +24,7 @@ Public NotInheritable Class ItemPickerForm2
         Dim asd, bas, por, ret, alp, juro, pag As Boolean
 
         Try
-            dr = DataAccess.Connection.ExecuteReader(StringResources.GetString(587023949))
+            dr = DataAccess.Connection.QueryReader(StringResources.GetString(587023949))
             ' With no rows, ClearItems is not reached and any items already in the combo stay.
             If dr.HasRows Then
                 With ItemCombo

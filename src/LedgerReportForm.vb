@@ -184,7 +184,7 @@ Public NotInheritable Class LedgerReportForm
             End With
 
         Catch exErro As Exception
-            MessageBox.Show(exErro.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -217,7 +217,7 @@ Public NotInheritable Class LedgerReportForm
             DataAccess.Connection.CloseConnection()
 
         Catch exErro As Exception
-            MessageBox.Show(exErro.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -275,7 +275,7 @@ Public NotInheritable Class LedgerReportForm
             AccountCombo.ColumnWidth = AccountCombo.Width
 
         Catch exErro As Exception
-            MessageBox.Show(exErro.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -332,7 +332,7 @@ Public NotInheritable Class LedgerReportForm
 
                 System.Windows.Forms.Clipboard.SetText(S)
             Catch exErro As Exception
-                MessageBox.Show(exErro.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End With
     End Sub
@@ -366,7 +366,7 @@ Public NotInheritable Class LedgerReportForm
             End With
 
         Catch exErro As Exception
-            MessageBox.Show(exErro.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
     Private Sub ContextExportItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextExportItem.Click
@@ -397,7 +397,7 @@ Public NotInheritable Class LedgerReportForm
 
             End If
         Catch exErro As Exception
-            MessageBox.Show("Falha na criação do relatório: " & exErro.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Falha na criação do relatório: " & exErro.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
     Private Sub PrintMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
@@ -412,7 +412,7 @@ Public NotInheritable Class LedgerReportForm
                 PrintDocument.Print()
             End If
         Catch exErro As Exception
-            MessageBox.Show("Falha na criação do relatório: " & exErro.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Falha na criação do relatório: " & exErro.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
     Private Sub ContextPrintItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextPrintItem.Click
@@ -489,7 +489,7 @@ Public NotInheritable Class LedgerReportForm
             e.Graphics.DrawString(StringResources.GetString(587033458) & AccountCombo.GetItemText(AccountCombo.SelectedIndex, 0), FontTitulo, Brushes.Black, iLeft, nTopTitulos)
 
             nTopTitulos += CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), FontTitulo).Height)
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 & " a " & ReportDataBridge.DataSourceName, FontSubTitulo, Brushes.Black, iLeft, nTopTitulos)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader & " a " & ReportDataBridge.DataSourceName, FontSubTitulo, Brushes.Black, iLeft, nTopTitulos)
             nTopTitulos += 2 * CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), FontSubTitulo).Height)
             ' The description area ends at 70% of the usable width. With left 79 and right edge
             ' 764: 685 × 0.7 = 479.5, which CInt rounds to 480, giving 559.
@@ -558,7 +558,7 @@ Public NotInheritable Class LedgerReportForm
             PageNo = 0
 
         Catch exErro As Exception
-            MessageBox.Show(exErro.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -584,7 +584,7 @@ Public NotInheritable Class LedgerReportForm
             End If
 
         Catch exErro As Exception
-            MessageBox.Show("Falha na criação do relatório: " & exErro.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Falha na criação do relatório: " & exErro.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
     Private Sub SortCodeButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortCodeButton.Click

@@ -9,7 +9,7 @@ Public NotInheritable Class MainForm
 			' A count of 1 keeps the header and drops old rows, so reloading after a delete does
 			' not duplicate entries.
 			DataGrid.Rows.Count = 1
-			rdX = DataAccess.Connection.cwt(StringResources.GetString(587054219))
+			rdX = DataAccess.Connection.QueryReader(StringResources.GetString(587054219))
 			If rdX.HasRows Then
 				Do While rdX.Read
 					' The number is padded to two digits, so 7 becomes "07". Column 0 text is the
@@ -19,9 +19,9 @@ Public NotInheritable Class MainForm
 			End If
 			' With no data rows this selects the header, which the view and delete guards ignore.
 			DataGrid.Row = DataGrid.Rows.Count - 1
-			DataAccess.Connection.cwo()
+			DataAccess.Connection.CloseConnection()
 		Catch ex As Exception
-			MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+			MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		End Try
 	End Sub
 	Private Sub fGrade_DoubleClick(ByVal Sender As Object, ByVal e As EventArgs) Handles DataGrid.DoubleClick
@@ -86,7 +86,7 @@ Public NotInheritable Class MainForm
 				PreviewDialog.Show()
 			End If
 		Catch ex As Exception
-			MessageBox.Show("ERRO: " & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+			MessageBox.Show("ERRO: " & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		End Try
 	End Sub
 	Private Sub cmE_impr_setup_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles PrintMenuItem.Click
@@ -100,7 +100,7 @@ Public NotInheritable Class MainForm
 			PrintDocument.PrinterSettings = PrintDialog.PrinterSettings
 			PrintDocument.Print()
 		Catch ex As Exception
-			MessageBox.Show("ERRO: " & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+			MessageBox.Show("ERRO: " & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		End Try
 	End Sub
 	Private Sub PrintDocument_PrintPage(ByVal Sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument.PrintPage
@@ -141,7 +141,7 @@ Public NotInheritable Class MainForm
 			pLarP = pLarL - pPosX
 			e.Graphics.DrawString("Ajuda", fonteTitulo1, Brushes.Black, pPosX, pLarT)
 			pLarT = pLarT + CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), fonteTitulo1).Height)
-			e.Graphics.DrawString(ReportDataBridge.ReportTitle2, fonteTitulo2, Brushes.Black, pPosX, pLarT)
+			e.Graphics.DrawString(ReportDataBridge.ReportHeader, fonteTitulo2, Brushes.Black, pPosX, pLarT)
 			pLarT = pLarT + 2 * CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), fonteTitulo2).Height)
 			' The text column starts 15% of the printable width after the margin. With pPosX 59,
 			' pLarP is 690 and pPosY is 59 + 104 = 163. Numbers are right-aligned 25 units before
@@ -196,7 +196,7 @@ Public NotInheritable Class MainForm
 			' from row 1 and page 1.
 			mPrinPag = 1 : mNumPags = 0
 		Catch ex As Exception
-			MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+			MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		Finally
 			Cursor = Cursors.Default
 		End Try
@@ -210,19 +210,19 @@ Public NotInheritable Class MainForm
 		Dim max_reg As Integer = 0
 		Try
 			With DataGrid
-				If .Row > 0 AndAlso MessageBox.Show(StringResources.GetString(587054345) & CStr(.Item(.Row, 1)) & "?", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+				If .Row > 0 AndAlso MessageBox.Show(StringResources.GetString(587054345) & CStr(.Item(.Row, 1)) & "?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 					' Single quotes are doubled so the key can sit inside a quoted SQL literal. A
 					' zero result shows a message and leaves the grid as it is.
-					max_reg = DataAccess.Connection.bon(StringResources.GetString(587054547) & CStr(.Item(.Row, 0)).Replace("'", "''") & "'", String.Empty)
+					max_reg = DataAccess.Connection.RunNonQuery(StringResources.GetString(587054547) & CStr(.Item(.Row, 0)).Replace("'", "''") & "'", String.Empty)
 					If max_reg = 0 Then
-						MessageBox.Show(StringResources.GetString(587054467), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+						MessageBox.Show(StringResources.GetString(587054467), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 					Else
 						LoadGridData()
 					End If
 				End If
 			End With
 		Catch ex As Exception
-			MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+			MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		End Try
 	End Sub
 	Private Sub HelpToolButton_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles HelpToolButton.Click

@@ -53,16 +53,16 @@ Public Class MainForm2
             End If
 
             'Copia os ficheiros para a directoria de backup
-            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027782))
-                FileCopy(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027782))
+                FileCopy(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
             Next
 
-            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027794))
-                FileCopy(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027794))
+                FileCopy(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
             Next
 
-            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027806))
-                FileCopy(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
+            For Each Ficheiro In IO.Directory.GetFiles(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229), StringResources.GetString(587027806))
+                FileCopy(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty, String.Empty & Activar & StringResources.GetString(587027615) & Pass & StringResources.GetString(587020229) & IO.Path.GetFileName(Ficheiro) & String.Empty)
             Next
 
 
@@ -77,8 +77,8 @@ Public Class MainForm2
 
             ' The register is rewritten only after all three copy loops have finished. If a copy
             ' throws, the old date stays and the job is due again at the next check.
-            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325)) = True Then IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325))
-            FileStream = New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325), IO.FileMode.Create, IO.FileAccess.Write)
+            If IO.File.Exists(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325)) = True Then IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325))
+            FileStream = New IO.FileStream(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & Pass & StringResources.GetString(587027325), IO.FileMode.Create, IO.FileAccess.Write)
             BinaryWriter = New IO.BinaryWriter(FileStream)
 
             ' This field order (three strings, Int32 days, Double date, Boolean) is the register
@@ -127,7 +127,7 @@ Public Class MainForm2
         Try
             ' Ficheiro holds a folder path here. The register file name is appended to it
             ' directly.
-            Ficheiros = IO.Directory.GetDirectories(ReportDataBridge.WorkFolder, StringResources.GetString(587040529))
+            Ficheiros = IO.Directory.GetDirectories(ReportDataBridge.ExportFolder, StringResources.GetString(587040529))
             For Each Ficheiro In Ficheiros
 
                 'verifica se já existe o ficheiro de registo e lê a última vez que foi executado
@@ -157,7 +157,7 @@ Public Class MainForm2
                                 ' comes back at the next check.
                                 If MessageBox.Show(StringResources.GetString(587050112) _
                                             & Pass & StringResources.GetString(587027742) & Nome & StringResources.GetString(587020285) _
-                                            , ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                                            , ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                                     RunBackup(Pass, Activar, Nome, Backup, Automatico)
                                 End If
@@ -175,7 +175,7 @@ Public Class MainForm2
             Me.Cursor = Cursors.Default
             If BinaryReader IsNot Nothing Then BinaryReader.Dispose()
             If FileStream IsNot Nothing Then FileStream.Dispose()
-            MessageBox.Show(StringResources.GetString(587050312) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587050312) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         Finally
 
@@ -223,7 +223,7 @@ Public Class MainForm2
                     ' YearComboBox.Text must parse as an integer. Empty or non-numeric text
                     ' throws, the message is shown, and the remaining rows are not processed.
                     If DataMovimento.Year < CType(YearComboBox.Text, Integer) Then
-                        MessageBox.Show(StringResources.GetString(587050489) & CStr(DtReader(StringResources.GetString(587043671))) & StringResources.GetString(587050400), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587050489) & CStr(DtReader(StringResources.GetString(587043671))) & StringResources.GetString(587050400), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         DataMovimento = CDate(DtReader(StringResources.GetString(587009655)))
                         ' DataSourceName holds the year as text. It is set in
@@ -252,7 +252,7 @@ Public Class MainForm2
             DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -277,7 +277,7 @@ Public Class MainForm2
             FBensCasa.Show()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -314,13 +314,13 @@ Public Class MainForm2
             ' Each year has its own database path, built from the work folder, the user name and
             ' the selected year. DataSourceName keeps that year as text for later numeric
             ' comparison.
-            ReportDataBridge.ConnectionPart = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & YearComboBox.Text & StringResources.GetString(587020251)
+            ReportDataBridge.ReportTitle = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & YearComboBox.Text & StringResources.GetString(587020251)
             ReportDataBridge.DataSourceName = YearComboBox.Text
             ' If this constructor throws, ConnectionPart and DataSourceName already point at the
             ' new year while ActiveConnection keeps the previous database.
-            DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+            DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -336,7 +336,7 @@ Public Class MainForm2
         FCalculadoraReceitas.Show()
         ' When ShowShellOnFinish is set, FBensCasa is closed once the calculator window has been
         ' shown.
-        If ReportDataBridge.ShowShellOnFinish = True Then FBensCasa.Close()
+        If ReportDataBridge.IsGridVisible = True Then FBensCasa.Close()
     End Sub
 
     Private Sub BackupOpenItem_Click(sender As Object, e As EventArgs) Handles BackupOpenItem.Click
@@ -399,12 +399,12 @@ Public Class MainForm2
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) Then
-                If FileLen(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) > 0 Then
+            If IO.File.Exists(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281)) > 0 Then
                     ' The licence is decrypted to a second file, read, and that file is deleted
                     ' before the comparison, so it is removed whichever way the check ends.
-                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
-                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
+                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
                     BinaryReader = New IO.BinaryReader(FileStream)
                     ' The decrypted licence holds at least three strings. The first two are
                     ' skipped and the third is the machine id.
@@ -413,23 +413,23 @@ Public Class MainForm2
                     Dim Maquina As String = BinaryReader.ReadString()
                     BinaryReader.Dispose()
                     FileStream.Dispose()
-                    IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301))
+                    IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301))
                     ' On a mismatch the licence file is deleted and End stops the process at once.
                     ' No further code runs, including the Finally that resets the cursor.
                     If Maquina <> MachineIdentity.BuildMachineId() Then
-                        IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281))
+                        IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281))
                         End
                     End If
                 Else
-                    MessageBox.Show(StringResources.GetString(587049529), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587049529), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
-                MessageBox.Show(StringResources.GetString(587049529), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587049529), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
-            strProvider = StringResources.GetString(587013842) & ReportDataBridge.ConnectionPart & StringResources.GetString(587013998)
+            strProvider = StringResources.GetString(587013842) & ReportDataBridge.ReportTitle & StringResources.GetString(587013998)
             Conexao = New OleDbConnection(strProvider)
             Conexao.Open()
             Comando.Connection = Conexao
@@ -449,7 +449,7 @@ Public Class MainForm2
                         ' Zero affected rows only raises a message. The loop goes on with the next
                         ' id.
                         If Resultado = 0 Then
-                            MessageBox.Show(StringResources.GetString(587049851), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(StringResources.GetString(587049851), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     End If
                 End While
@@ -458,16 +458,16 @@ Public Class MainForm2
                 If Conexao.State = ConnectionState.Open Then Conexao.Close()
 
                 ' FBensCasa reloads its list here so that it shows the new numbering.
-                If ReportDataBridge.ShowShellOnFinish = True Then
+                If ReportDataBridge.IsGridVisible = True Then
                     FBensCasa.CarregaFicheiros()
                 End If
 
                 ' The completion message appears only when the reader returned at least one row.
-                MessageBox.Show(StringResources.GetString(587035179), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587035179), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         Finally
             Me.Cursor = Cursors.Default
@@ -596,7 +596,7 @@ Public Class MainForm2
         FNotificacoes.Text = StringResources.GetString(587020968)
         FNotificacoes.WindowState = FormWindowState.Maximized
         ' Yes sets NotificarAbertura to True. No never resets it, so an earlier True stays.
-        If MessageBox.Show(StringResources.GetString(587049788), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show(StringResources.GetString(587049788), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             FNotificacoes.NotificarAbertura = True
         End If
         FNotificacoes.Show()
@@ -625,7 +625,7 @@ Public Class MainForm2
             With OpenFileDialog
                 .Filter = StringResources.GetString(587049936)
                 .FilterIndex = 1
-                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .InitialDirectory = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
                 .FileName = StringResources.GetString(587027794)
                 .ShowDialog()
                 Ficheiro = .FileName
@@ -643,7 +643,7 @@ Public Class MainForm2
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -655,7 +655,7 @@ Public Class MainForm2
             With OpenFileDialog
                 .Filter = StringResources.GetString(587049936)
                 .FilterIndex = 1
-                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .InitialDirectory = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
                 .FileName = String.Empty
                 .ShowDialog()
                 Ficheiro = .FileName
@@ -664,13 +664,13 @@ Public Class MainForm2
                 ' the user answers Yes.
                 If Ficheiro = String.Empty Then Exit Sub
 
-                If MessageBox.Show(StringResources.GetString(587049077) & NomeFicheiro & StringResources.GetString(587022747), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show(StringResources.GetString(587049077) & NomeFicheiro & StringResources.GetString(587022747), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     IO.File.Delete(Ficheiro)
                 End If
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -690,7 +690,7 @@ Public Class MainForm2
             With OpenFileDialog
                 .Filter = StringResources.GetString(587048987)
                 .FilterIndex = 1
-                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .InitialDirectory = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
                 .FileName = StringResources.GetString(587027806)
                 .ShowDialog()
                 Ficheiro = .FileName
@@ -708,7 +708,7 @@ Public Class MainForm2
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -720,7 +720,7 @@ Public Class MainForm2
             With OpenFileDialog
                 .Filter = StringResources.GetString(587048987)
                 .FilterIndex = 1
-                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .InitialDirectory = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
                 .FileName = String.Empty
                 .ShowDialog()
                 Ficheiro = .FileName
@@ -729,13 +729,13 @@ Public Class MainForm2
                 ' the user answers Yes.
                 If Ficheiro = String.Empty Then Exit Sub
 
-                If MessageBox.Show(StringResources.GetString(587049077) & NomeFicheiro & StringResources.GetString(587022747), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show(StringResources.GetString(587049077) & NomeFicheiro & StringResources.GetString(587022747), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     IO.File.Delete(Ficheiro)
                 End If
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -750,34 +750,34 @@ Public Class MainForm2
 
             ' This is the same licence check as in RepairItem_Click. A mismatch deletes the
             ' licence file and ends the process.
-            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) Then
-                If FileLen(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) > 0 Then
-                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
-                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+            If IO.File.Exists(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281)) > 0 Then
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
+                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
                     BinaryReader = New IO.BinaryReader(FileStream)
                     BinaryReader.ReadString()
                     BinaryReader.ReadString()
                     Dim Maquina As String = BinaryReader.ReadString()
                     BinaryReader.Dispose()
                     FileStream.Dispose()
-                    IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301))
+                    IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301))
                     If Maquina <> MachineIdentity.BuildMachineId() Then
-                        IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281))
+                        IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281))
                         End
                     End If
                 Else
-                    MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
-                MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
             With OpenFileDialog
                 .Filter = StringResources.GetString(587049936)
                 .FilterIndex = 1
-                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .InitialDirectory = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
                 .FileName = StringResources.GetString(587027794)
                 .ShowDialog()
                 Ficheiro = .FileName
@@ -800,7 +800,7 @@ Public Class MainForm2
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Me.DefaultCursor
         End Try
@@ -817,34 +817,34 @@ Public Class MainForm2
 
             ' This is the same licence check as in RepairItem_Click. A mismatch deletes the
             ' licence file and ends the process.
-            If IO.File.Exists(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) Then
-                If FileLen(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281)) > 0 Then
-                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
-                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+            If IO.File.Exists(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281)) > 0 Then
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281), String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301), DatabaseHelpers.ReadVersionFromFile())
+                    Dim FileStream As New IO.FileStream(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
                     BinaryReader = New IO.BinaryReader(FileStream)
                     BinaryReader.ReadString()
                     BinaryReader.ReadString()
                     Dim Maquina As String = BinaryReader.ReadString()
                     BinaryReader.Dispose()
                     FileStream.Dispose()
-                    IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045301))
+                    IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045301))
                     If Maquina <> MachineIdentity.BuildMachineId() Then
-                        IO.File.Delete(String.Empty & ReportDataBridge.WorkFolder & StringResources.GetString(587045281))
+                        IO.File.Delete(String.Empty & ReportDataBridge.ExportFolder & StringResources.GetString(587045281))
                         End
                     End If
                 Else
-                    MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
-                MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587049150), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
             With OpenFileDialog
                 .Filter = StringResources.GetString(587049216)
                 .FilterIndex = 1
-                .InitialDirectory = ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
+                .InitialDirectory = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName
                 .FileName = StringResources.GetString(587027806)
                 .ShowDialog()
                 Ficheiro = .FileName
@@ -865,7 +865,7 @@ Public Class MainForm2
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -941,10 +941,10 @@ Public Class MainForm2
         Try
             Dim Resultado As Integer = DataAccess.Connection.RunNonQuery(StringResources.GetString(587049379), String.Empty)
             If Resultado = 1 Then
-                MessageBox.Show(StringResources.GetString(587049367), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587049367), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587019225), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587019225), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

@@ -211,11 +211,11 @@ Public Class MonthlyChartForm
                         Next
                     End If
                 Else
-                    MessageBox.Show(StringResources.GetString(587034249), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587034249), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -296,7 +296,7 @@ Public Class MonthlyChartForm
                 DataAccess.ActiveConnection.CloseConnection()
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -346,11 +346,11 @@ Public Class MonthlyChartForm
                         Try : .Legends.Add(CStr(Me.DataGrid(Serie, 0))) : Catch : End Try
                     Next
                 Else
-                    MessageBox.Show(StringResources.GetString(587034491), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587034491), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -396,7 +396,7 @@ Public Class MonthlyChartForm
             If Not rd.IsClosed Then rd.Close()
             If cnx.State = ConnectionState.Open Then cnx.Close()
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -416,7 +416,7 @@ Public Class MonthlyChartForm
         Dim cbd, tSerie As String
         Dim Fuente As Font
         ' Each year's file is found under this per-user folder by its year number.
-        Dim RutaBase As String = ReportDataBridge.WorkFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
+        Dim RutaBase As String = ReportDataBridge.ExportFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
         LaImpI = 0
         LaImpF = 0
         LaImpo = 0
@@ -450,8 +450,8 @@ Public Class MonthlyChartForm
                     ' year; with year Y and PeriodCount 3 that is Y-2, Y-1, Y. PeriodCount 0 or
                     ' less gives no series. DataSourceName must parse as an integer.
                     For Anio = CInt(ReportDataBridge.DataSourceName) - PeriodCount + 1 To CInt(ReportDataBridge.DataSourceName)
-                        If Not IO.File.Exists(ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & Anio & StringResources.GetString(587020251)) Then
-                            MessageBox.Show(StringResources.GetString(587034393) & Anio & StringResources.GetString(587034605), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        If Not IO.File.Exists(ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & Anio & StringResources.GetString(587020251)) Then
+                            MessageBox.Show(StringResources.GetString(587034393) & Anio & StringResources.GetString(587034605), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
                             ' NumSerie counts only years whose file exists, so a skipped year
                             ' moves every later year down one series index and one colour.
@@ -536,8 +536,8 @@ Public Class MonthlyChartForm
                 Else
                     .Titles(0).Text = StringResources.GetString(587034575) & SourceName
                     For Anio = CInt(ReportDataBridge.DataSourceName) - PeriodCount + 1 To CInt(ReportDataBridge.DataSourceName)
-                        If Not IO.File.Exists(ReportDataBridge.WorkFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & Anio & StringResources.GetString(587020251)) Then
-                            MessageBox.Show(StringResources.GetString(587034393) & Anio & StringResources.GetString(587034605), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        If Not IO.File.Exists(ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & Anio & StringResources.GetString(587020251)) Then
+                            MessageBox.Show(StringResources.GetString(587034393) & Anio & StringResources.GetString(587034605), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
                             .Series.Add(StringResources.GetString(587034564) & Anio)
                             .Series(NumSerie).Points.Clear()
@@ -624,7 +624,7 @@ Public Class MonthlyChartForm
                 End If
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -644,7 +644,7 @@ Public Class MonthlyChartForm
         Dim cn1 As String
         Dim FI, FF As Date
         Dim cbd As String
-        Dim RutaBase As String = ReportDataBridge.WorkFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
+        Dim RutaBase As String = ReportDataBridge.ExportFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
         LaImpI = 0
         LaImpF = 0
         LaImpo = 0
@@ -736,7 +736,7 @@ Public Class MonthlyChartForm
                 If Not rd.IsClosed Then rd.Close()
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -757,7 +757,7 @@ Public Class MonthlyChartForm
         Dim tSerie As String
         Dim Fuente As Font
         Dim cn1, cbd As String
-        Dim RutaBase As String = ReportDataBridge.WorkFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
+        Dim RutaBase As String = ReportDataBridge.ExportFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
         LaImpI = 0
         LaImpF = 0
         LaImpo = 0
@@ -889,7 +889,7 @@ Public Class MonthlyChartForm
                 If Not dtcsG.IsClosed Then dtcsG.Close()
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -910,7 +910,7 @@ Public Class MonthlyChartForm
         Dim cn1 As String
         Dim FI, FF As Date
         Dim cbd As String
-        Dim RutaBase As String = ReportDataBridge.WorkFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
+        Dim RutaBase As String = ReportDataBridge.ExportFolder & StringResources.GetString(587013589) & ReportDataBridge.UserName
         LaImpI = 0
         LaImpF = 0
         LaImpo = 0
@@ -1006,7 +1006,7 @@ Public Class MonthlyChartForm
                 If Not dtcsG.IsClosed Then dtcsG.Close()
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -1172,7 +1172,7 @@ Public Class MonthlyChartForm
                 graficoImagen.Dispose()
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

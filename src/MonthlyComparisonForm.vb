@@ -80,7 +80,7 @@ Public Class MonthlyComparisonForm
 
                 ' The budget file path is WorkFolder\UserName\<StatusLabel text>_contas.orc. The
                 ' group report reads the matching _grupos.orc file.
-                strFicheiro = ReportDataBridge.WorkFolder & "\" & ReportDataBridge.UserName & "\" & StatusLabel.Text & "_contas.orc"
+                strFicheiro = ReportDataBridge.ExportFolder & "\" & ReportDataBridge.UserName & "\" & StatusLabel.Text & "_contas.orc"
                 .AddItem("Activo")
                 ' Rows.Count - 1 is always the row just added by AddItem. Every style call below
                 ' finds its row this way.
@@ -236,7 +236,7 @@ Public Class MonthlyComparisonForm
         Catch ex As Exception
             ' On any failure the message is shown, and the grid keeps the rows added up to that
             ' point.
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -308,7 +308,7 @@ Public Class MonthlyComparisonForm
                 stTotalNegativo.Font = New Font("Verdana", 10, FontStyle.Bold)
                 stTotalNegativo.BackColor = Color.Tomato
 
-                strFicheiro = ReportDataBridge.WorkFolder & "\" & ReportDataBridge.UserName & "\" & StatusLabel.Text & "_grupos.orc"
+                strFicheiro = ReportDataBridge.ExportFolder & "\" & ReportDataBridge.UserName & "\" & StatusLabel.Text & "_grupos.orc"
                 .AddItem("Activo")
                 .SetCellStyle(.Rows.Count - 1, 0, stTitulo)
                 intIniCalculatedRow = 2
@@ -446,7 +446,7 @@ Public Class MonthlyComparisonForm
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -552,7 +552,7 @@ Public Class MonthlyComparisonForm
                 strClip = .Clip
                 Clipboard.SetText(strClip)
             Catch ex As Exception
-                MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End With
     End Sub
@@ -579,7 +579,7 @@ Public Class MonthlyComparisonForm
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -615,7 +615,7 @@ Public Class MonthlyComparisonForm
             End If
 
         Catch ex As Exception
-            MessageBox.Show("Erro " + ex.Message + "", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro " + ex.Message + "", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -650,7 +650,7 @@ Public Class MonthlyComparisonForm
         Catch ee As Exception
             Dim ex As Exception
             ex = ee
-            MessageBox.Show("Erro " + ex.Message + "", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro " + ex.Message + "", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -670,7 +670,7 @@ Public Class MonthlyComparisonForm
         Catch ee As Exception
             Dim ex As Exception
             ex = ee
-            MessageBox.Show("Erro " + ex.Message + "", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro " + ex.Message + "", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -736,7 +736,7 @@ Public Class MonthlyComparisonForm
             End If
 
             i = i + CInt(e.Graphics.MeasureString("as", Myfont12veri).Height)
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 + " de " + ReportDataBridge.DataSourceName, Myfont12, Brushes.Black, x, i)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader + " de " + ReportDataBridge.DataSourceName, Myfont12, Brushes.Black, x, i)
 
             Dim lx As Integer = 2
             i = i + lx * CInt(e.Graphics.MeasureString("as", Myfont12).Height)
@@ -817,7 +817,7 @@ Public Class MonthlyComparisonForm
         Catch ee As Exception
             Dim ex As Exception
             ex = ee
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try

@@ -176,7 +176,7 @@ Public Class MonthlyReportForm
             DataAccess.ActiveConnection.CloseConnection() : FlexGrid.Focus()
         Catch ex As Exception
             ' On failure the message is shown, and the grid keeps the rows added so far.
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -237,7 +237,7 @@ Public Class MonthlyReportForm
                 'copiar conteudo para área de transferência
                 Clipboard.SetText(conteudo)
             Catch ex As Exception
-                MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End With
     End Sub
@@ -262,7 +262,7 @@ Public Class MonthlyReportForm
                 End Select
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -300,7 +300,7 @@ Public Class MonthlyReportForm
                 End If
             End With
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -321,7 +321,7 @@ Public Class MonthlyReportForm
                 End If
             End With
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -355,7 +355,7 @@ Public Class MonthlyReportForm
             ' taken from the page bounds. Both print handlers set Landscape before printing.
             linha = posicao_total : linha2 = 1127 : limite_baixo = 727 : largura = linha2 - hspace
             e.Graphics.DrawString("Listagem dos Resumos de Conta Anuais", lblFtLagoaC, Brushes.Black, hspace, linha) : linha = linha + CInt(e.Graphics.MeasureString("A", lblFtLagoaC).Height)
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 & "Ano: " & ReportDataBridge.DataSourceName, lblFtBase5, Brushes.Black, hspace, linha)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader & "Ano: " & ReportDataBridge.DataSourceName, lblFtBase5, Brushes.Black, hspace, linha)
             linha = linha + 2 * CInt(e.Graphics.MeasureString("A", lblFtBase5).Height)
             ' The name column takes 10% of the width and the rest is split into 13 equal columns,
             ' with numbers right-aligned on each column's right edge. With hspace = 39:
@@ -432,7 +432,7 @@ Public Class MonthlyReportForm
             ' 1.
             e.HasMorePages = False : intNumPrintContas = 1 : intNumPrintImprimir = 0
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -460,7 +460,7 @@ Public Class MonthlyReportForm
                 End With
             End If
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

@@ -20,7 +20,7 @@ Public NotInheritable Class PasswordDialog
                 Exit Sub
             End If
 
-            strPass = DataAccess.Connection.bon(StringResources.GetString(587019092))
+            strPass = DataAccess.Connection.QueryString(StringResources.GetString(587019092))
 
             If strPass <> Me.PasswordTextBox.Text Then
                 MessageBox.Show(StringResources.GetString(587019014), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -24,7 +24,7 @@ Public NotInheritable Class PaymentAllocationForm
                 DataAccess.Connection.CloseConnection()
             End With
         Catch exp As Exception
-            MessageBox.Show(exp.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(exp.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ Public NotInheritable Class PaymentAllocationForm
             cnn.Close()
         Catch ex As Exception
             msgInformation = StringResources.GetString(587009136)
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -228,7 +228,7 @@ Public NotInheritable Class PaymentAllocationForm
             End If
             DataAccess.Connection.CloseConnection()
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -285,7 +285,7 @@ Public NotInheritable Class PaymentAllocationForm
                 GetOffSetRoW(org)
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -325,7 +325,7 @@ Public NotInheritable Class PaymentAllocationForm
             EditingRowsActive = False
             UseOnesFlexGrid = Nothing
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -516,29 +516,29 @@ Public NotInheritable Class PaymentAllocationForm
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            If IO.File.Exists(String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045281)) Then
-                If FileLen(String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045281)) > 0 Then
-                    CryptoFiles.DecryptFile(String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045281),
-                        String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045301),
+            If IO.File.Exists(String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045281)) Then
+                If FileLen(String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045281)) > 0 Then
+                    CryptoFiles.DecryptFile(String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045281),
+                        String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045301),
                         DatabaseHelpers.ReadVersionFromFile())
-                    LicenceStream = New IO.FileStream(String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
+                    LicenceStream = New IO.FileStream(String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045301), IO.FileMode.Open, IO.FileAccess.Read)
                     LicenceReader = New IO.BinaryReader(LicenceStream)
                     LicenceReader.ReadString()
                     LicenceReader.ReadString()
                     MachineKey = LicenceReader.ReadString()
                     LicenceReader.Dispose()
                     LicenceStream.Dispose()
-                    IO.File.Delete(String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045301))
+                    IO.File.Delete(String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045301))
                     If MachineKey <> MachineIdentity.BuildMachineId() Then
-                        IO.File.Delete(String.Empty + ReportDataBridge.WorkFolder + StringResources.GetString(587045281))
+                        IO.File.Delete(String.Empty + ReportDataBridge.ExportFolder + StringResources.GetString(587045281))
                         End
                     End If
                 Else
-                    MessageBox.Show(StringResources.GetString(587071166), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587071166), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
-                MessageBox.Show(StringResources.GetString(587071166), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587071166), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
@@ -548,17 +548,17 @@ Public NotInheritable Class PaymentAllocationForm
 
             If StartedItemEdit Then
                 If C1Combo1.GetItemText(C1Combo1.SelectedIndex, 1) = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587018165), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587018165), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     C1Combo1.Focus()
                     Exit Sub
                 End If
                 If pcacomb.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587071307), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587071307), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     pcacomb.Focus()
                     Exit Sub
                 End If
                 If CDbl(pcvalor.Text) = 0 And CDbl(Totlal.Text) = 0 Then
-                    MessageBox.Show(StringResources.GetString(587071277), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587071277), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     pcvalor.Focus()
                     Exit Sub
                 End If
@@ -578,12 +578,12 @@ Public NotInheritable Class PaymentAllocationForm
 
             If Not (C1Combo1.GetItemText(C1Combo1.SelectedIndex, 1) = String.Empty) And (EditingRowsActive Or Not (CDbl(pcaubclas.Text) = 0)) Then
                 If pcacomb.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587071307), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587071307), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     pcacomb.Focus()
                     Exit Sub
                 End If
                 If CDbl(pcvalor.Text) = 0 And CDbl(Totlal.Text) = 0 Then
-                    MessageBox.Show(StringResources.GetString(587071277), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587071277), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     pcvalor.Focus()
                     Exit Sub
                 End If
@@ -601,24 +601,24 @@ Public NotInheritable Class PaymentAllocationForm
 
             If Not AddingRowsActive Then
                 If ItemUnTagged And C1Combo1.GetItemText(C1Combo1.SelectedIndex, 1) = String.Empty Then
-                    If MessageBox.Show(StringResources.GetString(587071464), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    If MessageBox.Show(StringResources.GetString(587071464), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                         If DataAccess.ActiveConnection.RunNonQuery(StringResources.GetString(587071442) +
                             Format(pcrdate.Value, StringResources.GetString(587010004)) +
                             StringResources.GetString(587071411) + pcaiva.Text + String.Empty, String.Empty) = -1 Then
-                            MessageBox.Show(StringResources.GetString(587071366), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(StringResources.GetString(587071366), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     End If
                 End If
             ElseIf CDbl(pcaubclas.Text) = 0 Then
                 If FlexEdit.Rows.Count = 1 Then Exit Sub
                 If pcrdate.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587009047), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587009047), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     pcrdate.Focus()
                     Exit Sub
                 End If
-                If MessageBox.Show(CStr(IIf(pcaiva.Text = String.Empty, StringResources.GetString(587070570), StringResources.GetString(587070542))), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                If MessageBox.Show(CStr(IIf(pcaiva.Text = String.Empty, StringResources.GetString(587070570), StringResources.GetString(587070542))), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     If pcaiva.Text <> String.Empty AndAlso DatabaseHelpers.EnsureUniqueRecord(CLng(pcaiva.Text)) = -1 Then
-                        MessageBox.Show(StringResources.GetString(587070512), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587070512), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
 
@@ -638,14 +638,14 @@ Public NotInheritable Class PaymentAllocationForm
                             ElseIf CDbl(UseOnesFlexGrid(i, 3)) > 0 Then
                                 Direction = StringResources.GetString(587009402)
                             Else
-                                MessageBox.Show(StringResources.GetString(587009350), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                MessageBox.Show(StringResources.GetString(587009350), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
                             j = j + 1
                         End If
                     Next
 
                     If j > 1 Then
-                        MessageBox.Show(StringResources.GetString(587009337), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587009337), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
 
@@ -655,7 +655,7 @@ Public NotInheritable Class PaymentAllocationForm
                                 CStr(IIf(Direction = StringResources.GetString(587009389), StringResources.GetString(587009429), StringResources.GetString(587008613))) +
                                 String.Empty, StringResources.GetString(587008628), String.Empty))
                             If tmpdgvrsizew = 0 Then
-                                MessageBox.Show(StringResources.GetString(587008636), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                MessageBox.Show(StringResources.GetString(587008636), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Exit Sub
                             End If
                             If Direction = StringResources.GetString(587009389) Then
@@ -664,7 +664,7 @@ Public NotInheritable Class PaymentAllocationForm
                                 tmpdgvrsizeh = CSng(UseOnesFlexGrid(FoundRow, 3)) / tmpdgvrsizew
                             End If
                         Catch ex As Exception
-                            MessageBox.Show(StringResources.GetString(587008636), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(StringResources.GetString(587008636), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
                         End Try
                     End If
@@ -733,13 +733,13 @@ Public NotInheritable Class PaymentAllocationForm
                                 MessageBox.Show(StringResources.GetString(587008964) + CStr(tmpdgvrsizew) +
                                     StringResources.GetString(587008982) + CStr(UseOnesFlexGrid(AllocRow, 0)) +
                                     StringResources.GetString(587008929) + CStr(AvailableBalance) + String.Empty,
-                                    ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Exit Sub
                             End If
                             RowCredit = CDbl(UseOnesFlexGrid(AllocRow, 3))
                             FillPTTFlex(tmpdgvrsizew, CStr(UseOnesFlexGrid(AllocRow, 4)), MovementId)
                             If msgInformation = StringResources.GetString(587009136) Then
-                                MessageBox.Show(StringResources.GetString(587008903), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                MessageBox.Show(StringResources.GetString(587008903), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Exit Sub
                             End If
                         End If
@@ -822,16 +822,16 @@ Public NotInheritable Class PaymentAllocationForm
                     pcaiva.Value = Nothing
                     ClearItemFieldsSP()
                     pcaiva.Focus()
-                    If ReportDataBridge.ShowShellOnFinish Then
+                    If ReportDataBridge.IsGridVisible Then
                         PaymentsListForm.LoadList()
                     End If
                     UseOnesFlexGrid = Nothing
                 End If
             Else
-                MessageBox.Show(StringResources.GetString(587070485), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(StringResources.GetString(587070485), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -841,12 +841,12 @@ Public NotInheritable Class PaymentAllocationForm
         If pcaiva.Text <> String.Empty Then
             Dim k As Integer
             Dim RecordId As Integer = CInt(pcaiva.Text)
-            If MessageBox.Show(StringResources.GetString(587036437) + pcaiva.Text + StringResources.GetString(587020285), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show(StringResources.GetString(587036437) + pcaiva.Text + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 If DatabaseHelpers.EnsureUniqueRecord(CLng(pcaiva.Text)) = -1 Then
-                    MessageBox.Show(StringResources.GetString(587036665), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587036665), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     pcaiva.Value = Nothing
-                    If ReportDataBridge.ShowShellOnFinish Then
+                    If ReportDataBridge.IsGridVisible Then
                         For k = PaymentsListForm.ListGrid.Rows.Count - 1 To 1 Step -1
                             If CInt(PaymentsListForm.ListGrid(k, 0)) = RecordId Then
                                 PaymentsListForm.ListGrid.Rows.Remove(k)
@@ -864,7 +864,7 @@ Public NotInheritable Class PaymentAllocationForm
 
     Private Sub btnFlexRowDelete(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRecord_.Click
         Try
-            If MessageBox.Show(StringResources.GetString(587070711), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show(StringResources.GetString(587070711), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 FlexEdit.RemoveItem()
                 AddingRowsActive = True
                 CalcSumTotalLine()
@@ -942,13 +942,13 @@ Public NotInheritable Class PaymentAllocationForm
                     FlexEdit.PrintParameters.FooterFont = New Font("Tahoma Black", 8, FontStyle.Italic)
                     FlexEdit.PrintGrid(StringResources.GetString(587013732),
                         C1.Win.C1FlexGrid.PrintGridFlags.FitToPageWidth Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog,
-                        ReportDataBridge.ReportTitle2 + StringResources.GetString(587070627) + pcaiva.Text +
+                        ReportDataBridge.ReportHeader + StringResources.GetString(587070627) + pcaiva.Text +
                         StringResources.GetString(587070647) + Format(pcrdate.Value, StringResources.GetString(587010999)),
                         StringResources.GetString(587011007))
                 End If
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try

@@ -47,7 +47,7 @@ Public NotInheritable Class ProcessDateForm
                 Me.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -95,7 +95,7 @@ Public NotInheritable Class ProcessDateForm
             Me.Close()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -104,19 +104,19 @@ Public NotInheritable Class ProcessDateForm
         Dim con As Integer = 0
         Try
 
-            If MessageBox.Show(StringResources.GetString(587014569) & ValueLabel.Text & StringResources.GetString(587030120), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show(StringResources.GetString(587014569) & ValueLabel.Text & StringResources.GetString(587030120), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 con = DataAccess.Connection.RunNonQuery(StringResources.GetString(587030130) & RecordId & "", String.Empty)
                 If con = 0 Then
-                    MessageBox.Show(StringResources.GetString(587030056), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587030056), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
-                    MessageBox.Show(StringResources.GetString(587030039), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587030039), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Close()
                 End If
 
 
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

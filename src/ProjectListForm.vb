@@ -42,7 +42,7 @@ Public NotInheritable Class ProjectListForm
         Dim sAno As String = String.Empty
 
         Try
-            asDirs = Directory.GetDirectories(ReportDataBridge.WorkFolder, "20*")
+            asDirs = Directory.GetDirectories(ReportDataBridge.ExportFolder, "20*")
             oFGridSelect = Me.ltwListaPlanilhas
             ' Keeps only the header row, so a reload does not duplicate rows.
             oFGridSelect.Rows.Count = 1
@@ -89,10 +89,10 @@ Public NotInheritable Class ProjectListForm
             oFGridSelect.Redraw = bRedraw
             oFGridSelect = Nothing
         Catch oE As Exception
-            MessageBox.Show(oE.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(oE.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             ' Runs on success and on error, so ConnectionPart is always empty after a reload.
-            ReportDataBridge.ConnectionPart = String.Empty
+            ReportDataBridge.ReportTitle = String.Empty
         End Try
     End Sub
 
@@ -121,35 +121,35 @@ Public NotInheritable Class ProjectListForm
         Try
             CarregaGridExcel()
             If ltwListaPlanilhas.Rows.Count = 1 Then
-                If MessageBox.Show("Nenhuma Planilha disponível. Deseja criar nova planilha?", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show("Nenhuma Planilha disponível. Deseja criar nova planilha?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Dim sNomeNovoFin As String = InputBox("Digite o nome desta nova planilha. Deve ter no minimo de 3 letras até 50.", "Criando Planilha", String.Empty)
                     ' Names under 5 characters restart the application. Return stops the rest of
                     ' Load in this instance.
                     If sNomeNovoFin.Length < 5 Then
                         MessageBox.Show("Você digitou um nome de planilha com menos de 5 letras que não é válido." & vbCrLf & _
                                         "Digite um nome válido, mais de 10 letras." & vbCrLf & _
-                                        "Reiniciando...", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                        "Reiniciando...", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Application.Restart()
                         Return
                     End If
                     If sNomeNovoFin.Length > 50 Then sNomeNovoFin = sNomeNovoFin.Substring(0, 50)
                     ' The folder is named after the current year. File.Copy throws if a target
                     ' already exists, and the outer Catch shows the message.
-                    Directory.CreateDirectory(ReportDataBridge.WorkFolder & "\" & sAno)
-                    File.Copy(ReportDataBridge.WorkFolder & "\" & ReportDataBridge.gsNomeArqBD & ".mdb", ReportDataBridge.WorkFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & ".mdb")
+                    Directory.CreateDirectory(ReportDataBridge.ExportFolder & "\" & sAno)
+                    File.Copy(ReportDataBridge.ExportFolder & "\" & ReportDataBridge.gsNomeArqBD & ".mdb", ReportDataBridge.ExportFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & ".mdb")
                     ' The auxiliary template becomes <gsNomeArqBD><year>.pcc, which matches the
                     ' "*.pcc" scan and the year taken from the folder name.
-                    File.Copy(ReportDataBridge.WorkFolder & "\" & ReportDataBridge.gsNomeArqAux & ".mdb", ReportDataBridge.WorkFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & sAno & ".pcc")
-                    File.Copy(ReportDataBridge.WorkFolder & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb", ReportDataBridge.WorkFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb")
+                    File.Copy(ReportDataBridge.ExportFolder & "\" & ReportDataBridge.gsNomeArqAux & ".mdb", ReportDataBridge.ExportFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & sAno & ".pcc")
+                    File.Copy(ReportDataBridge.ExportFolder & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb", ReportDataBridge.ExportFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb")
 
-                    ReportDataBridge.CompanyName = ReportDataBridge.WorkFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & ".mdb"
-                    ReportDataBridge.ReportFooter = ReportDataBridge.WorkFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb"
-                    ReportDataBridge.ConnectionPart = ReportDataBridge.WorkFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & sAno & ".pcc"
+                    ReportDataBridge.CompanyName = ReportDataBridge.ExportFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & ".mdb"
+                    ReportDataBridge.ReportFooter = ReportDataBridge.ExportFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb"
+                    ReportDataBridge.ReportTitle = ReportDataBridge.ExportFolder & "\" & sAno & "\" & ReportDataBridge.gsNomeArqBD & sAno & ".pcc"
                     ReportDataBridge.UserName = ReportDataBridge.gsNomePlanilha
-                    ReportDataBridge.ReportTitle2 = sNomeNovoFin
+                    ReportDataBridge.ReportHeader = sNomeNovoFin
                     ReportDataBridge.DataSourceName = sAno
 
-                    DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+                    DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                     DataAccess.Connection = New DatabaseHelper(ReportDataBridge.CompanyName)
                     DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
@@ -157,17 +157,17 @@ Public NotInheritable Class ProjectListForm
                     ' than exactly one affected row ends the program.
                     If DataAccess.Connection.RunNonQuery("Insert into Identificacao (NomeEntidade,SiglaEntidade,Ano,DataInicio,MesRefMaxProcessado,NumPeriodosPorAno,NumFavorecidos,NumVencimentos,NumDescontos,Protecao,IP_Servidor,NumPort_Servidor,PathAplicativo,VersaoBD) values ('" & ReportDataBridge.UserName & "','" & sNomeNovoFin.Replace("'", "''") & "', " & Now.Year & ",'888', " & ReportDataBridge.VersaoBDConfig & ")", String.Empty) = 1 Then
 
-                        ObjectProviders.GetFormsInstance().EditorForm.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportTitle2
+                        ObjectProviders.GetFormsInstance().EditorForm.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
 
                         ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Clear()
                         ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Add(ReportDataBridge.DataSourceName)
                         ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Text = ReportDataBridge.DataSourceName
 
-                        MessageBox.Show("Planilha " & sNomeNovoFin & " criada com sucesso!", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ltwListaPlanilhas.AddItem("Descrição:" & sNomeNovoFin & vbTab & sAno & vbTab & ReportDataBridge.ConnectionPart)
+                        MessageBox.Show("Planilha " & sNomeNovoFin & " criada com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        ltwListaPlanilhas.AddItem("Descrição:" & sNomeNovoFin & vbTab & sAno & vbTab & ReportDataBridge.ReportTitle)
 
                     Else
-                        MessageBox.Show("Falha no programa. Contacte Fornecedor do Software. O programa será encerrado!", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("Falha no programa. Contacte Fornecedor do Software. O programa será encerrado!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End
                     End If
                 Else
@@ -185,7 +185,7 @@ Public NotInheritable Class ProjectListForm
                 Next
             End If
         Catch oErr As Exception
-            MessageBox.Show(oErr.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(oErr.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -221,12 +221,12 @@ Public NotInheritable Class ProjectListForm
         Try
             With Me.ltwListaPlanilhas
                 If .Row > 0 Then
-                    ReportDataBridge.ConnectionPart = CStr(Me.ltwListaPlanilhas.Item(Me.ltwListaPlanilhas.Row, 3))
+                    ReportDataBridge.ReportTitle = CStr(Me.ltwListaPlanilhas.Item(Me.ltwListaPlanilhas.Row, 3))
                     ' The column 0 value is used as the folder name under WorkFolder.
-                    ReportDataBridge.CompanyName = ReportDataBridge.WorkFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)) & "\" & ReportDataBridge.gsNomeArqBD & ".mdb"
-                    ReportDataBridge.ReportFooter = ReportDataBridge.WorkFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)) & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb"
+                    ReportDataBridge.CompanyName = ReportDataBridge.ExportFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)) & "\" & ReportDataBridge.gsNomeArqBD & ".mdb"
+                    ReportDataBridge.ReportFooter = ReportDataBridge.ExportFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)) & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb"
                     ReportDataBridge.UserName = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0))
-                    ReportDataBridge.ReportTitle2 = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 1))
+                    ReportDataBridge.ReportHeader = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 1))
                     ReportDataBridge.DataSourceName = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2))
                     DataAccess.Connection = New DatabaseHelper(ReportDataBridge.CompanyName)
                     sDescricaoPlanilhaSelect = DataAccess.Connection.QueryString("Select DescricaoPlanilha From Identificacao")
@@ -235,19 +235,19 @@ Public NotInheritable Class ProjectListForm
                     If sDescricaoPlanilhaSelect <> String.Empty Then
                         ObjectProviders.GetFormsInstance().AccessForm.ShowDialog()
                         If ObjectProviders.GetFormsInstance().AccessForm.DialogResult = Windows.Forms.DialogResult.Cancel Then
-                            ReportDataBridge.ConnectionPart = Nothing
+                            ReportDataBridge.ReportTitle = Nothing
                             ReportDataBridge.CompanyName = Nothing
                             ReportDataBridge.ReportFooter = Nothing
                             ReportDataBridge.UserName = Nothing
-                            ReportDataBridge.ReportTitle2 = Nothing
+                            ReportDataBridge.ReportHeader = Nothing
                             ReportDataBridge.DataSourceName = Nothing
                             Return
                         End If
                     End If
-                    DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+                    DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                     DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
-                    ObjectProviders.GetFormsInstance().EditorForm.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportTitle2
+                    ObjectProviders.GetFormsInstance().EditorForm.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
                     ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Clear()
 
                     ' The year list holds column 2 of every row whose column 0 equals the chosen
@@ -268,13 +268,13 @@ Public NotInheritable Class ProjectListForm
                     ' Closing comes after Show so the editor stays open when this form goes away.
                     Me.Close()
                 Else
-                    MessageBox.Show("Selecione uma linha para prosseguir", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Selecione uma linha para prosseguir", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
             End With
 
         Catch oE As Exception
-            MessageBox.Show(oE.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(oE.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

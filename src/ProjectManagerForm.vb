@@ -20,7 +20,7 @@ Public Class ProjectManagerForm
         Try
             ' Each pass overwrites CompanyName and DataAccess.Connection, so after loading both
             ' refer to the last folder scanned.
-            Dim dirs() As String = Directory.GetDirectories(ReportDataBridge.WorkFolder, StringResources.GetString(587040529))
+            Dim dirs() As String = Directory.GetDirectories(ReportDataBridge.ExportFolder, StringResources.GetString(587040529))
             For Each dir As String In dirs
                 ReportDataBridge.CompanyName = dir + StringResources.GetString(587031932)
 
@@ -51,7 +51,7 @@ Public Class ProjectManagerForm
             ' Only the source list is sorted; the other lists keep directory order.
             SourceCombo.Sort(0, C1.Win.C1List.SortDirEnum.Ascending)
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
 
         End Try
@@ -95,18 +95,18 @@ Public Class ProjectManagerForm
                 ' The code must be exactly three characters: MaxLength allows at most three, and
                 ' this check rejects fewer.
                 If CodeTextBox.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587040727), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587040727), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     CodeTextBox.Focus()
                     Exit Sub
                 ElseIf CodeTextBox.Text.Length < 3 Then
-                    MessageBox.Show(StringResources.GetString(587040668), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587040668), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     CodeTextBox.Focus()
                     Exit Sub
                 End If
 
                 For i = 1 To ProjectCombo.ListCount
                     If ProjectCombo.GetItemText(i, 1) = CodeTextBox.Text Then
-                        MessageBox.Show(StringResources.GetString(587039825), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587039825), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         CodeTextBox.Focus()
                         Exit Sub
                     End If
@@ -114,11 +114,11 @@ Public Class ProjectManagerForm
 
                 ' Names must hold 5 to 50 characters, with 50 being the MaxLength.
                 If NameTextBox.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587039747), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039747), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     NameTextBox.Focus()
                     Exit Sub
                 ElseIf NameTextBox.Text.Length < 5 Then
-                    MessageBox.Show(StringResources.GetString(587039964), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039964), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     NameTextBox.Focus()
                     Exit Sub
                 End If
@@ -126,7 +126,7 @@ Public Class ProjectManagerForm
                 For i = 1 To ProjectCombo.ListCount
                     ' Names are compared without regard to case.
                     If ProjectCombo.GetItemText(i, IM0).ToUpper() = NameTextBox.Text.ToUpper() Then
-                        MessageBox.Show(StringResources.GetString(587039889), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587039889), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         NameTextBox.Focus()
                         Exit Sub
                     End If
@@ -135,32 +135,32 @@ Public Class ProjectManagerForm
                 ' The folder is created before any copy. If a later File.Copy throws, for example
                 ' because the destination file exists, the folder and the files already copied
                 ' stay in place.
-                Directory.CreateDirectory(ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + String.Empty)
+                Directory.CreateDirectory(ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + String.Empty)
 
                 If DefaultRadio.Checked Or TemplateRadio.Checked Then
-                    File.Copy(ReportDataBridge.WorkFolder + StringResources.GetString(587031932), ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932))
+                    File.Copy(ReportDataBridge.ExportFolder + StringResources.GetString(587031932), ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932))
                 ElseIf TemplateRadio.Checked = True Then
-                    File.Copy(ReportDataBridge.WorkFolder + StringResources.GetString(587031932), ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932))
+                    File.Copy(ReportDataBridge.ExportFolder + StringResources.GetString(587031932), ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932))
                 Else
-                    File.Copy(ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + SourceCombo.GetItemText(SourceCombo.SelectedIndex, 1) + StringResources.GetString(587031932), ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932))
+                    File.Copy(ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + SourceCombo.GetItemText(SourceCombo.SelectedIndex, 1) + StringResources.GetString(587031932), ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932))
                 End If
 
                 ' The yearly file name carries the current year, e.g. 2025.
-                File.Copy(ReportDataBridge.WorkFolder + StringResources.GetString(587018932), ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587020237) + NewYear + StringResources.GetString(587020251))
-                File.Copy(ReportDataBridge.WorkFolder + StringResources.GetString(587031886), ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031886))
-                ReportDataBridge.CompanyName = ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932)
-                ReportDataBridge.ReportFooter = ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031886)
+                File.Copy(ReportDataBridge.ExportFolder + StringResources.GetString(587018932), ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587020237) + NewYear + StringResources.GetString(587020251))
+                File.Copy(ReportDataBridge.ExportFolder + StringResources.GetString(587031886), ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031886))
+                ReportDataBridge.CompanyName = ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031932)
+                ReportDataBridge.ReportFooter = ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587031886)
 
-                ReportDataBridge.ConnectionPart = ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587020237) + NewYear + StringResources.GetString(587020251)
+                ReportDataBridge.ReportTitle = ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + CodeTextBox.Text + StringResources.GetString(587020237) + NewYear + StringResources.GetString(587020251)
 
                 ReportDataBridge.UserName = StringResources.GetString(587031717) + CodeTextBox.Text + String.Empty
 
-                ReportDataBridge.ReportTitle2 = NameTextBox.Text
+                ReportDataBridge.ReportHeader = NameTextBox.Text
 
                 ReportDataBridge.DataSourceName = NewYear
 
                 ' These helpers open the files copied above, so the copies must happen first.
-                DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+                DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                 DataAccess.Connection = New DatabaseHelper(ReportDataBridge.CompanyName)
                 DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
@@ -195,7 +195,7 @@ Public Class ProjectManagerForm
                 ' literal. Success requires exactly one affected row; otherwise the copied files
                 ' remain and the form still closes.
                 If DataAccess.Connection.RunNonQuery(StringResources.GetString(587031841) + ReportDataBridge.UserName.Replace("'", "''") + StringResources.GetString(587031811) + NameTextBox.Text.Replace("'", "''") + StringResources.GetString(587040157) + CStr(Now.Year) + StringResources.GetString(587031829), String.Empty) = 1 Then
-                    My.Forms.MainForm.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportTitle2
+                    My.Forms.MainForm.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportHeader
 
                     ' A new project starts with only the current year listed.
                     My.Forms.MainForm.YearCombo.Items.Clear()
@@ -203,14 +203,14 @@ Public Class ProjectManagerForm
                     My.Forms.MainForm.YearCombo.Items.Add(ReportDataBridge.DataSourceName)
                     My.Forms.MainForm.YearCombo.Text = ReportDataBridge.DataSourceName
 
-                    MessageBox.Show(StringResources.GetString(587039310) + NameTextBox.Text + StringResources.GetString(587039295), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039310) + NameTextBox.Text + StringResources.GetString(587039295), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
-                    MessageBox.Show(StringResources.GetString(587039393), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039393), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
             ElseIf OpenRadio.Checked = True Then
                 If ViewCombo.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587039372), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039372), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ViewCombo.Focus()
                     Exit Sub
                 End If
@@ -219,7 +219,7 @@ Public Class ProjectManagerForm
                 ' reconnects to it.
                 t2 = ReportDataBridge.CompanyName
 
-                ReportDataBridge.CompanyName = ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + ViewCombo.GetItemText(ViewCombo.SelectedIndex, 1) + StringResources.GetString(587031932)
+                ReportDataBridge.CompanyName = ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + ViewCombo.GetItemText(ViewCombo.SelectedIndex, 1) + StringResources.GetString(587031932)
 
                 DataAccess.Connection = New DatabaseHelper(ReportDataBridge.CompanyName)
 
@@ -237,16 +237,16 @@ Public Class ProjectManagerForm
                     End If
                 End If
 
-                ReportDataBridge.ReportFooter = ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + ViewCombo.GetItemText(ViewCombo.SelectedIndex, 1) + StringResources.GetString(587031886)
+                ReportDataBridge.ReportFooter = ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + ViewCombo.GetItemText(ViewCombo.SelectedIndex, 1) + StringResources.GetString(587031886)
 
                 ReportDataBridge.UserName = StringResources.GetString(587031717) + ViewCombo.GetItemText(ViewCombo.SelectedIndex, 1) + String.Empty
 
-                ReportDataBridge.ReportTitle2 = ViewCombo.GetItemText(ViewCombo.SelectedIndex, IM0)
+                ReportDataBridge.ReportHeader = ViewCombo.GetItemText(ViewCombo.SelectedIndex, IM0)
 
                 Dim all As String() = Nothing
                 Dim sll As String = Nothing
 
-                all = Directory.GetFiles(ReportDataBridge.WorkFolder + StringResources.GetString(587020229) + ReportDataBridge.UserName, StringResources.GetString(587017881))
+                all = Directory.GetFiles(ReportDataBridge.ExportFolder + StringResources.GetString(587020229) + ReportDataBridge.UserName, StringResources.GetString(587017881))
 
                 My.Forms.MainForm.YearCombo.Items.Clear()
 
@@ -266,14 +266,14 @@ Public Class ProjectManagerForm
                 My.Forms.MainForm.YearCombo.Sorted = True
                 My.Forms.MainForm.YearCombo.SelectedIndex = My.Forms.MainForm.YearCombo.Items.Count - 1
 
-                DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ConnectionPart)
+                DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                 DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
-                My.Forms.MainForm.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportTitle2
+                My.Forms.MainForm.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportHeader
 
             ElseIf DeleteRadio.Checked = True Then
                 If DeleteCombo.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587039605), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039605), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     DeleteCombo.Focus()
                     Exit Sub
                 End If
@@ -282,17 +282,17 @@ Public Class ProjectManagerForm
                 ' 3), which matches only while the prefix added at 618 and 693 stays three
                 ' characters long.
                 If DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 1) = ReportDataBridge.UserName.Substring(3, 3) Then
-                    MessageBox.Show(StringResources.GetString(587039523), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587039523), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 Else
                     ' Deletion needs two Yes answers, and the second uses a warning icon.
                     ' Delete(True) removes the folder with all of its contents.
-                    If MessageBox.Show(StringResources.GetString(587039742) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 0) + StringResources.GetString(587020285), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                        If MessageBox.Show(StringResources.GetString(587039621) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 0) + StringResources.GetString(587038837), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
-                            Dim folder As New DirectoryInfo(ReportDataBridge.WorkFolder + StringResources.GetString(587040067) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 1) + String.Empty)
+                    If MessageBox.Show(StringResources.GetString(587039742) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 0) + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                        If MessageBox.Show(StringResources.GetString(587039621) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 0) + StringResources.GetString(587038837), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
+                            Dim folder As New DirectoryInfo(ReportDataBridge.ExportFolder + StringResources.GetString(587040067) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 1) + String.Empty)
 
                             folder.Delete(True)
-                            MessageBox.Show(StringResources.GetString(587038970) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 0) + StringResources.GetString(587009927), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(StringResources.GetString(587038970) + DeleteCombo.GetItemText(DeleteCombo.SelectedIndex, 0) + StringResources.GetString(587009927), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                         End If
                     End If
@@ -301,7 +301,7 @@ Public Class ProjectManagerForm
 
             Me.Close()
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
 
         End Try

@@ -16,7 +16,7 @@ Public Class RangeFilterForm
             DateToEdit.PostValidation.Intervals.Add(New C1.Win.C1Input.ValueInterval(DataI, DataF, True, True))
             DateFromEdit.Text = DataI
             DateToEdit.Text = DataF
-            Dim RDr As OleDb.OleDbDataReader = DataAccess.ActiveConnection.ApriTabella(StringResources.GetString(587057168))
+            Dim RDr As OleDb.OleDbDataReader = DataAccess.ActiveConnection.QueryReader(StringResources.GetString(587057168))
             RDr.Read()
             ' If the column is null, both counters stay empty, and OK refuses the counter range
             ' until the user fills them in.
@@ -27,9 +27,9 @@ Public Class RangeFilterForm
                 NumericFromEdit.Text = StringResources.GetString(587010800)
                 NumericToEdit.Text = RDr(StringResources.GetString(587012441))
             End If
-            DataAccess.ActiveConnection.ChiudiTabella()
+            DataAccess.ActiveConnection.CloseConnection()
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -70,36 +70,36 @@ Public Class RangeFilterForm
         ' CONTROLLO DATI MANCANTI'
         If NumericRangeRadio.Checked = True Then
             If NumericFromEdit.Text = "" Then
-                MessageBox.Show("ATTENZIONE dati sul Contatori da inserire !", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("ATTENZIONE dati sul Contatori da inserire !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 NumericFromEdit.Focus()
                 Exit Sub
             End If
             If NumericToEdit.Text = "" Then
-                MessageBox.Show("ATTENZIONE dati sul Contatori da inserire !", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("ATTENZIONE dati sul Contatori da inserire !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 NumericToEdit.Focus()
                 Exit Sub
             End If
             ' Compare as numbers, because as text "10" sorts before "9".
             If CLng(NumericFromEdit.Text) > CLng(NumericToEdit.Text) Then
-                MessageBox.Show("ATTENZIONE dati Contatori in Errore !", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("ATTENZIONE dati Contatori in Errore !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 NumericFromEdit.Focus()
                 Exit Sub
             End If
         Else
             If DateFromEdit.Text = "" Then
-                MessageBox.Show("ATTENZIONE Data risultato da inserire !", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("ATTENZIONE Data risultato da inserire !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 DateFromEdit.Focus()
                 Exit Sub
             End If
             If DateToEdit.Text = "" Then
-                MessageBox.Show("ATTENZIONE Importo da inserire !", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("ATTENZIONE Importo da inserire !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 DateToEdit.Focus()
                 Exit Sub
             End If
             ' This compares formatted strings, so it follows date order only if the format puts
             ' year before month before day.
             If Format(DateFromEdit.Value, StringResources.GetString(587010004)) > Format(DateToEdit.Value, StringResources.GetString(587010004)) Then
-                MessageBox.Show("ATTENZIONE data Inizio maggiore di data Fine !", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("ATTENZIONE data Inizio maggiore di data Fine !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 DateFromEdit.Focus()
                 Exit Sub
             End If

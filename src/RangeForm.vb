@@ -80,54 +80,54 @@ Public NotInheritable Class RangeForm
 
             If Me.rbSingle.Checked = True Then
                 If Me.numNumber.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587035861), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587035861), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.numNumber.Focus()
                     Exit Try
                 Else
-                    nIndice1 = DataAccess.ActiveConnection.LookupValue(StringResources.GetString(587013597) & Me.numNumber.Text & String.Empty)
+                    nIndice1 = DataAccess.ActiveConnection.QueryLong(StringResources.GetString(587013597) & Me.numNumber.Text & String.Empty)
                     If nIndice1 = -1 Then
-                        MessageBox.Show(StringResources.GetString(587035781) & Me.numNumber.Text & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587035781) & Me.numNumber.Text & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.numNumber.Focus()
                         Exit Try
                     Else
-                        If MessageBox.Show(StringResources.GetString(587036009) & Me.numNumber.Text & StringResources.GetString(587020285), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                        If MessageBox.Show(StringResources.GetString(587036009) & Me.numNumber.Text & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             ' In single mode a notice appears only when the result is above zero.
-                            If DatabaseHelpers.EnsureUniqueRecord(CLng(Me.numNumber.Text)) > 0 Then MessageBox.Show(StringResources.GetString(587035936) & Me.numNumber.Text & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            If DatabaseHelpers.EnsureUniqueRecord(CLng(Me.numNumber.Text)) > 0 Then MessageBox.Show(StringResources.GetString(587035936) & Me.numNumber.Text & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     End If
                 End If
             Else
                 If Me.numFrom.Text = String.Empty Then
-                    MessageBox.Show(StringResources.GetString(587035904), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(StringResources.GetString(587035904), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.numFrom.Focus()
                     Exit Try
                 Else
                     If Me.numTo.Text = String.Empty Then
-                        MessageBox.Show(StringResources.GetString(587036153), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587036153), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.numTo.Focus()
                         Exit Try
                     Else
                         ' A failed conversion goes to the Catch below.
                         nBloco1 = CLng(Me.numFrom.Text)
                         nBloco2 = CLng(Me.numTo.Text)
-                        If MessageBox.Show(StringResources.GetString(587036080) & Me.numFrom.Text & StringResources.GetString(587035246) & Me.numTo.Text & StringResources.GetString(587020285), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                        If MessageBox.Show(StringResources.GetString(587036080) & Me.numFrom.Text & StringResources.GetString(587035246) & Me.numTo.Text & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             ' Runs the numbers from From to To inclusive, for example 5 to 8 gives
                             ' 5, 6, 7, 8. When From is greater than To, nothing is processed and
                             ' only the final notice appears.
                             For nIndice2 = nBloco1 To nBloco2
-                                cTabaux1 = DataAccess.ActiveConnection.LookupValue(StringResources.GetString(587013597) & CStr(nIndice2) & String.Empty)
+                                cTabaux1 = DataAccess.ActiveConnection.QueryLong(StringResources.GetString(587013597) & CStr(nIndice2) & String.Empty)
                                 ' A lookup result of -1 means the number does not exist, so it is
                                 ' skipped without a message.
                                 If Not cTabaux1 = -1 Then
                                     ' In range mode only a result of -1 is reported, once per
                                     ' number, and the loop goes on.
                                     If DatabaseHelpers.EnsureUniqueRecord(nIndice2) = -1 Then
-                                        MessageBox.Show(StringResources.GetString(587035202) & CStr(nIndice2) & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                        MessageBox.Show(StringResources.GetString(587035202) & CStr(nIndice2) & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     End If
                                 End If
                             Next nIndice2
 
-                            MessageBox.Show(StringResources.GetString(587035179), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(StringResources.GetString(587035179), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     End If
                 End If
@@ -136,7 +136,7 @@ Public NotInheritable Class RangeForm
         Catch ex As Exception
             ' An exception during the range stops the loop. Numbers already processed stay done,
             ' and the final notice is skipped.
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             ' Runs on every exit, including Exit Try and errors.
             Me.Cursor = Cursors.Default

@@ -11,11 +11,28 @@ Friend Module ReportDataBridge
 
     Public LastErrorMessage As String
 
+    ' Fonte padrão dos formulários
+    Public FontName As String = "Microsoft Sans Serif"
+
+    ' Chaves de registo das preferências de impressão (as mesmas que os relatórios lêem)
+    Public NomeAplicacao As String = StringResources.GetString(587006258)
+    Public NomeSubChave As String = StringResources.GetString(587021254)
+    Public NomeCelulasFonte As String = StringResources.GetString(587021271)
+    Public NomeCelulasTamanho As String = StringResources.GetString(587021220)
+    Public TamCelulasTamanho As String = StringResources.GetString(587021236)
+    Public NomeMargemTopo As String = StringResources.GetString(587021192)
+    Public TamMargemTopo As String = StringResources.GetString(587021208)
+    Public NomeMargemEsquerda As String = StringResources.GetString(587020385)
+
+    ' Ficheiros das planilhas (exercícios) do projeto
+    Public gsNomeArqBD, gsNomeArqConfig, gsNomeArqAux, gsNomePlanilha, gsNomeHelp As String
+    Public VersaoBDConfig As Integer
+
     Public Sub ShowRecordsInGrid(costCenterCode As String)
         Dim reader As OleDbDataReader = Nothing
 
         Try
-            reader = DataAccess.Connection.ExecuteReader("SELECT * FROM Despesas WHERE CodCC = " & costCenterCode & " ORDER BY DataDesepesa, Descricao")
+            reader = DataAccess.Connection.QueryReader("SELECT * FROM Despesas WHERE CodCC = " & costCenterCode & " ORDER BY DataDesepesa, Descricao")
 
             If reader.HasRows Then
                 ObjectProviders.GetFormsInstance().ExpensesForm.Show()
@@ -26,7 +43,7 @@ Friend Module ReportDataBridge
 
             End If
 
-            DataAccess.Connection.Close()
+            DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -41,7 +41,7 @@ Public Class ReportForm2
 
         Try
             'atualiza localizações do ficheiro bd a configuiração
-            Dir_Dados = ReportDataBridge.WorkFolder & ReportDataBridge.UserName & ReportDataBridge.DataSourceName
+            Dir_Dados = ReportDataBridge.ExportFolder & ReportDataBridge.UserName & ReportDataBridge.DataSourceName
 
             ConnBStr = "provider=Microsoft.ACE.OLEDB.12.0;data source=" & Dir_Dados & ";"
             ConnB = New System.Data.OleDb.OleDbConnection(ConnBStr)
@@ -85,13 +85,13 @@ Public Class ReportForm2
             TotalLabel.Text = String.Empty
 
             'carrega configuração
-            If File.Exists(String.Empty & ReportDataBridge.WorkFolder & "configura.xsd") Then
+            If File.Exists(String.Empty & ReportDataBridge.ExportFolder & "configura.xsd") Then
                 ' A missing or empty configura.xsd shows "no data" and leaves the grid untouched.
-                If FileLen(String.Empty & ReportDataBridge.WorkFolder & "configura.xsd") > 0 Then
+                If FileLen(String.Empty & ReportDataBridge.ExportFolder & "configura.xsd") > 0 Then
                     ' Decrypts to a plain configura.xml beside it. That copy is deleted a few
                     ' lines later, once the third string has been read.
-                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & "configura.xsd", String.Empty & ReportDataBridge.WorkFolder & "configura.xml", DatabaseHelpers.ReadVersionFromFile())
-                    Dim stream As New FileStream(String.Empty & ReportDataBridge.WorkFolder & "configura.xml", FileMode.Open, FileAccess.Read)
+                    CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.ExportFolder & "configura.xsd", String.Empty & ReportDataBridge.ExportFolder & "configura.xml", DatabaseHelpers.ReadVersionFromFile())
+                    Dim stream As New FileStream(String.Empty & ReportDataBridge.ExportFolder & "configura.xml", FileMode.Open, FileAccess.Read)
                     Dim reader As New BinaryReader(stream)
 
                     Dim Cfg_Temp2 As String
@@ -104,19 +104,19 @@ Public Class ReportForm2
                     ' holds the file.
                     reader.Dispose()
                     stream.Dispose()
-                    File.Delete(String.Empty & ReportDataBridge.WorkFolder & "configura.xml")
+                    File.Delete(String.Empty & ReportDataBridge.ExportFolder & "configura.xml")
                     ' On a mismatch, the encrypted file is deleted and End stops the whole
                     ' process, not just this form.
                     If Cfg_Temp2 <> MachineIdentity.BuildMachineId() Then
-                        File.Delete(String.Empty & ReportDataBridge.WorkFolder & "configura.xsd")
+                        File.Delete(String.Empty & ReportDataBridge.ExportFolder & "configura.xsd")
                         End
                     End If
                 Else
-                    MessageBox.Show("Não existem dados para apresentar.", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Não existem dados para apresentar.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             Else
-                MessageBox.Show("Não existem dados para apresentar.", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Não existem dados para apresentar.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
@@ -203,7 +203,7 @@ Public Class ReportForm2
             g = Nothing
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
@@ -380,7 +380,7 @@ Public Class ReportForm2
             DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -438,7 +438,7 @@ Public Class ReportForm2
             ItemCombo.ColumnWidth = ItemCombo.Width
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -482,7 +482,7 @@ Public Class ReportForm2
             'Put string s into the clipboard
             System.Windows.Forms.Clipboard.SetText(s)
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
         g = Nothing
@@ -521,7 +521,7 @@ Public Class ReportForm2
             sf = Nothing
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -550,7 +550,7 @@ Public Class ReportForm2
             End With
 
         Catch ex As Exception
-            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -571,22 +571,22 @@ Public Class ReportForm2
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             'definicao da font
-            fontHeader = New Drawing.Font(GetSetting(ReportDataBridge.AppTitle, "Config", "Impressora_Tipo", "Arial"), CSng(GetSetting(ReportDataBridge.AppTitle, "Config", "Impressora_Tamanho", "8")), System.Drawing.FontStyle.Regular)
+            fontHeader = New Drawing.Font(GetSetting(ReportDataBridge.MessageCaption, "Config", "Impressora_Tipo", "Arial"), CSng(GetSetting(ReportDataBridge.MessageCaption, "Config", "Impressora_Tamanho", "8")), System.Drawing.FontStyle.Regular)
             fontrodape = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Italic)
             fonttitle = New System.Drawing.Font("Arial", 14, System.Drawing.FontStyle.Regular)
             fontTotalHeader = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Underline Or FontStyle.Bold)
-            fontDetail = New Drawing.Font(GetSetting(ReportDataBridge.AppTitle, "Config", "Impressora_Tipo", "Arial"), CSng(GetSetting(ReportDataBridge.AppTitle, "Config", "Impressora_Tamanho", "8")), System.Drawing.FontStyle.Underline Or FontStyle.Bold)
+            fontDetail = New Drawing.Font(GetSetting(ReportDataBridge.MessageCaption, "Config", "Impressora_Tipo", "Arial"), CSng(GetSetting(ReportDataBridge.MessageCaption, "Config", "Impressora_Tamanho", "8")), System.Drawing.FontStyle.Underline Or FontStyle.Bold)
 
             Dim lineh As SizeF
             lineh = e.Graphics.MeasureString("Aj", fontHeader)
             Dim lineHeight As Integer = CInt(lineh.Height)
 
             'definições de margem
-            Dim Topmargin As Integer = CInt(CSng(GetSetting(ReportDataBridge.AppTitle, "Config", "Impressora_Margins_Top", "1")) * 3.94)
+            Dim Topmargin As Integer = CInt(CSng(GetSetting(ReportDataBridge.MessageCaption, "Config", "Impressora_Margins_Top", "1")) * 3.94)
             ' Margin settings are in millimetres. Multiplying by 3.94 converts them to hundredths
             ' of an inch, the print Graphics' default unit; 8 mm gives 32. The left margin comes
             ' from the Impressora_Margins_Bottom key.
-            Dim LeftMargin As Integer = CInt(CSng(GetSetting(ReportDataBridge.AppTitle, "Config", "Impressora_Margins_Bottom", "8")) * 3.94)
+            Dim LeftMargin As Integer = CInt(CSng(GetSetting(ReportDataBridge.MessageCaption, "Config", "Impressora_Margins_Bottom", "8")) * 3.94)
 
             'initial Y coordnates
             Dim yPos As Integer = Topmargin
@@ -620,7 +620,7 @@ Public Class ReportForm2
             e.Graphics.DrawString("Mês de " & ItemCombo.Text & String.Empty, fonttitle, Brushes.Black, LeftMargin, yPos)
 
             yPos = yPos + CInt(e.Graphics.MeasureString("Aj", fonttitle).Height)
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 & "  " & ReportDataBridge.DataSourceName, fontTotalHeader, Brushes.Black, LeftMargin, yPos)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader & "  " & ReportDataBridge.DataSourceName, fontTotalHeader, Brushes.Black, LeftMargin, yPos)
 
             'let's create a column header
             yPos = yPos + 2 * CInt(e.Graphics.MeasureString("Aj", fontTotalHeader).Height)
@@ -704,7 +704,7 @@ Public Class ReportForm2
             gImp = Nothing
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
@@ -748,7 +748,7 @@ Public Class ReportForm2
             End With
 
         Catch ex As Exception
-            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -781,7 +781,7 @@ Public Class ReportForm2
             g = Nothing
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -795,7 +795,7 @@ Public Class ReportForm2
             DataAccess.ActiveConnection.RunNonQuery("UPDATE DOCI SET manalise = " & CStr(IIf(CBool(DataGrid(e.Row, 6)), 1, 0)) & " WHERE mmodo = " & CStr(CLng(ItemCombo.GetItemText(ItemCombo.SelectedIndex, 1))) & " AND mrowid = " & CStr(CLng(DataGrid(e.Row, 0))) & "  ", String.Empty)
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -821,7 +821,7 @@ Public Class ReportForm2
             g = Nothing
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -837,12 +837,12 @@ Public Class ReportForm2
             Dim i_linha As Integer
             i_linha = CInt((g.Item(row_atual, 0)))
 
-            If MessageBox.Show("Pretende eliminar o movimento nº " & CStr(i_linha) & " ? ", ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show("Pretende eliminar o movimento nº " & CStr(i_linha) & " ? ", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                 'resultado igual a -1 significa que um data reader se encontra aberto.
                 If DatabaseHelpers.EnsureUniqueRecord(CLng(CStr(g.Item(row_atual, 0)))) = -1 Then
 
-                    MessageBox.Show("Movimento em Utilização em outro local. Tente mais tarde.", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Movimento em Utilização em outro local. Tente mais tarde.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Else
 
@@ -990,7 +990,7 @@ Public Class ReportForm2
             g = Nothing
 
         Catch ex As Exception
-            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -1019,7 +1019,7 @@ Public Class ReportForm2
             g = Nothing
 
         Catch ex As Exception
-            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -1035,7 +1035,7 @@ Public Class ReportForm2
             g = Nothing
 
         Catch ex As Exception
-            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Erro de impressão" & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

@@ -171,7 +171,7 @@ Partial Public NotInheritable Class ReportForm3
         Dim campo As String
 
         Try
-            drselcon1 = DataAccess.Connection.OpenReader(StringResources.GetString(587023949))
+            drselcon1 = DataAccess.Connection.QueryReader(StringResources.GetString(587023949))
             If drselcon1.HasRows Then
                 ' Lists are cleared only when the query returns rows, so an empty result leaves
                 ' the old items.
@@ -208,7 +208,7 @@ Partial Public NotInheritable Class ReportForm3
         Dim estilo As New C1.Win.C1List.Style
 
         Try
-            drselcon1 = DataAccess.Connection.OpenReader(StringResources.GetString(587023892))
+            drselcon1 = DataAccess.Connection.QueryReader(StringResources.GetString(587023892))
             If drselcon1.HasRows Then
                 cmbcon01.ClearItems()
                 PageCombo.ClearItems()

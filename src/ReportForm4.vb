@@ -72,7 +72,7 @@ Public NotInheritable Class ReportForm4
             Call ResizeGridColumns()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -103,10 +103,10 @@ Public NotInheritable Class ReportForm4
 
 #Region "Eventos referentes a janela"
     Private Sub ReportForm4_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ReportDataBridge.ShowShellOnFinish = False
+        ReportDataBridge.IsGridVisible = False
     End Sub
     Private Sub ReportForm4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ReportDataBridge.ShowShellOnFinish = True
+        ReportDataBridge.IsGridVisible = True
         Call LoadGrid()
     End Sub
     Private Sub ReportForm4_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -133,7 +133,7 @@ Public NotInheritable Class ReportForm4
                 texto_copia = .Clip
                 Clipboard.SetText(texto_copia)
             Catch ex As Exception
-                MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End With
     End Sub
@@ -157,7 +157,7 @@ Public NotInheritable Class ReportForm4
             End If
 
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -172,7 +172,7 @@ Public NotInheritable Class ReportForm4
             If selectedFileName = String.Empty Then Exit Sub
 
             If System.IO.File.Exists(selectedFileName) Then
-                If MessageBox.Show(StringResources.GetString(587036452), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
+                If MessageBox.Show(StringResources.GetString(587036452), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
             End If
@@ -186,7 +186,7 @@ Public NotInheritable Class ReportForm4
 
             sfd = Nothing
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -204,7 +204,7 @@ Public NotInheritable Class ReportForm4
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -216,9 +216,9 @@ Public NotInheritable Class ReportForm4
             If .Row > 0 Then
                 select_idtipmob = CInt(.Item(.Row, 0))
 
-                If MessageBox.Show(StringResources.GetString(587036437) & CStr(select_idtipmob) & StringResources.GetString(587020285), ReportDataBridge.AppTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show(StringResources.GetString(587036437) & CStr(select_idtipmob) & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                     If DatabaseHelpers.EnsureUniqueRecord(CLng(CType(.Item(.Row, 0), String))) = -1 Then
-                        MessageBox.Show(StringResources.GetString(587036665), ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(StringResources.GetString(587036665), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         'Remover item da Grid somente após a remoção do banco de dados:
                         For row_count = (.Rows.Count - 1) To 1 Step -1
@@ -244,7 +244,7 @@ Public NotInheritable Class ReportForm4
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 #End Region
@@ -280,7 +280,7 @@ Public NotInheritable Class ReportForm4
             End If
 
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -334,7 +334,7 @@ Public NotInheritable Class ReportForm4
 
             e.Graphics.DrawString(StringResources.GetString(587036514), tamanho_fonteTituloPrincipal, Brushes.Black, MargemDeImp, DeltaY)
             DeltaY = DeltaY + CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), tamanho_fonteTituloPrincipal).Height)
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 & StringResources.GetString(587020369) & ReportDataBridge.DataSourceName, tamanho_fonteTituloPrincipal, Brushes.Black, MargemDeImp, DeltaY)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader & StringResources.GetString(587020369) & ReportDataBridge.DataSourceName, tamanho_fonteTituloPrincipal, Brushes.Black, MargemDeImp, DeltaY)
             DeltaY = DeltaY + 2 * CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), tamanho_fonteTituloPrincipal).Height)
 
 
@@ -413,7 +413,7 @@ Public NotInheritable Class ReportForm4
             num_pag_imp = 0
             grd_Imprimir = Nothing
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -438,7 +438,7 @@ Public NotInheritable Class ReportForm4
                 End With
             End If
         Catch ex As Exception
-            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(StringResources.GetString(587011914) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
     Private Sub ViewButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewButton.Click

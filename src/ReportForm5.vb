@@ -199,7 +199,7 @@ Public Class ReportForm5
             fl.Focus()
             fl = Nothing
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Windows.Forms.Cursors.Default
         End Try
@@ -254,7 +254,7 @@ Public Class ReportForm5
             LoadReport()
             verdadeiro = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -284,7 +284,7 @@ Public Class ReportForm5
             s = fl.Clip
             Clipboard.SetText(s)
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
         fl = Nothing
     End Sub
@@ -307,7 +307,7 @@ Public Class ReportForm5
             End Select
             dlg = Nothing
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -344,7 +344,7 @@ Public Class ReportForm5
             End If
         Catch ex As Exception
             MessageBox.Show("Ocorreu o Seguinte Problema - " & ex.Message + "" _
-                          , ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                          , ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -366,7 +366,7 @@ Public Class ReportForm5
             End If
         Catch ex As Exception
             MessageBox.Show("Ocorreu o Seguinte Problema - " & ex.Message + "" _
-                           , ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                           , ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -441,7 +441,7 @@ Public Class ReportForm5
 
             ' titulo nome
 
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 & StringResources.GetString(587020369) & ReportDataBridge.DataSourceName, fontSubTitilo, Brushes.Black, lOffset, lOffsetReal)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader & StringResources.GetString(587020369) & ReportDataBridge.DataSourceName, fontSubTitilo, Brushes.Black, lOffset, lOffsetReal)
 
             SizeFloat = e.Graphics.MeasureString(StringResources.GetString(587021245), fontSubTitilo)
             lOffsetReal += 2 * CInt(SizeFloat.Height)
@@ -489,7 +489,7 @@ Public Class ReportForm5
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Windows.Forms.Cursors.Default
         End Try

@@ -81,7 +81,7 @@ Public NotInheritable Class ReportForm7
             Grid.Focus()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Finally
             Me.Cursor = Cursors.Default
@@ -210,7 +210,7 @@ Public NotInheritable Class ReportForm7
             DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -263,7 +263,7 @@ Public NotInheritable Class ReportForm7
             ReportCombo.DefColWidth = ReportCombo.Width
             ReportCombo.ColumnWidth = ReportCombo.Width
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -321,7 +321,7 @@ Public NotInheritable Class ReportForm7
                 System.Windows.Forms.Clipboard.SetText(TextoACopiar)
 
             Catch ex As Exception
-                MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End With
 
@@ -353,7 +353,7 @@ Public NotInheritable Class ReportForm7
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -401,7 +401,7 @@ Public NotInheritable Class ReportForm7
 
             End If
         Catch ex As Exception
-            MessageBox.Show("No se pudo mostrar la presentación " & vbCr & "preliminar debido al siguiente error: " & vbCr & vbCr & ex.Message & "", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("No se pudo mostrar la presentación " & vbCr & "preliminar debido al siguiente error: " & vbCr & vbCr & ex.Message & "", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -421,7 +421,7 @@ Public NotInheritable Class ReportForm7
                 PrintDocument.Print()
             End If
         Catch ex As Exception
-            MessageBox.Show("No se pudo mostrar la presentación " & vbCr & "preliminar debido al siguiente error: " & vbCr & vbCr & ex.Message & "", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("No se pudo mostrar la presentación " & vbCr & "preliminar debido al siguiente error: " & vbCr & vbCr & ex.Message & "", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
@@ -514,7 +514,7 @@ Public NotInheritable Class ReportForm7
             e.Graphics.DrawString("Periodo del " & StartDate.Text & " al " & EndDate.Text & "", impreFuente, Brushes.Black, iLineRigth, iAlto)
             iAlto = iAlto + 1 * CInt(e.Graphics.MeasureString("A", impreFuente).Height)
 
-            e.Graphics.DrawString(ReportDataBridge.ReportTitle2 & StringResources.GetString(587020369) & ReportDataBridge.DataSourceName, impreFuenteMonth, Brushes.Black, iLineRigth, iAlto)
+            e.Graphics.DrawString(ReportDataBridge.ReportHeader & StringResources.GetString(587020369) & ReportDataBridge.DataSourceName, impreFuenteMonth, Brushes.Black, iLineRigth, iAlto)
             iAlto = iAlto + 2 * CInt(e.Graphics.MeasureString("A", impreFuenteMonth).Height)
 
             e.Graphics.DrawString("Resumen:", impreFuenteMontos, Brushes.Black, iLineRigth, iAlto)
@@ -557,7 +557,7 @@ Public NotInheritable Class ReportForm7
             dContadorPaginas = 0
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
         End Try

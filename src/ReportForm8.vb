@@ -45,7 +45,7 @@ Public Class ReportForm8
 
             ' Column order written by AddItem: 0 display name, 1 Valor, 2 ValorConta, 3 Valor -
             ' ValorConta, 4 the raw Conta code used to open the statement.
-            Dim dados As OleDb.OleDbDataReader = DataAccess.ActiveConnection.consultaRSE("SELECT * FROM qry_RelatorioESMS")
+            Dim dados As OleDb.OleDbDataReader = DataAccess.ActiveConnection.QueryReader("SELECT * FROM qry_RelatorioESMS")
 
             'Verificar variáveis para agrupar Receitas e Despesas
             Dim receita, despesa As Double
@@ -442,7 +442,7 @@ Public Class ReportForm8
 
             ' The data reader needs the connection open, so the connection is closed only after
             ' the read loop. If an exception is raised earlier, this line is skipped.
-            DataAccess.ActiveConnection.FecharConexao()
+            DataAccess.ActiveConnection.CloseConnection()
 
             'Definir indexação Estatica
             For rowsCount = 1 To FlexRelatorio.Rows.Count - 1

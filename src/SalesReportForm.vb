@@ -33,7 +33,7 @@ Partial Public NotInheritable Class SalesReportForm
         Try
 
             ' If the query returns no rows, NameCombo keeps its existing items.
-            dtrSet = DataAccess.Connection.cwt(StringResources.GetString(587018571))
+            dtrSet = DataAccess.Connection.QueryReader(StringResources.GetString(587018571))
             If (dtrSet.HasRows) Then
 
                 With Me.NameCombo
@@ -118,7 +118,7 @@ Partial Public NotInheritable Class SalesReportForm
 
             End If
 
-            DataAccess.Connection.cwo()
+            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -792,7 +792,7 @@ Partial Public NotInheritable Class SalesReportForm
                             ' Each month re-reads every account under the chosen code and sums
                             ' their debit and credit totals into one figure. If this lookup
                             ' returns no rows, the month stays blank.
-                            dtr2 = DataAccess.Connection.cwt(StringResources.GetString(587017268) & Me.CodeCombo.GetItemText(Me.CodeCombo.SelectedIndex, 1) & String.Empty)
+                            dtr2 = DataAccess.Connection.QueryReader(StringResources.GetString(587017268) & Me.CodeCombo.GetItemText(Me.CodeCombo.SelectedIndex, 1) & String.Empty)
 
                             If dtr2.HasRows Then
 

@@ -185,7 +185,7 @@ Public NotInheritable Class SplashForm
 
                                         Dim ChaveRetorno As String = FonteWeb2.Substring(FonteWeb2.IndexOf("|") + 1, FonteWeb2.Length - FonteWeb2.IndexOf("|") - 1)
                                         Randomize()
-                                        Dim ByteAleatorio As Byte = Rnd() * 10
+                                        Dim ByteAleatorio As Byte = Rnd() * 9
                                         Dim StrmWritingCProv As FileStream
                                         Dim BinWritingCProv As BinaryWriter
 
@@ -255,7 +255,7 @@ Public NotInheritable Class SplashForm
 
     Private Sub TempoDeCargaTerminou(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplashTimer.Tick
         SplashTimer.Enabled = False
-        ObjectProviders.GetFormsInstance().MainForm.Show()
+        ObjectProviders.GetFormsInstance().MainForm2.Show()
 
         Me.Visible = False
     End Sub

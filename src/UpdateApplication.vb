@@ -2,7 +2,9 @@ Option Strict On
 Option Explicit On
 
 
-Partial Friend NotInheritable Class UpdateApplication
+Namespace My
+
+Partial Friend NotInheritable Class MyApplication
     Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
 
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
@@ -21,3 +23,5 @@ Partial Friend NotInheritable Class UpdateApplication
         Me.MainForm = Global.MainWindow
     End Sub
 End Class
+
+End Namespace

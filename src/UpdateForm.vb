@@ -57,13 +57,13 @@ Partial Public NotInheritable Class UpdateForm
                     strVersionMotorActual = String.Empty
 
                     ' WorkFolder is concatenated directly, so it must end with a path separator.
-                    If File.Exists(String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.enc") Then
+                    If File.Exists(String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.enc") Then
 
                         ' An empty file counts as unreadable and is deleted.
-                        If FileLen(String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.enc") > 0 Then
+                        If FileLen(String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.enc") > 0 Then
 
-                            CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.enc", String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.Config", DatabaseHelpers.ReadVersionFromFile())
-                            Dim lcfReaderPath As String = String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.Config"
+                            CryptoFiles.DecryptFile(String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.enc", String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.Config", DatabaseHelpers.ReadVersionFromFile())
+                            Dim lcfReaderPath As String = String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.Config"
                             Dim fsReaderMotor As New FileStream(lcfReaderPath, FileMode.Open, FileAccess.Read)
                             Dim brReaderMotor As New BinaryReader(fsReaderMotor)
                             ' The file holds length-prefixed strings. The first is skipped and the
@@ -73,7 +73,7 @@ Partial Public NotInheritable Class UpdateForm
                             strMotor1 = brReaderMotor.ReadString()
                             brReaderMotor.Dispose()
                             fsReaderMotor.Dispose()
-                            File.Delete(String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.Config")
+                            File.Delete(String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.Config")
 
                             Dim wc As New System.Net.WebClient
                             strMotor2 = wc.DownloadString(String.Concat("https://updates.example/index.php/dev/up_down/index/", strVersionMotor, "/", strMotor1, String.Empty))
@@ -94,7 +94,7 @@ Partial Public NotInheritable Class UpdateForm
 
                                 ' With the .enc gone, later checks stop at the missing-file
                                 ' branch.
-                                File.Delete(String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.enc")
+                                File.Delete(String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.enc")
                                 Me.ErrorLabel.Text = "El sistema fue utilizado como demo, reinstálelo por favor."
 
                             ElseIf strOpcionMotor = "Z" Then
@@ -110,7 +110,7 @@ Partial Public NotInheritable Class UpdateForm
                         Else
 
                             Me.ErrorLabel.Text = "No se pudo desencriptar o conectarse al Servidor"
-                            File.Delete(String.Empty & ReportDataBridge.WorkFolder & "Actualizar_Temp.enc")
+                            File.Delete(String.Empty & ReportDataBridge.ExportFolder & "Actualizar_Temp.enc")
                             Exit Sub
 
                         End If
@@ -136,7 +136,7 @@ Partial Public NotInheritable Class UpdateForm
 
                 Catch ex As Exception
 
-                    MessageBox.Show("Hubo un error con la conexión a Internet o el Servidor de [PContaCasa]." & ex.Message & String.Empty, ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Hubo un error con la conexión a Internet o el Servidor de [PContaCasa]." & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
 
                 End Try
@@ -157,7 +157,7 @@ Partial Public NotInheritable Class UpdateForm
                             ' Update installs synchronously; the new version runs only after the
                             ' restart.
                             ad.Update()
-                            MessageBox.Show("Se ha actualizado si era necesario el sistema de actualización automática." & String.Empty & String.Empty & "El Sistema se reiniciará ahora.", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show("Se ha actualizado si era necesario el sistema de actualización automática." & String.Empty & String.Empty & "El Sistema se reiniciará ahora.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Application.Restart()
 
                         Else
@@ -171,7 +171,7 @@ Partial Public NotInheritable Class UpdateForm
                     End If
 
                 Catch ex As Exception
-                    MessageBox.Show("[PContaCasa] no pudo actualizar el Motor", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show("[PContaCasa] no pudo actualizar el Motor", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
 
             Else
@@ -182,7 +182,7 @@ Partial Public NotInheritable Class UpdateForm
 
         Else
 
-            MessageBox.Show("No hay configuración de Actualización disponible.", ReportDataBridge.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("No hay configuración de Actualización disponible.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End If
 
