@@ -182,7 +182,7 @@ Public NotInheritable Class AllocationForm
     End Sub
 
     Private Sub AllocationForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ObjectProviders.GetFormsInstance().cuk().ciu = False
+        ReportDataBridge.IsBackupEnabled = False
 
         ' Only the normal-state size is saved, so a maximized or minimized form does not overwrite
         ' it.
@@ -216,13 +216,13 @@ Public NotInheritable Class AllocationForm
             reg = GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)
             If reg <> String.Empty Then
                 ' The last saved date is restored only when its year matches the year text held by
-                ' cvh(). Otherwise the date stays empty.
-                If CDate(GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)).Year.ToString = ObjectProviders.GetFormsInstance().cvh().__n579ca4f26cb5eeba4c60afb2().Text Then
+                ' the main window's year combo. Otherwise the date stays empty.
+                If CDate(GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)).Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then
                     DateEdit.Text = GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)
                 End If
             Else
                 ' Today is offered only when the current year matches that same text.
-                If Now.Year.ToString = ObjectProviders.GetFormsInstance().cvh().__n579ca4f26cb5eeba4c60afb2().Text Then
+                If Now.Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then
                     DateEdit.Text = Format(Now, StringResources.GetString(587010999))
                 End If
             End If
@@ -562,7 +562,7 @@ Public NotInheritable Class AllocationForm
                     End If
 
                     ' Me.Close does not end this handler; the date below is still saved.
-                    ObjectProviders.GetFormsInstance().cuk().ciu = False
+                    ReportDataBridge.IsBackupEnabled = False
                     Me.Close()
                 Else
                     For wFila = 1 To .Rows.Count - 1
@@ -589,7 +589,7 @@ Public NotInheritable Class AllocationForm
     End Sub
 
     Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
-        ObjectProviders.GetFormsInstance().cuk().ciu = False
+        ReportDataBridge.IsBackupEnabled = False
 
         Me.Close()
     End Sub
@@ -635,7 +635,7 @@ Public NotInheritable Class AllocationForm
                 AmountEdit.Focus()
             End If
         ElseIf e.KeyCode = Keys.Add Then
-            ObjectProviders.GetFormsInstance().cuh().Show()
+            ObjectProviders.GetFormsInstance().ItemListForm.Show()
             ' This keeps the plus sign out of the combo text.
             e.SuppressKeyPress = True
         End If
@@ -647,14 +647,14 @@ Public NotInheritable Class AllocationForm
         If e.KeyCode = Keys.Enter Then
             SaveButton.Focus()
         ElseIf e.KeyCode = Keys.Add Then
-            ObjectProviders.GetFormsInstance().cub().Show()
+            ObjectProviders.GetFormsInstance().CalculatorForm.Show()
             ' The amount is handed over only when present, since CDbl on empty text throws.
             If AmountEdit.Text <> String.Empty Then
-                ObjectProviders.GetFormsInstance().cub().__n4a5b94c6f96980c6ac77a619().Text = CStr(CDbl(AmountEdit.Text))
-                ObjectProviders.GetFormsInstance().cub().bqc(0) = CDbl(AmountEdit.Text)
-                ObjectProviders.GetFormsInstance().cub().bqd = "+"
+                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Text = CStr(CDbl(AmountEdit.Text))
+                ObjectProviders.GetFormsInstance().CalculatorForm._operands(0) = CDbl(AmountEdit.Text)
+                ObjectProviders.GetFormsInstance().CalculatorForm._copyTarget = "+"
 
-                ObjectProviders.GetFormsInstance().cub().__n4a5b94c6f96980c6ac77a619().Focus()
+                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Focus()
             End If
         End If
     End Sub
@@ -783,7 +783,7 @@ Public NotInheritable Class AllocationForm
     End Sub
 
     ''' <summary>
-    ''' Posts the grouped rows as a bulk entry through the cve() dialog. Any code whose first six
+    ''' Posts the grouped rows as a bulk entry through the DueDateDialog. Any code whose first six
     ''' digits fall in 500003–500007 blocks it, and those codes must be numeric and at least six
     ''' characters long.
     ''' </summary>
@@ -869,23 +869,23 @@ Public NotInheritable Class AllocationForm
                 End If
 
                 IsPosted = False
-                ObjectProviders.GetFormsInstance().cve().bkj = CDate(DateEdit.Text)
+                ObjectProviders.GetFormsInstance().DueDateDialog._baseDate = CDate(DateEdit.Text)
                 ' Toggling off and then on gives a change to checked whatever the prior state was.
-                ObjectProviders.GetFormsInstance().cve().__nc827aa297439eb2e433ec272().Checked = False
-                ObjectProviders.GetFormsInstance().cve().__nc827aa297439eb2e433ec272().Checked = True
+                ObjectProviders.GetFormsInstance().DueDateDialog.OneMonthRadio.Checked = False
+                ObjectProviders.GetFormsInstance().DueDateDialog.OneMonthRadio.Checked = True
                 ' The default end date is one month later. AddMonths clamps to month end, so 31/01
                 ' becomes 28/02 or 29/02.
-                ObjectProviders.GetFormsInstance().cve().__n5caff6f73eb0169113c746f3().Text = CStr(CDate(DateEdit.Text).AddMonths(1))
-                ObjectProviders.GetFormsInstance().cve().ShowDialog()
+                ObjectProviders.GetFormsInstance().DueDateDialog.DateLabel.Text = CStr(CDate(DateEdit.Text).AddMonths(1))
+                ObjectProviders.GetFormsInstance().DueDateDialog.ShowDialog()
 
                 ' A cancel here also leaves the grid already grouped.
-                If ObjectProviders.GetFormsInstance().cve().DialogResult = Windows.Forms.DialogResult.Cancel Then
+                If ObjectProviders.GetFormsInstance().DueDateDialog.DialogResult = Windows.Forms.DialogResult.Cancel Then
                     Exit Sub
                 End If
 
-                wFechaC = CDate(ObjectProviders.GetFormsInstance().cve().__n5caff6f73eb0169113c746f3().Text)
+                wFechaC = CDate(ObjectProviders.GetFormsInstance().DueDateDialog.DateLabel.Text)
                 ' This holds the checked state of that control after the dialog closes.
-                wRenglonConCC = CBool(IIf(ObjectProviders.GetFormsInstance().cve().__n073e32254f8aadd1e9154ce9().Checked, True, False))
+                wRenglonConCC = CBool(IIf(ObjectProviders.GetFormsInstance().DueDateDialog.LastDayCheckBox.Checked, True, False))
 
                 wMasivo = DatabaseHelpers.GenerateUniqueIdFromTable()
                 '=======================
@@ -902,7 +902,7 @@ Public NotInheritable Class AllocationForm
                     If CStr(.Item(wFila, 5)) <> String.Empty Then
                         DataAccess.Connection.RunNonQuery(StringResources.GetString(587007958) + CStr(wMasivo) + _
                             StringResources.GetString(587007948) + EscapeSql(CStr(.Item(wFila, 5))) + _
-                            StringResources.GetString(587009017) + EscapeSql(CStr(.Item(1, 2))) + _
+                            StringResources.GetString(587009017) + EscapeSql(CStr(.Item(wFila, 2))) + _
                             StringResources.GetString(587009973) + Replace(CStr(.Item(wFila, 6)), ",", ".") + _
                             StringResources.GetString(587009935) + Replace(CStr(.Item(wFila, 7)), ",", ".") + _
                             StringResources.GetString(587009944), String.Empty)

@@ -162,6 +162,8 @@ Public NotInheritable Class BackupForm
             MessageBox.Show(StringResources.GetString(587011914) & ed.Message & vbCrLf, _
                             ReportDataBridge.MessageCaption, MessageBoxButtons.OK, _
                             MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
         'Salva as definições de cópia automática
@@ -259,21 +261,21 @@ Public NotInheritable Class BackupForm
         Try
             ' Every Refresh is needed because the sleeps block the UI thread, so no paint messages
             ' are handled in between.
-            My.Forms.ProgressForm.Show()
-            My.Forms.ProgressForm.Refresh()
+            My.Forms.InfoForm.Show()
+            My.Forms.InfoForm.Refresh()
             Thread.Sleep(2000)
-            My.Forms.ProgressForm.StatusLabel.Text = StringResources.GetString(587027478)
-            My.Forms.ProgressForm.Refresh()
+            My.Forms.InfoForm.FirstLineLabel.Text = StringResources.GetString(587027478)
+            My.Forms.InfoForm.Refresh()
             Thread.Sleep(3000)
 
             ' A missing target only shows a message for 5 s; no folder is created and no file is
             ' touched.
             If Not Directory.Exists("" & targetFolder & "") Then
-                My.Forms.ProgressForm.HeaderLabel.Text = StringResources.GetString(587027710)
-                My.Forms.ProgressForm.MessageLabel.Text = StringResources.GetString(587027622)
-                My.Forms.ProgressForm.Refresh()
+                My.Forms.InfoForm.SecondLineLabel.Text = StringResources.GetString(587027710)
+                My.Forms.InfoForm.FootnoteLabel.Text = StringResources.GetString(587027622)
+                My.Forms.InfoForm.Refresh()
                 Thread.Sleep(5000)
-                My.Forms.ProgressForm.Close()
+                My.Forms.InfoForm.Close()
                 Exit Sub
             End If
 
@@ -320,21 +322,21 @@ Public NotInheritable Class BackupForm
             Next
 
             Dim resultMessage As String = StringResources.GetString(587027754) & ReportDataBridge.UserName & StringResources.GetString(587027742) & ReportDataBridge.ReportHeader & ""
-            My.Forms.ProgressForm.HeaderLabel.Text = StringResources.GetString(587027953)
-            My.Forms.ProgressForm.Refresh()
+            My.Forms.InfoForm.SecondLineLabel.Text = StringResources.GetString(587027953)
+            My.Forms.InfoForm.Refresh()
             Thread.Sleep(1000)
-            My.Forms.ProgressForm.MessageLabel.Text = resultMessage
-            My.Forms.ProgressForm.Refresh()
+            My.Forms.InfoForm.FootnoteLabel.Text = resultMessage
+            My.Forms.InfoForm.Refresh()
             Thread.Sleep(3000)
-            My.Forms.ProgressForm.Close()
+            My.Forms.InfoForm.Close()
 
         Catch ed As Exception
             ' Any failure shows the error header for 5 s, and files already copied stay in the
             ' target.
-            My.Forms.ProgressForm.HeaderLabel.Text = StringResources.GetString(587027916)
-            My.Forms.ProgressForm.Refresh()
+            My.Forms.InfoForm.SecondLineLabel.Text = StringResources.GetString(587027916)
+            My.Forms.InfoForm.Refresh()
             Thread.Sleep(5000)
-            My.Forms.ProgressForm.Close()
+            My.Forms.InfoForm.Close()
         End Try
     End Sub
 

@@ -81,7 +81,7 @@ Public NotInheritable Class BackupForm2
                 ' exactly as the stored cadFolder, or the import stops here.
                 If cadFolder = CStr(reader("cadFolder")) = False Then
 
-                    MessageBox.Show("This property received your registration! Can be exported only to the folder date '" & cadFolder & "'", ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+                    MessageBox.Show("This property received your registration! Can be exported only to the folder date '" & CStr(reader("cadFolder")) & "'", ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                     reader.Close()
 
                     Exit Sub
@@ -180,7 +180,7 @@ Public NotInheritable Class BackupForm2
 
                 If Values.Length = 0 Then
 
-                    MessageBox.Show("following files are missing:" & vbNewLine & "'Backup.mdb' ; 'Backup.rad'", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("following files are missing:" & vbNewLine & "'*Casa*__.mdb'", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.PathTextBox.Focus()
                     Return
 

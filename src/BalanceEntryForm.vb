@@ -61,12 +61,12 @@ Public Class BalanceEntryForm
 
             scadenza = GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)
             If scadenza <> String.Empty Then
-                If CDate(GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)).Year.ToString = ObjectProviders.GetFormsInstance().MainForm.cmbEsercizio.Text Then
+                If CDate(GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)).Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then
                     DateBox.Text = GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)
                 End If
 
             Else
-                If Now.Year.ToString = ObjectProviders.GetFormsInstance().MainForm.cmbEsercizio.Text Then DateBox.Text = Format(Now, "dd/MM/yyyy")
+                If Now.Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then DateBox.Text = Format(Now, "dd/MM/yyyy")
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -96,7 +96,7 @@ Public Class BalanceEntryForm
         End With
     End Sub
 
-    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
+    Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Me.Close()
     End Sub
 
@@ -133,7 +133,7 @@ Public Class BalanceEntryForm
         End Try
     End Sub
 
-    Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Dim R As Integer = 0
         Dim myStringa() As String
         Dim NumeroRisultati As Integer
@@ -201,7 +201,7 @@ Public Class BalanceEntryForm
         ResizeColumns()
     End Sub
 
-    Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
+    Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpButton.Click
         Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, StringResources.GetString(587029596))
     End Sub
 End Class

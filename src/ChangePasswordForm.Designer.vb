@@ -87,7 +87,7 @@ Partial Class ChangePasswordForm
         Me.CancelButton.Name = "Button1"
         Me.CancelButton.Size = New System.Drawing.Size(104, 29)
         Me.CancelButton.TabIndex = 33
-        Me.CancelButton.Text = "Ajuda"
+        Me.CancelButton.Text = "Cancelar"
         Me.CancelButton.UseVisualStyleBackColor = True
         '
         'HelpButton
@@ -97,7 +97,7 @@ Partial Class ChangePasswordForm
         Me.HelpButton.Name = "Button2"
         Me.HelpButton.Size = New System.Drawing.Size(104, 29)
         Me.HelpButton.TabIndex = 32
-        Me.HelpButton.Text = "Confirmar"
+        Me.HelpButton.Text = "Ajuda"
         Me.HelpButton.UseVisualStyleBackColor = True
         '
         'OkButton
@@ -107,7 +107,7 @@ Partial Class ChangePasswordForm
         Me.OkButton.Name = "Button4"
         Me.OkButton.Size = New System.Drawing.Size(104, 29)
         Me.OkButton.TabIndex = 31
-        Me.OkButton.Text = "Cancelar"
+        Me.OkButton.Text = "Confirmar"
         Me.OkButton.UseVisualStyleBackColor = True
         '
         'ChangePasswordForm

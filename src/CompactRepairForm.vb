@@ -123,8 +123,8 @@ Public Class CompactRepairForm
                         ' leaves it unchanged.
                         If MessageBox.Show("¿Existe un error con la siguiente operación?" & Chr(10) & CStr(IIf(CStr(dr("idtipooperacion")) = "Compra", Chr(10) & "Compra" & Chr(10), "Venta" & Chr(10))) & " Importacion Nro." & CStr(CLng(dr("numeroImportacion"))) & Chr(10) & "Desc. " & DatabaseHelpers.GetStringFromQuery(CStr(dr("descripcion"))) & Chr(10) & "Fecha Op." & CStr(CDate(dr("fechaoperacion"))) & Chr(10) & "¿Procede a reparar automáticamente esta operación?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
-                            ' A result of -1 from RunNonQuery is treated as failure.
-                            If DataAccess.QueryGateway.RunNonQuery("UPDATE operacion SET aplico = 'NO' where idoperacion = " & CStr(CLng(dr("idoperacion"))) & "", "") = -1 Then
+                            ' A result of 0 from RunNonQuery is treated as failure.
+                            If DataAccess.QueryGateway.RunNonQuery("UPDATE operacion SET aplico = 'NO' where idoperacion = " & CStr(CLng(dr("idoperacion"))) & "", "") = 0 Then
 
                                 MessageBox.Show("No es posible reparar la operación debido a un falla en el sistema.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -136,7 +136,7 @@ Public Class CompactRepairForm
 
                         q = DataAccess.ActiveConnection.QueryLong("SELECT MAX(idMovimiento) FROM movimientoinventario WHERE idoperacion = " & CStr(CDbl(dr("IdOperacion"))) & "")
 
-                        DataAccess.ActiveConnection.RunNonQuery("UPDATE operacion SET aplico = 'SI', spMVInsert = " & CStr(CDbl(dr("IdOperacion"))) & " where idoperacion = " & CStr(q) & "", "")
+                        DataAccess.ActiveConnection.RunNonQuery("UPDATE operacion SET aplico = 'SI', spMVInsert = " & CStr(q) & " where idoperacion = " & CStr(CDbl(dr("IdOperacion"))) & "", "")
 
                     End If
 

@@ -103,7 +103,7 @@ Public Class DataImportForm
                         If CInt(Registros.Item("Codigo")) <> Codigo Then
                             Codigo = CInt(Registros.Item("Codigo"))
                             Contador = Contador + 1
-                            Cancelar = DataAccess.ActiveConnection.RunNonQuery("UPDATE Conta SET Codigo=" & Contador & " AND Codigo = " & CLng(Registros.Item("Codigo")) & "", "")
+                            Cancelar = DataAccess.ActiveConnection.RunNonQuery("UPDATE Conta SET Codigo=" & Contador & " WHERE Codigo = " & CLng(Registros.Item("Codigo")) & "", "")
                             ' A zero row count is reported, but the loop goes on with the next
                             ' account.
                             If Cancelar = 0 Then
@@ -113,8 +113,8 @@ Public Class DataImportForm
                     Loop
                     If Not Registros.IsClosed Then Registros.Close()
                     If ConexaoBD.State = ConnectionState.Open Then ConexaoBD.Close()
-                    ' The main form is refreshed only when ShowShellOnFinish is set.
-                    If ReportDataBridge.IsGridVisible = True Then My.Forms.frmPrincipal.cBackup_de_Visao()
+                    ' The records list is reloaded only while it is open.
+                    If ReportDataBridge.IsGridVisible = True Then My.Forms.ReportForm4.LoadGrid()
                     MessageBox.Show("Valor Inicial da Conta alterado com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If

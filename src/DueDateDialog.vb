@@ -112,31 +112,31 @@ Public NotInheritable Class DueDateDialog
 
     Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
 
-        ' If no choice is checked, DueIntervalDays is left unchanged.
+        ' If no choice is checked, the caller's ReceiptNumber is left unchanged.
         If OneDayRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 1
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 1
         ElseIf OneWeekRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 7
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 7
         ElseIf TwoWeekRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 14
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 14
         ElseIf OneMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 30
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 30
         ElseIf TwoMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 60
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 60
         ElseIf ThreeMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 90
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 90
         ElseIf SixMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 180
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 180
         ElseIf OneYearRadio.Checked Then
             ' Months count as 30 days, so the year choice stores 12 × 30 = 360, not 365.
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueIntervalDays = 360
+            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 360
         End If
 
         ' Checked alone is not enough. The month handlers disable the box without clearing it, so
         ' a disabled but checked box must not set the flag. This only ever sets True; otherwise
         ' the bucket keeps whatever value it already held.
         If LastDayCheckBox.Enabled And LastDayCheckBox.Checked Then
-            ObjectProviders.GetFormsInstance().GetInformationBucket().DueOnLastDay = True
+            ObjectProviders.GetFormsInstance().AllocationForm.IsPosted = True
         End If
     End Sub
 

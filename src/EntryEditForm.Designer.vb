@@ -54,7 +54,7 @@ Partial Class EntryEditForm
         Me.CancelEntryButton.Name = "CancelEntryButton"
         Me.CancelEntryButton.Size = New System.Drawing.Size(89, 25)
         Me.CancelEntryButton.TabIndex = 53
-        Me.CancelEntryButton.Text = "Adicionar"
+        Me.CancelEntryButton.Text = "Sair"
         Me.CancelEntryButton.UseVisualStyleBackColor = True
         '
         'ResetButton
@@ -74,7 +74,7 @@ Partial Class EntryEditForm
         Me.SaveButton.Name = "SaveButton"
         Me.SaveButton.Size = New System.Drawing.Size(89, 25)
         Me.SaveButton.TabIndex = 51
-        Me.SaveButton.Text = "Sair"
+        Me.SaveButton.Text = "Adicionar"
         Me.SaveButton.UseVisualStyleBackColor = True
         '
         'ItemGrid

@@ -108,7 +108,7 @@ Public NotInheritable Class EntryEditForm
         Try
 
             ' Nothing is written unless the displayed balance reads zero.
-            If Val(BalanceBox.Text) <> 0 Then
+            If CDbl(BalanceBox.Text) <> 0 Then
                 MessageBox.Show(StringResources.GetString(587069665), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If

@@ -97,9 +97,9 @@ Public NotInheritable Class ExportForm
         'alterar o pointer do rato
         Me.Cursor = Cursors.WaitCursor
         'neste form
-        frmEcfMenu.Cursor = Cursors.WaitCursor
+        MainForm2.Cursor = Cursors.WaitCursor
         Me.Refresh()
-        frmEcfMenu.Refresh()
+        MainForm2.Refresh()
 
         Dim mConnString As String = String.Empty
         Dim mCmd As New System.Data.OleDb.OleDbCommand
@@ -236,10 +236,10 @@ Public NotInheritable Class ExportForm
 
             System.Windows.Forms.Application.DoEvents()
             Me.Cursor = Cursors.WaitCursor
-            frmEcfMenu.Cursor = Cursors.WaitCursor
+            MainForm2.Cursor = Cursors.WaitCursor
             StatusLabel.Visible = True
             Me.Refresh()
-            frmEcfMenu.Refresh()
+            MainForm2.Refresh()
 
             If File.Exists(ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587031205)) Then
                 File.Delete(ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587031205))
@@ -269,7 +269,7 @@ Public NotInheritable Class ExportForm
                         Categoria = CType(RCategoria, ReportDataBridge.CategoryEntry)
                         CodItem = Categoria.CategoryOrder
                         DescItem = Categoria.CategoryName.Trim
-                        If CodItem < 5001 Or CodItem > 5005 And Not (CodItem = 3004) And Not (CodItem = 6008) Then
+                        If (CodItem < 5001 Or CodItem > 5005) And Not (CodItem = 3004) And Not (CodItem = 6008) Then
                             CHave = CHave + 1
                             mCmd.CommandText = StringResources.GetString(587031505) & CStr(i + 1) & StringResources.GetString(587009935) & CStr(CHave) & StringResources.GetString(587007948) & Replace(DescItem, StringResources.GetString(587013677), StringResources.GetString(587010725)) & StringResources.GetString(587008435)
                             If mCmd.ExecuteNonQuery() = 0 Then
@@ -287,10 +287,10 @@ Public NotInheritable Class ExportForm
 
             System.Windows.Forms.Application.DoEvents()
             Me.Cursor = Cursors.WaitCursor
-            frmEcfMenu.Cursor = Cursors.WaitCursor
+            MainForm2.Cursor = Cursors.WaitCursor
             StatusLabel.Visible = True
             Me.Refresh()
-            frmEcfMenu.Refresh()
+            MainForm2.Refresh()
 
             If File.Exists(ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587030578)) Then
                 File.Delete(ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587030578))
@@ -345,10 +345,10 @@ Public NotInheritable Class ExportForm
             For Each FileE In FilesE
                 System.Windows.Forms.Application.DoEvents()
                 Me.Cursor = Cursors.WaitCursor
-                frmEcfMenu.Cursor = Cursors.WaitCursor
+                MainForm2.Cursor = Cursors.WaitCursor
                 StatusLabel.Visible = True
                 Me.Refresh()
-                frmEcfMenu.Refresh()
+                MainForm2.Refresh()
                 If FileLen(FileE) > 0 Then
                     AnoFicheiro = FileE.Substring(FileE.LastIndexOf(StringResources.GetString(587009927)) - 4, 4)
                     File.Copy(ReportDataBridge.ExportFolder & StringResources.GetString(587018932), ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587020237) & AnoFicheiro & StringResources.GetString(587020251))
@@ -576,13 +576,13 @@ Public NotInheritable Class ExportForm
                             ContadorLinhas = ContadorLinhas + 1
                             mCmd.CommandText = StringResources.GetString(587045904) & CStr(ContadorLinhas) & StringResources.GetString(587046011) & Replace(Linha.LineReference.Trim, StringResources.GetString(587013677), String.Empty) & StringResources.GetString(587008435)
                             If mCmd.ExecuteNonQuery() = 0 Then
-                                MessageBox.Show(StringResources.GetString(587046084) & CodigoEnt.CodeDescription.Trim & StringResources.GetString(587009927), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                MessageBox.Show(StringResources.GetString(587046084) & Linha.LineReference.Trim & StringResources.GetString(587009927), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
                         End If
                         CodigoCategoria = ReadCodeText(ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587031205), Linha.LineCode)
                         mCmd.CommandText = StringResources.GetString(587046053) & CStr(ContadorLinhas) & StringResources.GetString(587007948) & CodigoCategoria & StringResources.GetString(587009017) & Replace(Linha.LineDescription.Trim, StringResources.GetString(587013677), String.Empty) & StringResources.GetString(587008435)
                         If mCmd.ExecuteNonQuery() = 0 Then
-                            MessageBox.Show(StringResources.GetString(587046084) & CodigoEnt.CodeDescription.Trim & StringResources.GetString(587009927), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(StringResources.GetString(587046084) & Linha.LineDescription.Trim & StringResources.GetString(587009927), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                         Reg = Reg + 1
                     Loop Until EOF(FLAGGRUPOS)
@@ -771,10 +771,10 @@ Public NotInheritable Class ExportForm
                 FilesE = System.IO.Directory.GetFiles(PathBox.Text, StringResources.GetString(587045546))
                 System.Windows.Forms.Application.DoEvents()
                 Me.Cursor = Cursors.WaitCursor
-                frmEcfMenu.Cursor = Cursors.WaitCursor
+                MainForm2.Cursor = Cursors.WaitCursor
                 StatusLabel.Visible = True
                 Me.Refresh()
-                frmEcfMenu.Refresh()
+                MainForm2.Refresh()
                 For Each FileE In FilesE
                     If FileLen(FileE) > 0 Then
                         NomeFicheiro = FileE.Substring(FileE.LastIndexOf("\") + 1, FileE.Length - FileE.LastIndexOf("\") - 5)
@@ -799,7 +799,7 @@ Public NotInheritable Class ExportForm
                                 Replace(CStr(LinhaRel.RowVariance), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(LinhaRel.RowPercent), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(LinhaRel.RowPrior), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) &
-                                Replace(CStr(LinhaRel.abs), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
+                                Replace(CStr(LinhaRel.RowBalance), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(LinhaRel.RowNet), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(LinhaRel.RowGross), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) &
                                 Replace(CStr(LinhaRel.RowTax), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
@@ -828,10 +828,10 @@ Public NotInheritable Class ExportForm
                 FilesE = System.IO.Directory.GetFiles(PathBox.Text, StringResources.GetString(587045749))
                 System.Windows.Forms.Application.DoEvents()
                 Me.Cursor = Cursors.WaitCursor
-                frmEcfMenu.Cursor = Cursors.WaitCursor
+                MainForm2.Cursor = Cursors.WaitCursor
                 StatusLabel.Visible = True
                 Me.Refresh()
-                frmEcfMenu.Refresh()
+                MainForm2.Refresh()
                 For Each FileE In FilesE
                     If FileLen(FileE) > 0 Then
                         NomeFicheiro = FileE.Substring(FileE.LastIndexOf("\") + 1, FileE.Length - FileE.LastIndexOf("\") - 5)
@@ -859,7 +859,7 @@ Public NotInheritable Class ExportForm
                                 Replace(CStr(Orcamento.BudgetAug), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(Orcamento.BudgetSep), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(Orcamento.BudgetOct), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) &
-                                Replace(CStr(Orcamento.act), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
+                                Replace(CStr(Orcamento.BudgetNov), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(Orcamento.BudgetDec), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587045580) &
                                 Replace(CStr(Orcamento.BudgetTotal), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) &
                                 Replace(CStr(Orcamento.BudgetAmount), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009944)
@@ -888,7 +888,7 @@ Public NotInheritable Class ExportForm
             ' alterar o pointer do rato
             Me.Cursor = Cursors.Default
             'neste form
-            frmEcfMenu.Cursor = Cursors.Default
+            MainForm2.Cursor = Cursors.Default
             Me.StatusLabel.Visible = False
 
         End Try

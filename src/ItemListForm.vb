@@ -112,9 +112,9 @@ Public NotInheritable Class ItemListForm
             ' backup branch runs.
             Select Case True
                 Case ReportDataBridge.IsBackupEnabled
-                    ObjectProviders.GetFormsInstance().ctx().cfx()
+                    ObjectProviders.GetFormsInstance().AllocationForm.LoadCategories()
                 Case ReportDataBridge.IsArchiveEnabled
-                    ObjectProviders.GetFormsInstance().cvv().wi()
+                    ObjectProviders.GetFormsInstance().PaymentAllocationForm.comboRepFillF()
             End Select
 
             grid = Nothing
@@ -146,9 +146,9 @@ Public NotInheritable Class ItemListForm
                         grid.RemoveItem(grid.Row)
                         Select Case True
                             Case ReportDataBridge.IsBackupEnabled
-                                ObjectProviders.GetFormsInstance().ctx().cfx()
+                                ObjectProviders.GetFormsInstance().AllocationForm.LoadCategories()
                             Case ReportDataBridge.IsArchiveEnabled
-                                ObjectProviders.GetFormsInstance().cvv().wi()
+                                ObjectProviders.GetFormsInstance().PaymentAllocationForm.comboRepFillF()
                         End Select
                     Else
                         MessageBox.Show("E' impossibile cancellare il capitolo.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -236,9 +236,9 @@ Public NotInheritable Class ItemListForm
 
                 Select Case True
                     Case ReportDataBridge.IsBackupEnabled
-                        ObjectProviders.GetFormsInstance().ctx().cfx()
+                        ObjectProviders.GetFormsInstance().AllocationForm.LoadCategories()
                     Case ReportDataBridge.IsArchiveEnabled
-                        ObjectProviders.GetFormsInstance().cvv().wi()
+                        ObjectProviders.GetFormsInstance().PaymentAllocationForm.comboRepFillF()
                 End Select
 
             Else
@@ -253,7 +253,7 @@ Public NotInheritable Class ItemListForm
     End Sub
 
     Private Sub ShowPrintSettings(ByVal sender As Object, ByVal e As EventArgs) Handles SettingsMenuItem.Click
-        ObjectProviders.GetFormsInstance().cui().Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
     End Sub
 
     ' gestione stampa e anteprima di stampa flex
@@ -273,8 +273,8 @@ Public NotInheritable Class ItemListForm
             If PrintDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
                 PrintDocument.PrinterSettings = PrintDialog.PrinterSettings
                 PrintPreviewDialog.Document = PrintDocument
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().cvh().Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().cvh().Height
+                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
                 PrintPreviewDialog.Show()

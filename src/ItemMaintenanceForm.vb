@@ -415,7 +415,7 @@ Public Class ItemMaintenanceForm
                     NameTextBox.Focus()
                     ' Reloads the other form's list only while it is shown, so it reflects the
                     ' change.
-                    If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().GridListForm.LoadGridList()
+                    If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
                 End If
 
             End With
@@ -473,7 +473,7 @@ Public Class ItemMaintenanceForm
                             NameTextBox.Text = String.Empty
                             SelectedItemLabel.Text = String.Empty
                             NameTextBox.Focus()
-                            If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().GridListForm.LoadGridList()
+                            If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
                         End If
                     End If
 
@@ -608,7 +608,7 @@ Public Class ItemMaintenanceForm
                         rsA = DataAccess.Connection.QueryReader("select * from Conta_Resumo_Mes where IDConta_Movimentos_Meses='" & CStr(.Item(.Row, 2)) & "'")
                         If rsA.HasRows Then
                             MessageBox.Show(" consta registro no banco do resumo, verifique", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Call DataAccess.ActiveConnection.CloseConnection()
+                            Call DataAccess.Connection.CloseConnection()
                             Exit Sub
                         Else
                             Call DataAccess.Connection.CloseConnection()
@@ -639,7 +639,7 @@ Public Class ItemMaintenanceForm
                             NameTextBox.Text = String.Empty
                             SelectedItemLabel.Text = String.Empty
                             NameTextBox.Focus()
-                            If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().GridListForm.LoadGridList()
+                            If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
 
                         End If
                     End If

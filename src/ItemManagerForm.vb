@@ -40,9 +40,9 @@ Public NotInheritable Class ItemManagerForm
                     ' Substring throw, which ends the load in the Catch and keeps the rows added
                     ' so far.
                     If (CStr(dr("tipo")).Substring(0, 1)) = "+" Then
-                        gPresupuesto.AddItem(CStr(dr("idPresupuesto")) & ";" & CStr(dr("tipo")))
+                        gPresupuesto.AddItem(CStr(dr("IdCategoria")) & vbTab & CStr(dr("Nombre")))
                     ElseIf (CStr(dr("tipo")).Substring(0, 1)) = "-" Then
-                        gPresupuestoG.AddItem(CStr(dr("idPresupuesto")) & ";" & CStr(dr("tipo")))
+                        gPresupuestoG.AddItem(CStr(dr("IdCategoria")) & vbTab & CStr(dr("Nombre")))
                     End If
                 Loop
             End If
@@ -66,7 +66,7 @@ Public NotInheritable Class ItemManagerForm
             dr = DataAccess.Connection.QueryReader("Select * From Categorias Where activo = True Order By id")
             If (dr.HasRows) Then
                 Do While dr.Read
-                    gcuentas.AddItem(CStr(dr("id")) & ";" & CStr(dr("Nombre")))
+                    gcuentas.AddItem(CStr(dr("Nombre")) & vbTab & CStr(dr("id")))
                 Loop
             End If
 
@@ -170,10 +170,10 @@ Public NotInheritable Class ItemManagerForm
                 MessageBox.Show("No se pudo ingresar la Categoria", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 Dim cId As Long = DataAccess.Connection.QueryLong("select max(id) from Categorias where activo=true" & Replace(txtCat.Text, "'", "''") & StringResources.GetString(587013677))
-                ' A zero id counts as failure, so the grid only gets rows that came back with a
-                ' key.
-                If (cId <> 0) Then
-                    cp.AddItem(txtCat.Text & ";" & CStr(cId))
+                ' QueryLong gives -1 when no id comes back, so the grid only gets rows that came
+                ' back with a key.
+                If (cId > 0) Then
+                    cp.AddItem(txtCat.Text & vbTab & CStr(cId))
                     txtCat.Text = String.Empty
                     txtCat.Focus()
                 Else
@@ -222,7 +222,7 @@ Public NotInheritable Class ItemManagerForm
             Else
                 ' The grid is updated only after the insert reports a changed row, so a failed
                 ' insert leaves it untouched.
-                cp.AddItem(C1ComboCat.GetItemText(C1ComboCat.SelectedIndex, 0) & ";" & C1ComboCat.GetItemText(C1ComboCat.SelectedIndex, 1))
+                cp.AddItem(C1ComboCat.GetItemText(C1ComboCat.SelectedIndex, 0) & vbTab & C1ComboCat.GetItemText(C1ComboCat.SelectedIndex, 1))
                 C1ComboCat.Text = String.Empty
                 C1ComboCat.Focus()
             End If
@@ -263,7 +263,7 @@ Public NotInheritable Class ItemManagerForm
             If (aux = 0) Then
                 MessageBox.Show("No se pudo ingresar la Categoria", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
-                cp.AddItem(C1ComboGas.GetItemText(C1ComboGas.SelectedIndex, 0) & ";" & C1ComboGas.GetItemText(C1ComboGas.SelectedIndex, 1))
+                cp.AddItem(C1ComboGas.GetItemText(C1ComboGas.SelectedIndex, 0) & vbTab & C1ComboGas.GetItemText(C1ComboGas.SelectedIndex, 1))
                 C1ComboGas.Text = String.Empty
                 C1ComboGas.Focus()
             End If
@@ -414,6 +414,7 @@ Public NotInheritable Class ItemManagerForm
     ' ############################################
     ' ############################################
     Dim M_Print As Integer
+    Dim M_PrintG As Integer
     Dim cs As Integer
 
     ''' <summary>
@@ -504,6 +505,7 @@ Public NotInheritable Class ItemManagerForm
     Private Sub Imprimir_pre_presupuestog(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbotonGrabar.Click
         Try
             M_Print = 1
+            M_PrintG = 1
             cs = 0
             PrintDialog2.AllowSomePages = False
             PrintDialog2.AllowSelection = False
@@ -539,7 +541,7 @@ Public NotInheritable Class ItemManagerForm
             ys = CInt(CSng(GetSetting("Contacasa", "Bal_General", "Y", "0")) * 3.94)
             yt = CInt((GetSetting("Contacasa", "Bal_General", "X_columna", "9") + 5) * 3.94)
             yu = ys
-            If PrintDocument1.DefaultPageSettings.Landscape = False Then
+            If PrintDocument2.DefaultPageSettings.Landscape = False Then
                 yw = 749
                 yz = 1070
             Else
@@ -575,11 +577,10 @@ Public NotInheritable Class ItemManagerForm
             e.Graphics.DrawString("GASTOS ", PrintFont_gastos, System.Drawing.Brushes.Black, yt, yu)
             yu = CInt(yu + 1.3 * conta)
             pcg = gPresupuestoG
-            M_Print = 1
-            For x = M_Print To pcg.Rows.Count - 1
+            For x = M_PrintG To pcg.Rows.Count - 1
                 e.Graphics.DrawString(CStr(pcg(x, 0)), PrintFont_empresa, System.Drawing.Brushes.Black, yt, yu)
                 yu = yu + conta
-                M_Print = x + 1
+                M_PrintG = x + 1
                 If yu >= yz Then
                     e.Graphics.DrawString("Continua en la siguiente hoja", PrintFont_pie_pagina, System.Drawing.Brushes.Black, yt, yz + 25)
                     e.Graphics.DrawString("Pagina " & CStr(cs), PrintFont_pie_pagina, System.Drawing.Brushes.Black, yw - (e.Graphics.MeasureString("Pagina " & CStr(cs), PrintFont_pie_pagina).Width), yz + 25)
@@ -592,6 +593,7 @@ Public NotInheritable Class ItemManagerForm
             e.Graphics.DrawString("Pagina " & CStr(cs), PrintFont_pie_pagina, System.Drawing.Brushes.Black, yw - (e.Graphics.MeasureString("Pagina " & CStr(cs), PrintFont_pie_pagina).Width), yz + 25)
             e.HasMorePages = False
             M_Print = 1
+            M_PrintG = 1
             cs = 0
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

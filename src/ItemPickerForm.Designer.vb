@@ -42,7 +42,7 @@ Partial Class ItemPickerForm
         Me.CancelButton.Name = "Button2"
         Me.CancelButton.Size = New System.Drawing.Size(86, 25)
         Me.CancelButton.TabIndex = 14
-        Me.CancelButton.Text = "&OK"
+        Me.CancelButton.Text = "&Cancelar"
         Me.CancelButton.UseVisualStyleBackColor = True
         '
         'OkButton
@@ -52,12 +52,12 @@ Partial Class ItemPickerForm
         Me.OkButton.Name = "Button3"
         Me.OkButton.Size = New System.Drawing.Size(86, 25)
         Me.OkButton.TabIndex = 13
-        Me.OkButton.Text = "&Cancelar"
+        Me.OkButton.Text = "&OK"
         Me.OkButton.UseVisualStyleBackColor = True
         '
         'TableCombo
         '
-        Me.TableCombo.AddItemSeparator = Global.Microsoft.VisualBasic.ChrW(59)
+        Me.TableCombo.AddItemSeparator = Global.Microsoft.VisualBasic.ChrW(44)
         Me.TableCombo.AllowColSelect = True
         Me.TableCombo.AllowSort = False
         Me.TableCombo.Caption = ""

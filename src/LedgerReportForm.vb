@@ -373,7 +373,7 @@ Public NotInheritable Class LedgerReportForm
         ExportButton_Click(sender, e)
     End Sub
     Private Sub OpenFormMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFormMenuItem.Click
-        ObjectProviders.GetFormsInstance().DataTransferForm.Show()
+        ObjectProviders.GetFormsInstance().ExportForm.Show()
     End Sub
     Private Sub PrintPreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewMenuItem.Click
         Try
@@ -388,8 +388,8 @@ Public NotInheritable Class LedgerReportForm
                 PrintPreviewDialog.Document = PrintDocument
 
                 ' The preview covers the main form's size, anchored at the top-left corner.
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm.Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm.Height
+                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
@@ -569,15 +569,15 @@ Public NotInheritable Class LedgerReportForm
             ' Only entry rows open the detail: rows with a number in column 2, below the header.
             If nLinhaStart > 0 Then
                 If CStr(ReportGrid.Item(nLinhaStart, 2)) <> String.Empty Then
-                    ObjectProviders.GetFormsInstance().EntriesForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm
-                    ObjectProviders.GetFormsInstance().EntriesForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().EntriesForm.Text = "Visualizacao do Fluxo de Caixa investimento"
-                    ObjectProviders.GetFormsInstance().EntriesForm.Show()
+                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
+                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
+                    ObjectProviders.GetFormsInstance().MovementsForm.Text = "Visualizacao do Fluxo de Caixa investimento"
+                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
                     With ReportGrid
                         ' Passes the row's column 0 text and its entry number to the entries
                         ' window.
-                        ObjectProviders.GetFormsInstance().EntriesForm.AccountCombo.SelectedText = CStr(.Item(nLinhaStart, 0))
-                        ObjectProviders.GetFormsInstance().EntriesForm.LocateEntryInGrid(CStr(.Item(nLinhaStart, 2)))
+                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(.Item(nLinhaStart, 0))
+                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(.Item(nLinhaStart, 2)))
                     End With
                 End If
 

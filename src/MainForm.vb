@@ -66,7 +66,7 @@ Public NotInheritable Class MainForm
 	Private Sub PrintSplitButton_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles PrintSplitButton.Click
 	End Sub
 	Private Sub cmE_utili_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles OpenMenuItem.Click
-		ObjectProviders.GetFormsInstance.cui.Show()
+		ObjectProviders.GetFormsInstance.SettingsForm.Show()
 	End Sub
 	Private Sub cmE_impr_result_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles PrintPreviewMenuItem.Click
 		Try
@@ -79,8 +79,8 @@ Public NotInheritable Class MainForm
 				' The chosen printer is copied so the preview matches it.
 				PrintDocument.PrinterSettings = PrintDialog.PrinterSettings
 				PreviewDialog.Document = PrintDocument
-				PreviewDialog.Width = ObjectProviders.GetFormsInstance.cvh.Width
-				PreviewDialog.Height = ObjectProviders.GetFormsInstance.cvh.Height
+				PreviewDialog.Width = ObjectProviders.GetFormsInstance.MainForm2.Width
+				PreviewDialog.Height = ObjectProviders.GetFormsInstance.MainForm2.Height
 				PreviewDialog.Left = 0
 				PreviewDialog.Top = 0
 				PreviewDialog.Show()

@@ -21,18 +21,18 @@ Public Class MainForm2
 
             ' The sleeps block the UI thread, so each Refresh forces the progress window to paint
             ' before the wait. About five seconds pass before any folder is checked.
-            frmPassword.Show()
-            frmPassword.Refresh() : Thread.Sleep(2000)
-            frmPassword.LabelTitulo.Text = StringResources.GetString(587050160) & Nome
-            frmPassword.LabelMensagem.Text = StringResources.GetString(587027478)
-            frmPassword.Refresh() : Thread.Sleep(3000)
+            InfoForm.Show()
+            InfoForm.Refresh() : Thread.Sleep(2000)
+            InfoForm.SubheadingLabel.Text = StringResources.GetString(587050160) & Nome
+            InfoForm.FirstLineLabel.Text = StringResources.GetString(587027478)
+            InfoForm.Refresh() : Thread.Sleep(3000)
 
             'Verifica se as directorias existem
             If Not IO.Directory.Exists(String.Empty & Activar & String.Empty) Then
-                frmPassword.LabelEstado.Text = StringResources.GetString(587027710)
-                frmPassword.LabelDetalhe.Text = StringResources.GetString(587027622)
-                frmPassword.Refresh() : Thread.Sleep(5000)
-                frmPassword.Close()
+                InfoForm.SecondLineLabel.Text = StringResources.GetString(587027710)
+                InfoForm.FootnoteLabel.Text = StringResources.GetString(587027622)
+                InfoForm.Refresh() : Thread.Sleep(5000)
+                InfoForm.Close()
                 Exit Sub
             End If
 
@@ -67,13 +67,11 @@ Public Class MainForm2
 
 
             Ficheiro = StringResources.GetString(587027754) & Pass & StringResources.GetString(587027742) & Nome & String.Empty
-            frmPassword.LabelEstado.Text = StringResources.GetString(587027953)
-            frmPassword.Refresh() : Thread.Sleep(1000)
-            frmPassword.LabelDetalhe.Text = Ficheiro
-            frmPassword.Refresh() : Thread.Sleep(2000)
-            ' The progress window closes before the register is written, so a failure while
-            ' writing it reports into a window that is already closed.
-            frmPassword.Close()
+            InfoForm.SecondLineLabel.Text = StringResources.GetString(587027953)
+            InfoForm.Refresh() : Thread.Sleep(1000)
+            InfoForm.FootnoteLabel.Text = Ficheiro
+            InfoForm.Refresh() : Thread.Sleep(2000)
+            InfoForm.Close()
 
             ' The register is rewritten only after all three copy loops have finished. If a copy
             ' throws, the old date stays and the job is due again at the next check.
@@ -96,9 +94,12 @@ Public Class MainForm2
             FileStream.Dispose()
 
         Catch ex As Exception
-            frmPassword.LabelEstado.Text = StringResources.GetString(587027916)
-            frmPassword.Refresh() : Thread.Sleep(5000)
-            frmPassword.Close()
+            If BinaryWriter IsNot Nothing Then BinaryWriter.Dispose()
+            If FileStream IsNot Nothing Then FileStream.Dispose()
+            InfoForm.Show()
+            InfoForm.SecondLineLabel.Text = StringResources.GetString(587027916)
+            InfoForm.Refresh() : Thread.Sleep(5000)
+            InfoForm.Close()
             ' The exception is not rethrown. RunScheduledBackups therefore moves on to the next
             ' folder, and this job keeps its old register.
             Cursor = Cursors.Default
@@ -163,6 +164,9 @@ Public Class MainForm2
                                 End If
                             End If
                         End If
+                    Else
+                        BinaryReader.Dispose()
+                        FileStream.Dispose()
                     End If
                 End If
             Next
@@ -186,7 +190,7 @@ Public Class MainForm2
     ''' <summary>
     ''' This walks the due records returned for today's date. A record dated before the year in
     ''' YearComboBox only raises a message. One dated after the year in DataSourceName is skipped.
-    ''' Every other record opens FEstadoGestao modally, one at a time.
+    ''' Every other record opens ProcessDateForm modally, one at a time.
     ''' </summary>
     Public Sub LoadExpiringRecords()
 
@@ -233,14 +237,14 @@ Public Class MainForm2
                             Continue While
                         End If
 
-                        FEstadoGestao.Movimento = CLng(DtReader(StringResources.GetString(587043622)))
-                        FEstadoGestao.Termos.Text = CStr(DtReader(StringResources.GetString(587043671)))
-                        CType(FEstadoGestao.Entrada, C1.Win.C1Input.C1TextBox).Value = CDate(DtReader(StringResources.GetString(587009655)))
-                        FEstadoGestao.Tipos = CInt(DtReader(StringResources.GetString(587043496)))
-                        FEstadoGestao.Automatico = CBool(DtReader(StringResources.GetString(587049567)))
+                        ProcessDateForm.RecordId = CLng(DtReader(StringResources.GetString(587043622)))
+                        ProcessDateForm.ValueLabel.Text = CStr(DtReader(StringResources.GetString(587043671)))
+                        CType(ProcessDateForm.DateEdit, C1.Win.C1Input.C1TextBox).Value = CDate(DtReader(StringResources.GetString(587009655)))
+                        ProcessDateForm.Offset = CInt(DtReader(StringResources.GetString(587043496)))
+                        ProcessDateForm.IncludeWeekends = CBool(DtReader(StringResources.GetString(587049567)))
                         ' ShowDialog blocks until the dialog is closed, and the reader stays open
                         ' meanwhile. The next row loads only after the user closes this one.
-                        FEstadoGestao.ShowDialog()
+                        ProcessDateForm.ShowDialog()
                     End If
 
                 End While
@@ -249,32 +253,33 @@ Public Class MainForm2
 
             If Not DtReader.IsClosed Then DtReader.Close()
 
-            DataAccess.Connection.CloseConnection()
+            ConexaoDb.Close()
 
         Catch ex As Exception
+            If ConexaoDb IsNot Nothing Then ConexaoDb.Close()
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
     Public Sub OpenRecordWindow(Automatico As Boolean, Id As String, IdBens As String, Preco As String, DataTexto As String)
 
-        FBensCasa.MdiParent = Me
-        FBensCasa.WindowState = FormWindowState.Maximized
+        ReportForm4.MdiParent = Me
+        ReportForm4.WindowState = FormWindowState.Maximized
 
         Try
             If Automatico = True Then
-                FBensCasa.filterString = StringResources.GetString(587036235)
+                ReportForm4.SearchMode = StringResources.GetString(587036235)
                 ' Id and IdBens must be numeric text. A failed conversion is caught, and the
                 ' window is not shown.
-                FBensCasa.Activo = CType(Id, Long)
-                FBensCasa.IdWhere = CType(IdBens, Long)
+                ReportForm4.RangeStart = CType(Id, Long)
+                ReportForm4.RangeEnd = CType(IdBens, Long)
             Else
-                FBensCasa.filterString = StringResources.GetString(587049516)
-                FBensCasa.Preco = Preco
-                FBensCasa.data = DataTexto
+                ReportForm4.SearchMode = StringResources.GetString(587049516)
+                ReportForm4.FilterField = Preco
+                ReportForm4.FilterValue = DataTexto
             End If
-            FBensCasa.Text = StringResources.GetString(587054074)
-            FBensCasa.Show()
+            ReportForm4.Text = StringResources.GetString(587054074)
+            ReportForm4.Show()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -293,20 +298,20 @@ Public Class MainForm2
     ''' with the Click handlers.
     ''' </summary>
     Public Sub OpenCupForm(sender As Object, e As EventArgs) Handles SaveButton.Click
-        FNovoRegisto.MdiParent = Me
-        FNovoRegisto.WindowState = FormWindowState.Maximized
-        FNovoRegisto.Text = StringResources.GetString(587023624)
-        FNovoRegisto.Show()
+        ProjectManagerForm.MdiParent = Me
+        ProjectManagerForm.WindowState = FormWindowState.Maximized
+        ProjectManagerForm.Text = StringResources.GetString(587023624)
+        ProjectManagerForm.Show()
     End Sub
 
     Private Sub PrintButton_Click(sender As Object, e As EventArgs) Handles PrintButton.Click
-        FPainelGeral.MdiParent = Me
+        ReportForm5.MdiParent = Me
         ' The form is hidden before its state changes and then shown again. SettingsItem and
         ' Ctrl+Enter also come through here.
-        FPainelGeral.Hide()
-        FPainelGeral.Text = StringResources.GetString(587014380)
-        FPainelGeral.WindowState = FormWindowState.Maximized
-        FPainelGeral.Show()
+        ReportForm5.Hide()
+        ReportForm5.Text = StringResources.GetString(587014380)
+        ReportForm5.WindowState = FormWindowState.Maximized
+        ReportForm5.Show()
     End Sub
 
     Private Sub YearComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles YearComboBox.SelectedIndexChanged
@@ -316,7 +321,7 @@ Public Class MainForm2
             ' comparison.
             ReportDataBridge.ReportTitle = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020237) & YearComboBox.Text & StringResources.GetString(587020251)
             ReportDataBridge.DataSourceName = YearComboBox.Text
-            ' If this constructor throws, ConnectionPart and DataSourceName already point at the
+            ' If this constructor throws, ReportTitle and DataSourceName already point at the
             ' new year while ActiveConnection keeps the previous database.
             DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
         Catch ex As Exception
@@ -325,37 +330,37 @@ Public Class MainForm2
     End Sub
 
     Private Sub PreviewButton_Click(sender As Object, e As EventArgs) Handles PreviewButton.Click
-        FCopiaSeguranca.Show()
+        BackupForm.Show()
     End Sub
 
     Private Sub ExportItem_Click(sender As Object, e As EventArgs) Handles ExportItem.Click
-        FExportacao.Show()
+        BackupForm2.Show()
     End Sub
 
     Private Sub RestoreItem_Click(sender As Object, e As EventArgs) Handles RestoreItem.Click
-        FCalculadoraReceitas.Show()
-        ' When ShowShellOnFinish is set, FBensCasa is closed once the calculator window has been
+        CalculatorForm.Show()
+        ' When IsGridVisible is set, ReportForm4 is closed once the calculator window has been
         ' shown.
-        If ReportDataBridge.IsGridVisible = True Then FBensCasa.Close()
+        If ReportDataBridge.IsGridVisible = True Then ReportForm4.Close()
     End Sub
 
     Private Sub BackupOpenItem_Click(sender As Object, e As EventArgs) Handles BackupOpenItem.Click
-        FAbrirCopia.Show()
+        BackupForm2.Show()
     End Sub
 
     Private Sub SearchButton_Click(sender As Object, e As EventArgs) Handles SearchButton.Click
-        FPesquisa.Show()
+        ReportForm8.Show()
     End Sub
 
     Private Sub AboutItem_Click(sender As Object, e As EventArgs) Handles AboutItem.Click
-        FAcercaDe.MdiParent = Me
-        FAcercaDe.WindowState = FormWindowState.Maximized
-        FAcercaDe.Text = StringResources.GetString(587011401)
-        FAcercaDe.Show()
+        AboutForm.MdiParent = Me
+        AboutForm.WindowState = FormWindowState.Maximized
+        AboutForm.Text = StringResources.GetString(587011401)
+        AboutForm.Show()
     End Sub
 
     Private Sub BackupNowItem_Click(sender As Object, e As EventArgs) Handles BackupNowItem.Click
-        FCopiaSeguranca.Show()
+        BackupForm.Show()
     End Sub
 
     Private Sub NewButton_Click(sender As Object, e As EventArgs) Handles NewButton.Click
@@ -368,14 +373,14 @@ Public Class MainForm2
     End Sub
 
     Private Sub CompactItem_Click(sender As Object, e As EventArgs) Handles CompactItem.Click
-        FPesquisa.Show()
+        ReportForm8.Show()
     End Sub
 
     Private Sub FilterButton_Click(sender As Object, e As EventArgs) Handles FilterButton.Click
-        FHistorico.MdiParent = Me
-        FHistorico.WindowState = FormWindowState.Maximized
-        FHistorico.Text = StringResources.GetString(587020583)
-        FHistorico.Show()
+        ReportForm10.MdiParent = Me
+        ReportForm10.WindowState = FormWindowState.Maximized
+        ReportForm10.Text = StringResources.GetString(587020583)
+        ReportForm10.Show()
     End Sub
 
     ''' <summary>
@@ -457,13 +462,16 @@ Public Class MainForm2
                 If Not Leitor.IsClosed Then Leitor.Close()
                 If Conexao.State = ConnectionState.Open Then Conexao.Close()
 
-                ' FBensCasa reloads its list here so that it shows the new numbering.
+                ' ReportForm4 reloads its list here so that it shows the new numbering.
                 If ReportDataBridge.IsGridVisible = True Then
-                    FBensCasa.CarregaFicheiros()
+                    ReportForm4.LoadGrid()
                 End If
 
                 ' The completion message appears only when the reader returned at least one row.
                 MessageBox.Show(StringResources.GetString(587035179), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                If Not Leitor.IsClosed Then Leitor.Close()
+                If Conexao.State = ConnectionState.Open Then Conexao.Close()
             End If
 
         Catch ex As Exception
@@ -475,10 +483,10 @@ Public Class MainForm2
     End Sub
 
     Private Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
-        FRegistoEventos.MdiParent = Me
-        FRegistoEventos.WindowState = FormWindowState.Maximized
-        FRegistoEventos.Text = StringResources.GetString(587053182)
-        FRegistoEventos.Show()
+        ReportForm6.MdiParent = Me
+        ReportForm6.WindowState = FormWindowState.Maximized
+        ReportForm6.Text = StringResources.GetString(587053182)
+        ReportForm6.Show()
     End Sub
 
     Private Sub HistoryItem_Click(sender As Object, e As EventArgs) Handles HistoryItem.Click
@@ -508,7 +516,7 @@ Public Class MainForm2
     End Sub
 
     Private Sub ImportItem_Click(sender As Object, e As EventArgs) Handles ImportItem.Click
-        FImportacaoBase.Show()
+        ExportForm.Show()
     End Sub
 
     Private Sub LogItem_Click(sender As Object, e As EventArgs) Handles LogItem.Click
@@ -516,10 +524,10 @@ Public Class MainForm2
     End Sub
 
     Private Sub StatisticsItem_Click(sender As Object, e As EventArgs) Handles StatisticsItem.Click
-        FEstatisticas.MdiParent = Me
-        FEstatisticas.WindowState = FormWindowState.Maximized
-        FEstatisticas.Text = StringResources.GetString(587049813)
-        FEstatisticas.Show()
+        ReportForm.MdiParent = Me
+        ReportForm.WindowState = FormWindowState.Maximized
+        ReportForm.Text = StringResources.GetString(587049813)
+        ReportForm.Show()
     End Sub
 
     Private Sub PrintItem_Click(sender As Object, e As EventArgs) Handles PrintItem.Click
@@ -527,10 +535,10 @@ Public Class MainForm2
     End Sub
 
     Private Sub ContentsItem_Click(sender As Object, e As EventArgs) Handles ContentsItem.Click
-        FConteudos.MdiParent = Me
-        FConteudos.WindowState = FormWindowState.Maximized
-        FConteudos.Text = StringResources.GetString(587043935)
-        FConteudos.Show()
+        ReportForm9.MdiParent = Me
+        ReportForm9.WindowState = FormWindowState.Maximized
+        ReportForm9.Text = StringResources.GetString(587043935)
+        ReportForm9.Show()
     End Sub
 
     Private Sub IndexItem_Click(sender As Object, e As EventArgs) Handles IndexItem.Click
@@ -538,52 +546,52 @@ Public Class MainForm2
     End Sub
 
     Private Sub PreviousButton_Click(sender As Object, e As EventArgs) Handles PreviousButton.Click
-        FIndice.MdiParent = Me
-        FIndice.WindowState = FormWindowState.Maximized
-        FIndice.Text = StringResources.GetString(587053522)
-        FIndice.Show()
+        DataImportForm.MdiParent = Me
+        DataImportForm.WindowState = FormWindowState.Maximized
+        DataImportForm.Text = StringResources.GetString(587053522)
+        DataImportForm.Show()
     End Sub
 
     Private Sub NextButton_Click(sender As Object, e As EventArgs) Handles NextButton.Click
-        FImpressao.MdiParent = Me
-        FImpressao.WindowState = FormWindowState.Maximized
-        FImpressao.Text = StringResources.GetString(587053400)
-        FImpressao.Show()
+        RangeFilterForm.MdiParent = Me
+        RangeFilterForm.WindowState = FormWindowState.Maximized
+        RangeFilterForm.Text = StringResources.GetString(587053400)
+        RangeFilterForm.Show()
     End Sub
 
     Private Sub UploadItem_Click(sender As Object, e As EventArgs) Handles UploadItem.Click
-        FEnvio.MdiParent = Me
-        FEnvio.WindowState = FormWindowState.Maximized
-        FEnvio.Text = StringResources.GetString(587033522)
-        FEnvio.Show()
+        ReportForm7.MdiParent = Me
+        ReportForm7.WindowState = FormWindowState.Maximized
+        ReportForm7.Text = StringResources.GetString(587033522)
+        ReportForm7.Show()
     End Sub
 
     Private Sub DownloadItem_Click(sender As Object, e As EventArgs) Handles DownloadItem.Click
-        FTransferencia.MdiParent = Me
-        FTransferencia.WindowState = FormWindowState.Maximized
-        FTransferencia.Text = StringResources.GetString(587053783)
-        FTransferencia.Show()
+        LedgerReportForm.MdiParent = Me
+        LedgerReportForm.WindowState = FormWindowState.Maximized
+        LedgerReportForm.Text = StringResources.GetString(587053783)
+        LedgerReportForm.Show()
     End Sub
 
     Private Sub CleanItem_Click(sender As Object, e As EventArgs) Handles CleanItem.Click
-        FLimpeza.MdiParent = Me
-        FLimpeza.WindowState = FormWindowState.Maximized
-        FLimpeza.Text = StringResources.GetString(587033208)
-        FLimpeza.Show()
+        CompactRepairForm.MdiParent = Me
+        CompactRepairForm.WindowState = FormWindowState.Maximized
+        CompactRepairForm.Text = StringResources.GetString(587033208)
+        CompactRepairForm.Show()
     End Sub
 
     Private Sub ReminderItem_Click(sender As Object, e As EventArgs) Handles ReminderItem.Click
-        FLembretes.MdiParent = Me
-        FLembretes.WindowState = FormWindowState.Maximized
-        FLembretes.Text = StringResources.GetString(587018091)
-        FLembretes.Show()
+        SalesReportForm.MdiParent = Me
+        SalesReportForm.WindowState = FormWindowState.Maximized
+        SalesReportForm.Text = StringResources.GetString(587018091)
+        SalesReportForm.Show()
     End Sub
 
     Private Sub DataFormItem_Click(sender As Object, e As EventArgs) Handles DataFormItem.Click
-        FDados.MdiParent = Me
-        FDados.WindowState = FormWindowState.Maximized
-        FDados.Text = StringResources.GetString(587034317)
-        FDados.Show()
+        MonthlyChartForm.MdiParent = Me
+        MonthlyChartForm.WindowState = FormWindowState.Maximized
+        MonthlyChartForm.Text = StringResources.GetString(587034317)
+        MonthlyChartForm.Show()
     End Sub
 
     Private Sub YearComboBox_Click(sender As Object, e As EventArgs) Handles YearComboBox.Click
@@ -591,31 +599,31 @@ Public Class MainForm2
     End Sub
 
     Private Sub NotificationsItem_Click(sender As Object, e As EventArgs) Handles NotificationsItem.Click
-        FNotificacoes.MdiParent = Me
-        FNotificacoes.Hide()
-        FNotificacoes.Text = StringResources.GetString(587020968)
-        FNotificacoes.WindowState = FormWindowState.Maximized
+        PriceReportForm.MdiParent = Me
+        PriceReportForm.Hide()
+        PriceReportForm.Text = StringResources.GetString(587020968)
+        PriceReportForm.WindowState = FormWindowState.Maximized
         ' Yes sets NotificarAbertura to True. No never resets it, so an earlier True stays.
         If MessageBox.Show(StringResources.GetString(587049788), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            FNotificacoes.NotificarAbertura = True
+            PriceReportForm.ConvertCurrency = True
         End If
-        FNotificacoes.Show()
+        PriceReportForm.Show()
     End Sub
 
     Private Sub PasswordItem_Click(sender As Object, e As EventArgs) Handles PasswordItem.Click
-        FLoginAlterarPassword.MdiParent = Me
-        FLoginAlterarPassword.WindowState = FormWindowState.Maximized
-        FLoginAlterarPassword.Text = StringResources.GetString(587042364)
-        FLoginAlterarPassword.Show()
+        ChangePasswordForm.MdiParent = Me
+        ChangePasswordForm.WindowState = FormWindowState.Maximized
+        ChangePasswordForm.Text = StringResources.GetString(587042364)
+        ChangePasswordForm.Show()
     End Sub
 
     Private Sub AuditItem_Click(sender As Object, e As EventArgs) Handles AuditItem.Click
-        FImportador.MdiParent = Me
-        FImportador.WindowState = FormWindowState.Maximized
-        FImportador.Text = StringResources.GetString(587049964)
-        FImportador.LabelOrigem.Text = StringResources.GetString(587012208)
-        FImportador.LabelDestino.Text = StringResources.GetString(587012208)
-        FImportador.Show()
+        ReportForm3.MdiParent = Me
+        ReportForm3.WindowState = FormWindowState.Maximized
+        ReportForm3.Text = StringResources.GetString(587049964)
+        ReportForm3.Label3.Text = StringResources.GetString(587012208)
+        ReportForm3.UnitLabel.Text = StringResources.GetString(587012208)
+        ReportForm3.Show()
     End Sub
 
     Private Sub LicenseItem_Click(sender As Object, e As EventArgs) Handles LicenseItem.Click
@@ -633,13 +641,13 @@ Public Class MainForm2
                 ' dialog was cancelled.
                 If Ficheiro = StringResources.GetString(587027794) Then Exit Sub
 
-                FImportador.MdiParent = Me
-                FImportador.WindowState = FormWindowState.Maximized
-                FImportador.Text = StringResources.GetString(587049869)
-                FImportador.LabelOrigem.Text = StringResources.GetString(587012208)
-                FImportador.LabelDestino.Text = StringResources.GetString(587012208)
-                FImportador.Show()
-                FImportador.CarregarFicheiro(Ficheiro)
+                ReportForm3.MdiParent = Me
+                ReportForm3.WindowState = FormWindowState.Maximized
+                ReportForm3.Text = StringResources.GetString(587049869)
+                ReportForm3.Label3.Text = StringResources.GetString(587012208)
+                ReportForm3.UnitLabel.Text = StringResources.GetString(587012208)
+                ReportForm3.Show()
+                ReportForm3.LoadPrimaryReport(Ficheiro)
             End With
 
         Catch ex As Exception
@@ -675,12 +683,12 @@ Public Class MainForm2
     End Sub
 
     Private Sub FrenchItem_Click(sender As Object, e As EventArgs) Handles FrenchItem.Click
-        FImportador.MdiParent = Me
-        FImportador.WindowState = FormWindowState.Maximized
-        FImportador.Text = StringResources.GetString(587049016)
-        FImportador.LabelOrigem.Text = StringResources.GetString(587012145)
-        FImportador.LabelDestino.Text = StringResources.GetString(587012145)
-        FImportador.Show()
+        ReportForm3.MdiParent = Me
+        ReportForm3.WindowState = FormWindowState.Maximized
+        ReportForm3.Text = StringResources.GetString(587049016)
+        ReportForm3.Label3.Text = StringResources.GetString(587012145)
+        ReportForm3.UnitLabel.Text = StringResources.GetString(587012145)
+        ReportForm3.Show()
     End Sub
 
     Private Sub GermanItem_Click(sender As Object, e As EventArgs) Handles GermanItem.Click
@@ -698,13 +706,13 @@ Public Class MainForm2
                 ' dialog was cancelled.
                 If Ficheiro = StringResources.GetString(587027806) Then Exit Sub
 
-                FImportador.MdiParent = Me
-                FImportador.WindowState = FormWindowState.Maximized
-                FImportador.Text = StringResources.GetString(587049175)
-                FImportador.LabelOrigem.Text = StringResources.GetString(587012145)
-                FImportador.LabelDestino.Text = StringResources.GetString(587012145)
-                FImportador.Show()
-                FImportador.CarregarFicheiroAlternativo(Ficheiro)
+                ReportForm3.MdiParent = Me
+                ReportForm3.WindowState = FormWindowState.Maximized
+                ReportForm3.Text = StringResources.GetString(587049175)
+                ReportForm3.Label3.Text = StringResources.GetString(587012145)
+                ReportForm3.UnitLabel.Text = StringResources.GetString(587012145)
+                ReportForm3.Show()
+                ReportForm3.LoadSecondaryReport(Ficheiro)
             End With
 
         Catch ex As Exception
@@ -791,12 +799,12 @@ Public Class MainForm2
                 Inicio = Ficheiro.LastIndexOf(StringResources.GetString(587020229)) + 1
                 Fim = Ficheiro.LastIndexOf(StringResources.GetString(587009927))
 
-                FImportadorMovimentos.MdiParent = Me
-                FImportadorMovimentos.WindowState = FormWindowState.Maximized
-                FImportadorMovimentos.Text = StringResources.GetString(587049304)
-                FImportadorMovimentos.Show()
-                FImportadorMovimentos.TextBoxBanco.Text = Ficheiro.Substring(Inicio, Fim - Inicio)
-                FImportadorMovimentos.Conta = StringResources.GetString(587018317)
+                MonthlyComparisonForm.MdiParent = Me
+                MonthlyComparisonForm.WindowState = FormWindowState.Maximized
+                MonthlyComparisonForm.Text = StringResources.GetString(587049304)
+                MonthlyComparisonForm.Show()
+                MonthlyComparisonForm.StatusLabel.Text = Ficheiro.Substring(Inicio, Fim - Inicio)
+                MonthlyComparisonForm.ReportMode = StringResources.GetString(587018317)
             End With
 
         Catch ex As Exception
@@ -856,12 +864,12 @@ Public Class MainForm2
                 Inicio = Ficheiro.LastIndexOf(StringResources.GetString(587020229)) + 1
                 Fim = Ficheiro.LastIndexOf(StringResources.GetString(587009927))
 
-                FImportadorMovimentos.MdiParent = Me
-                FImportadorMovimentos.WindowState = FormWindowState.Maximized
-                FImportadorMovimentos.Text = StringResources.GetString(587049468)
-                FImportadorMovimentos.Show()
-                FImportadorMovimentos.TextBoxBanco.Text = Ficheiro.Substring(Inicio, Fim - Inicio)
-                FImportadorMovimentos.Conta = StringResources.GetString(587024072)
+                MonthlyComparisonForm.MdiParent = Me
+                MonthlyComparisonForm.WindowState = FormWindowState.Maximized
+                MonthlyComparisonForm.Text = StringResources.GetString(587049468)
+                MonthlyComparisonForm.Show()
+                MonthlyComparisonForm.StatusLabel.Text = Ficheiro.Substring(Inicio, Fim - Inicio)
+                MonthlyComparisonForm.ReportMode = StringResources.GetString(587024072)
             End With
 
         Catch ex As Exception
@@ -884,13 +892,13 @@ Public Class MainForm2
     End Sub
 
     Private Sub OptionsItem_Click(sender As Object, e As EventArgs) Handles OptionsItem.Click
-        FOpcoes.WindowState = FormWindowState.Normal
-        FOpcoes.Show()
+        UpdateForm.WindowState = FormWindowState.Normal
+        UpdateForm.Show()
     End Sub
 
     Private Sub PageSetupItem_Click(sender As Object, e As EventArgs) Handles PageSetupItem.Click
-        FConfigurarPagina.WindowState = FormWindowState.Normal
-        FConfigurarPagina.Show()
+        SettingsForm.WindowState = FormWindowState.Normal
+        SettingsForm.Show()
     End Sub
 
 #End Region
@@ -908,7 +916,7 @@ Public Class MainForm2
     End Sub
 
     Private Sub DeleteRecordItem_Click(sender As Object, e As EventArgs) Handles DeleteRecordItem.Click
-        FApagarRegisto.Show()
+        RangeForm.Show()
     End Sub
 
     ''' <summary>
@@ -922,19 +930,19 @@ Public Class MainForm2
     End Sub
 
     Private Sub LinkItem_Click(sender As Object, e As EventArgs) Handles LinkItem.Click
-        FLigacoes.Show()
+        ItemMaintenanceForm.Show()
     End Sub
 
     Private Sub NewRecordItem_Click(sender As Object, e As EventArgs) Handles NewRecordItem.Click
-        FNovoMovimento.Show()
+        PaymentAllocationForm.Show()
     End Sub
 
     Private Sub SummaryItem_Click(sender As Object, e As EventArgs) Handles SummaryItem.Click
-        FResumo.Show()
+        MonthlyReportForm.Show()
     End Sub
 
     Private Sub InfoItem_Click(sender As Object, e As EventArgs) Handles InfoItem.Click
-        FInformacao.Show()
+        AgreementForm.Show()
     End Sub
 
     Private Sub CheckItem_Click(sender As Object, e As EventArgs) Handles CheckItem.Click
@@ -949,19 +957,19 @@ Public Class MainForm2
     End Sub
 
     Private Sub HelpItem_Click(sender As Object, e As EventArgs) Handles HelpItem.Click
-        FAjuda.Show()
+        MainForm.Show()
     End Sub
 
     Private Sub PrintButtonTwo_Click(sender As Object, e As EventArgs) Handles PrintButtonTwo.Click
-        FAjuda.Show()
+        MainForm.Show()
     End Sub
 
     Private Sub SaveAsButton_Click(sender As Object, e As EventArgs) Handles SaveAsButton.Click
-        FApagarRegisto.Show()
+        RangeForm.Show()
     End Sub
 
     Private Sub CloseItem_Click(sender As Object, e As EventArgs) Handles CloseItem.Click
-        FFecho.Show()
+        EntryForm.Show()
     End Sub
 
     Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
@@ -973,15 +981,15 @@ Public Class MainForm2
     End Sub
 
     Private Sub QuitItem_Click(sender As Object, e As EventArgs) Handles QuitItem.Click
-        FSaida.Show()
+        ReportForm2.Show()
     End Sub
 
     Private Sub SendItem_Click(sender As Object, e As EventArgs) Handles SendItem.Click
-        FEnviar.Show()
+        RecordListForm.Show()
     End Sub
 
     Private Sub LogOutItem_Click(sender As Object, e As EventArgs) Handles LogOutItem.Click
-        FLogin.Show()
+        ProjectListForm.Show()
     End Sub
 
     Private Sub SwitchItem_Click(sender As Object, e As EventArgs) Handles SwitchItem.Click

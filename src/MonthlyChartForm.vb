@@ -531,6 +531,7 @@ Public Class MonthlyChartForm
                                 End If
                             Next
                             NumSerie = NumSerie + 1
+                            cnx.Close()
                         End If
                     Next
                 Else
@@ -614,8 +615,7 @@ Public Class MonthlyChartForm
                                 dtcsG.Close()
                             Next
                             NumSerie = NumSerie + 1
-                            ' This branch closes each year's connection once its twelve months are
-                            ' read.
+                            ' Each year's connection is closed once its twelve months are read.
                             cnx.Close()
                         End If
                     Next
@@ -1084,15 +1084,15 @@ Public Class MonthlyChartForm
         ' The filter dialog runs before drawing. An empty SelectedFilter afterwards means nothing
         ' to draw, and RenderMonthlyTotal reads its first character.
         If Me.ChartSelector.SelectedIndex = 9 Then
-            ObjectProviders.GetFormsInstance().cvo().ShowDialog()
+            ObjectProviders.GetFormsInstance().ItemPickerForm2.ShowDialog()
             If SelectedFilter = String.Empty Then Exit Sub
         End If
 
         ' Cancel stops here. Otherwise ReportMode decides which input RenderYearlyComparison
         ' reads, SelectedFilter or SourceCategory, and that one must be non-empty.
         If Me.ChartSelector.SelectedIndex = 10 Then
-            ObjectProviders.GetFormsInstance().cvp().ShowDialog()
-            If ObjectProviders.GetFormsInstance().cvp().DialogResult = DialogResult.Cancel Then Exit Sub
+            ObjectProviders.GetFormsInstance().ItemPickerForm.ShowDialog()
+            If ObjectProviders.GetFormsInstance().ItemPickerForm.DialogResult = DialogResult.Cancel Then Exit Sub
             If ReportMode = StringResources.GetString(587018317) Then
                 If SelectedFilter = String.Empty Then Exit Sub
             ElseIf SourceCategory = String.Empty Then

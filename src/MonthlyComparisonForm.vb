@@ -572,7 +572,7 @@ Public Class MonthlyComparisonForm
 
                 Select Case .FilterIndex
                     Case 1
-                        Me.C1FlexGrid1.SaveGrid("" + Ficheiro + "", FileFormatEnum.TextCustom, FileFlags.IncludeFixedCells Or FileFlags.VisibleOnly)
+                        Me.C1FlexGrid1.SaveGrid("" + Ficheiro + "", FileFormatEnum.Excel, FileFlags.IncludeFixedCells Or FileFlags.VisibleOnly)
                     Case 2
                         Me.C1FlexGrid1.SaveGrid("" + Ficheiro + "", FileFormatEnum.Excel, FileFlags.IncludeFixedCells Or FileFlags.VisibleOnly)
                 End Select
@@ -585,30 +585,31 @@ Public Class MonthlyComparisonForm
 
     Private Sub OpenButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
         Try
-            ' Only rows with an Id in column 4 open details. The mode picks ABID_print or
-            ' PAID_print, which receives the row's name from column 0 and the Id from column 4.
+            ' Only rows with an Id in column 4 open details. The mode picks the Activo or Passivo
+            ' caption; the movements window receives the row's name from column 0 and the Id from
+            ' column 4.
             If current_printing_row_saved > 0 Then
                 If CStr(C1FlexGrid1(current_printing_row_saved, 4)) <> String.Empty Then
                     If ReportMode = "Activo vs Passivo por Designacao por Periodos" Then
 
-                        My.Forms.ABID_print.MdiParent = My.Forms.T_c
-                        My.Forms.ABID_print.WindowState = FormWindowState.Maximized
-                        My.Forms.ABID_print.Text = "Activo por Designação"
-                        My.Forms.ABID_print.Show()
+                        My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                        My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                        My.Forms.MovementsForm.Text = "Activo por Designação"
+                        My.Forms.MovementsForm.Show()
 
                         With C1FlexGrid1
-                            My.Forms.ABID_print.C1TextBox5.SelectedText = CStr(.Item(current_printing_row_saved, 0))
-                            My.Forms.ABID_print.abrirmovimento(CStr(.Item(current_printing_row_saved, 4)))
+                            My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(current_printing_row_saved, 0))
+                            My.Forms.MovementsForm.LoadMovements(CStr(.Item(current_printing_row_saved, 4)))
                         End With
                     Else
-                        My.Forms.PAID_print.MdiParent = My.Forms.T_c
-                        My.Forms.PAID_print.WindowState = FormWindowState.Maximized
-                        My.Forms.PAID_print.Text = "Passivo por Designação"
-                        My.Forms.PAID_print.Show()
+                        My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                        My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                        My.Forms.MovementsForm.Text = "Passivo por Designação"
+                        My.Forms.MovementsForm.Show()
 
                         With C1FlexGrid1
-                            My.Forms.PAID_print.C1TextBox13.SelectedText = CStr(.Item(current_printing_row_saved, 0))
-                            My.Forms.PAID_print.abrirmovimento(CStr(.Item(current_printing_row_saved, 4)))
+                            My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(current_printing_row_saved, 0))
+                            My.Forms.MovementsForm.LoadMovements(CStr(.Item(current_printing_row_saved, 4)))
                         End With
                     End If
                 End If
@@ -624,7 +625,7 @@ Public Class MonthlyComparisonForm
     End Sub
 
     Private Sub OptionsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
-        My.Forms.OptionsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     Private Sub PreviewMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewMenuItem.Click
@@ -640,8 +641,8 @@ Public Class MonthlyComparisonForm
             If ReportPrintDialog.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
                 ReportDocument.PrinterSettings = ReportPrintDialog.PrinterSettings
                 Me.PreviewDialog.Document = Me.ReportDocument
-                Me.PreviewDialog.Width = My.Forms.T_c.Width
-                Me.PreviewDialog.Height = My.Forms.T_c.Height
+                Me.PreviewDialog.Width = My.Forms.MainForm2.Width
+                Me.PreviewDialog.Height = My.Forms.MainForm2.Height
                 Me.PreviewDialog.Left = 0
                 Me.PreviewDialog.Top = 0
                 Me.PreviewDialog.Show()

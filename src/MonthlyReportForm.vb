@@ -267,7 +267,7 @@ Public Class MonthlyReportForm
     End Sub
 
     Private Sub AbrirResumo_anual(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAboutMenuItem.Click
-        frmResumoporAnoDET.Show()
+        YearSummaryDetailForm.Show()
     End Sub
 
 #Region " Imprimir Lista Resumo "
@@ -292,8 +292,8 @@ Public Class MonthlyReportForm
                     ReportDocument.PrinterSettings = .PrinterSettings
                     ReportDocument.DefaultPageSettings.Landscape = True
                     PreviewForm.Document = ReportDocument
-                    PreviewForm.Width = frmPrincipal.Width
-                    PreviewForm.Height = frmPrincipal.Height
+                    PreviewForm.Width = MainForm2.Width
+                    PreviewForm.Height = MainForm2.Height
                     PreviewForm.Left = 0
                     PreviewForm.Top = 0
                     PreviewForm.Show()
@@ -343,14 +343,14 @@ Public Class MonthlyReportForm
             Cursor = Cursors.WaitCursor
             ' The font name, size and margins are read with GetSetting. The body text size is the
             ' stored size minus 2.
-            lblFonte_Mono = New Font(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltFont0_Nome, "Tahoma"), CSng(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltFont0_Size, frmAvisoPrincipal.vltFont0_SizeD)) - 2, FontStyle.Regular)
-            lblFonte = New Font(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltFont0_Nome, "Tahoma"), CSng(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltFont0_Size, frmAvisoPrincipal.vltFont0_SizeD)) - 2, FontStyle.Bold)
+            lblFonte_Mono = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Tahoma"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)) - 2, FontStyle.Regular)
+            lblFonte = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Tahoma"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)) - 2, FontStyle.Bold)
             font_data = New Font("Tahoma", 8, FontStyle.Italic) : Dim lblFtLagoaC As New Font("Tahoma", 14, FontStyle.Regular)
             Dim lblFtBase5 As New Font("Tahoma", 12, FontStyle.Bold Or FontStyle.Underline)
-            obersavacoes = New Font(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltFont0_Nome, "Tahoma"), CSng(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltFont0_Size, frmAvisoPrincipal.vltFont0_SizeD)) - 2, FontStyle.Bold Or FontStyle.Underline)
+            obersavacoes = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Tahoma"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)) - 2, FontStyle.Bold Or FontStyle.Underline)
             ' vspace is the height of one body text line and sets the step between printed rows.
-            size = e.Graphics.MeasureString("A", lblFonte_Mono) : vspace = CInt(size.Height) : posicao_total = CInt(CSng(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltMargemCima, "0.39")) * 3.94)
-            hspace = CInt(CSng(GetSetting(frmAvisoPrincipal.vltRegCaminho, frmAvisoPrincipal.vltRegSubKey, frmAvisoPrincipal.vltMargemEsquerda, frmAvisoPrincipal.vltFont0_SizeD)) * 3.94)
+            size = e.Graphics.MeasureString("A", lblFonte_Mono) : vspace = CInt(size.Height) : posicao_total = CInt(CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeMargemTopo, "0.39")) * 3.94)
+            hspace = CInt(CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeMargemEsquerda, ReportDataBridge.TamCelulasTamanho)) * 3.94)
             ' linha2 (the right edge) and limite_baixo (the bottom line) are fixed values, not
             ' taken from the page bounds. Both print handlers set Landscape before printing.
             linha = posicao_total : linha2 = 1127 : limite_baixo = 727 : largura = linha2 - hspace
@@ -444,18 +444,18 @@ Public Class MonthlyReportForm
         Try
             ' MouseRow is -1 outside the cells, and the > 0 test also excludes header row 0.
             If intActiveLine > 0 Then
-                frmResumoPrestacoes.MdiParent = frmPrincipal
-                frmResumoPrestacoes.WindowState = FormWindowState.Maximized
-                frmResumoPrestacoes.Text = "Resumos de Contas Mensais"
-                frmResumoPrestacoes.Show()
+                MovementsForm.MdiParent = MainForm2
+                MovementsForm.WindowState = FormWindowState.Maximized
+                MovementsForm.Text = "Resumos de Contas Mensais"
+                MovementsForm.Show()
 
                 ' Inicializar com dados do resumo seleccionado
                 With Me.FlexGrid
 
                     ' The name comes from column 0 and the payee id from column 14 of the row last
                     ' clicked.
-                    frmResumoPrestacoes.txtNomeMov.SelectedText = CStr(.Item(intActiveLine, 0))
-                    frmResumoPrestacoes.DadosResumo(CStr(.Item(intActiveLine, 14)))
+                    MovementsForm.SearchTextBox.SelectedText = CStr(.Item(intActiveLine, 0))
+                    MovementsForm.LoadMovements(CStr(.Item(intActiveLine, 14)))
 
                 End With
             End If

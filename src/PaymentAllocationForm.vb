@@ -823,7 +823,7 @@ Public NotInheritable Class PaymentAllocationForm
                     ClearItemFieldsSP()
                     pcaiva.Focus()
                     If ReportDataBridge.IsGridVisible Then
-                        PaymentsListForm.LoadList()
+                        ReportForm4.LoadGrid()
                     End If
                     UseOnesFlexGrid = Nothing
                 End If
@@ -847,9 +847,9 @@ Public NotInheritable Class PaymentAllocationForm
                 Else
                     pcaiva.Value = Nothing
                     If ReportDataBridge.IsGridVisible Then
-                        For k = PaymentsListForm.ListGrid.Rows.Count - 1 To 1 Step -1
-                            If CInt(PaymentsListForm.ListGrid(k, 0)) = RecordId Then
-                                PaymentsListForm.ListGrid.Rows.Remove(k)
+                        For k = ReportForm4.Grid.Rows.Count - 1 To 1 Step -1
+                            If CInt(ReportForm4.Grid(k, 0)) = RecordId Then
+                                ReportForm4.Grid.Rows.Remove(k)
                             End If
                         Next
                     End If
@@ -901,12 +901,12 @@ Public NotInheritable Class PaymentAllocationForm
         If e.KeyCode = Keys.Enter Then
             Totlal.Focus()
         ElseIf e.KeyCode = Keys.Add Then
-            CMassive.Show()
+            CalculatorForm.Show()
             If pcvalor.Text <> String.Empty Then
-                CMassive.bombcval.Text = CStr(CDbl(pcvalor.Text))
-                CMassive.value(0) = CDbl(pcvalor.Text)
-                CMassive.kont = StringResources.GetString(587021857)
-                CMassive.bombcval.Focus()
+                CalculatorForm.DisplayLabel.Text = CStr(CDbl(pcvalor.Text))
+                CalculatorForm._operands(0) = CDbl(pcvalor.Text)
+                CalculatorForm._copyTarget = StringResources.GetString(587021857)
+                CalculatorForm.DisplayLabel.Focus()
             End If
         End If
     End Sub
@@ -915,12 +915,12 @@ Public NotInheritable Class PaymentAllocationForm
         If e.KeyCode = Keys.Enter Then
             ButSave.Focus()
         ElseIf e.KeyCode = Keys.Add Then
-            CMassive.Show()
+            CalculatorForm.Show()
             If Totlal.Text <> String.Empty Then
-                CMassive.bombcval.Text = CStr(CDbl(Totlal.Text))
-                CMassive.value(0) = CDbl(Totlal.Text)
-                CMassive.kont = StringResources.GetString(587021875)
-                CMassive.bombcval.Focus()
+                CalculatorForm.DisplayLabel.Text = CStr(CDbl(Totlal.Text))
+                CalculatorForm._operands(0) = CDbl(Totlal.Text)
+                CalculatorForm._copyTarget = StringResources.GetString(587021875)
+                CalculatorForm.DisplayLabel.Focus()
             End If
         End If
     End Sub
@@ -960,7 +960,7 @@ Public NotInheritable Class PaymentAllocationForm
     Private Sub ComboTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Combo1.TextChanged
     End Sub
 
-    Private Sub navigateN(sender As Object, e As KeyEventArgs)
+    Private Sub navigateN(sender As Object, e As KeyEventArgs) Handles pcacomb.KeyDown
         Dim I As Integer = 0
         With pcacomb
             If e.KeyCode = Keys.Enter Then
@@ -975,7 +975,7 @@ Public NotInheritable Class PaymentAllocationForm
                     pcvalor.Focus()
                 End If
             ElseIf e.KeyCode = Keys.Add Then
-                t3artqst.Show()
+                ItemListForm.Show()
                 e.SuppressKeyPress = True
             End If
         End With

@@ -148,7 +148,7 @@ Public NotInheritable Class PriceReportForm
     End Sub
 
     Private Sub OpenMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
-        ObjectProviders.GetFormsInstance().SalesMapForm.Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
     End Sub
 
 
@@ -169,8 +169,8 @@ Public NotInheritable Class PriceReportForm
                     Me.PrintPreviewDialog.Document = Me.PrintDocument
                     ' The preview is sized to the main window and placed at the top-left corner.
                     ' Show does not block.
-                    Me.PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm.Width
-                    Me.PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm.Height
+                    Me.PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                    Me.PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                     Me.PrintPreviewDialog.Left = 0 : Me.PrintPreviewDialog.Top = 0 : Me.PrintPreviewDialog.Show()
                 End If
             End With
@@ -212,9 +212,9 @@ Public NotInheritable Class PriceReportForm
             Dim cc_Tfl As SizeF = e.Graphics.MeasureString(" ", cc_Font)
             Dim cc_Lnh As Integer = CInt(cc_Tfl.Height)
             ' Margin settings are treated as millimetres and multiplied by 3.94 to get hundredths
-            ' of an inch. The default 8.25 for MgOp gives CInt(32.505) = 33.
-            Dim cc_Mgs As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), "MgSp", "0.2")) * 3.94) ' Mgsp
-            Dim cc_Mgd As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), "MgOp", "8.25")) * 3.94) ' MgOp
+            ' of an inch. The default 8.25 for the left margin gives CInt(32.505) = 33.
+            Dim cc_Mgs As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021192), "0.2")) * 3.94)
+            Dim cc_Mgd As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587020385), "8.25")) * 3.94)
             Dim cc_PsI_V As Integer = cc_Mgs
             ' cc_Hsh_V starts as the right edge for the column layout and is recomputed below.
             ' Rows stop once the vertical position reaches cc_Lf_h, and the footer sits 25 below
@@ -357,7 +357,7 @@ Public NotInheritable Class PriceReportForm
             ' product rows open the detail view.
             If clickedRow > 0 AndAlso Not CStr(Me.ReportGrid.Item(clickedRow, 8)) = String.Empty Then
                 With ObjectProviders.GetFormsInstance().ItemReportForm
-                    .MdiParent = ObjectProviders.GetFormsInstance().MainForm
+                    .MdiParent = ObjectProviders.GetFormsInstance().MainForm2
                     .WindowState = FormWindowState.Maximized
                     .Text = "Mapa Venda Item"
                     .Show() : ObjectProviders.GetFormsInstance().ItemReportForm.ItemSelector.SelectedText = CStr(Me.ReportGrid.Item(clickedRow, 0))

@@ -8,6 +8,12 @@ Imports System.Windows.Forms
 ''' connections and shows the main editor. This form then closes.
 ''' </summary>
 Public NotInheritable Class ProjectListForm
+
+    ' Secção e chave do registo da última planilha aberta e tópico da ajuda (conteúdo desconhecido)
+    Private Const sNomeUltimaPlanTrab As String = ""
+    Private Const sNomeSecaoUltimoExercicio As String = ""
+    Private Const STR_LINK_TELA_SELECIONA_PLANILHA As String = ""
+
 #Region " Construtor "
 
     Public Sub New()
@@ -106,7 +112,7 @@ Public NotInheritable Class ProjectListForm
 
     Private Sub Seleciona_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Then
-            Help.ShowHelp(Me, ReportDataBridge.gsNomeHelp, HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
+            Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
         End If
     End Sub
 
@@ -157,11 +163,11 @@ Public NotInheritable Class ProjectListForm
                     ' than exactly one affected row ends the program.
                     If DataAccess.Connection.RunNonQuery("Insert into Identificacao (NomeEntidade,SiglaEntidade,Ano,DataInicio,MesRefMaxProcessado,NumPeriodosPorAno,NumFavorecidos,NumVencimentos,NumDescontos,Protecao,IP_Servidor,NumPort_Servidor,PathAplicativo,VersaoBD) values ('" & ReportDataBridge.UserName & "','" & sNomeNovoFin.Replace("'", "''") & "', " & Now.Year & ",'888', " & ReportDataBridge.VersaoBDConfig & ")", String.Empty) = 1 Then
 
-                        ObjectProviders.GetFormsInstance().EditorForm.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
+                        ObjectProviders.GetFormsInstance().MainForm2.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
 
-                        ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Clear()
-                        ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Add(ReportDataBridge.DataSourceName)
-                        ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Text = ReportDataBridge.DataSourceName
+                        ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Clear()
+                        ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Add(ReportDataBridge.DataSourceName)
+                        ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text = ReportDataBridge.DataSourceName
 
                         MessageBox.Show("Planilha " & sNomeNovoFin & " criada com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ltwListaPlanilhas.AddItem("Descrição:" & sNomeNovoFin & vbTab & sAno & vbTab & ReportDataBridge.ReportTitle)
@@ -222,9 +228,9 @@ Public NotInheritable Class ProjectListForm
             With Me.ltwListaPlanilhas
                 If .Row > 0 Then
                     ReportDataBridge.ReportTitle = CStr(Me.ltwListaPlanilhas.Item(Me.ltwListaPlanilhas.Row, 3))
-                    ' The column 0 value is used as the folder name under WorkFolder.
-                    ReportDataBridge.CompanyName = ReportDataBridge.ExportFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)) & "\" & ReportDataBridge.gsNomeArqBD & ".mdb"
-                    ReportDataBridge.ReportFooter = ReportDataBridge.ExportFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)) & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb"
+                    ' The year in column 2 is the folder name under WorkFolder.
+                    ReportDataBridge.CompanyName = ReportDataBridge.ExportFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2)) & "\" & ReportDataBridge.gsNomeArqBD & ".mdb"
+                    ReportDataBridge.ReportFooter = ReportDataBridge.ExportFolder & "\" & CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2)) & "\" & ReportDataBridge.gsNomeArqConfig & ".mdb"
                     ReportDataBridge.UserName = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0))
                     ReportDataBridge.ReportHeader = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 1))
                     ReportDataBridge.DataSourceName = CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2))
@@ -233,8 +239,8 @@ Public NotInheritable Class ProjectListForm
                     ' A non-empty DescricaoPlanilha requires the access dialog. Cancel clears all
                     ' six globals so no partial selection remains.
                     If sDescricaoPlanilhaSelect <> String.Empty Then
-                        ObjectProviders.GetFormsInstance().AccessForm.ShowDialog()
-                        If ObjectProviders.GetFormsInstance().AccessForm.DialogResult = Windows.Forms.DialogResult.Cancel Then
+                        ObjectProviders.GetFormsInstance().PasswordDialog.ShowDialog()
+                        If ObjectProviders.GetFormsInstance().PasswordDialog.DialogResult = Windows.Forms.DialogResult.Cancel Then
                             ReportDataBridge.ReportTitle = Nothing
                             ReportDataBridge.CompanyName = Nothing
                             ReportDataBridge.ReportFooter = Nothing
@@ -247,20 +253,20 @@ Public NotInheritable Class ProjectListForm
                     DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                     DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
-                    ObjectProviders.GetFormsInstance().EditorForm.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
-                    ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Clear()
+                    ObjectProviders.GetFormsInstance().MainForm2.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
+                    ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Clear()
 
                     ' The year list holds column 2 of every row whose column 0 equals the chosen
                     ' one.
                     For Each oRow In ltwListaPlanilhas.Rows
                         If oRow.Index > 0 Then
-                            If CStr(ltwListaPlanilhas(oRow.Index, 0)) = ReportDataBridge.UserName Then ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Items.Add(CStr(ltwListaPlanilhas(oRow.Index, 2)))
+                            If CStr(ltwListaPlanilhas(oRow.Index, 0)) = ReportDataBridge.UserName Then ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Add(CStr(ltwListaPlanilhas(oRow.Index, 2)))
                         End If
                     Next
 
-                    ObjectProviders.GetFormsInstance().EditorForm.cboExercicio.Text = ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2).ToString
-                    ObjectProviders.GetFormsInstance().EditorForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().EditorForm.Show()
+                    ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text = ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2).ToString
+                    ObjectProviders.GetFormsInstance().MainForm2.WindowState = FormWindowState.Maximized
+                    ObjectProviders.GetFormsInstance().MainForm2.Show()
                     ' Saved only after the editor is shown. Load reads these back to preselect the
                     ' row.
                     SaveSetting("Financeiro", sNomeUltimaPlanTrab, "IDPlanilhaAberta", CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)))
@@ -305,7 +311,7 @@ Public NotInheritable Class ProjectListForm
     ''' Shows the same help topic as F1.
     ''' </summary>
     Private Sub btnEdita_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdita.Click
-        System.Windows.Forms.Help.ShowHelp(Me, ReportDataBridge.gsNomeHelp, HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
+        System.Windows.Forms.Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
     End Sub
 
 #End Region

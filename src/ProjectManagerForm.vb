@@ -104,7 +104,7 @@ Public Class ProjectManagerForm
                     Exit Sub
                 End If
 
-                For i = 1 To ProjectCombo.ListCount
+                For i = 0 To ProjectCombo.ListCount - 1
                     If ProjectCombo.GetItemText(i, 1) = CodeTextBox.Text Then
                         MessageBox.Show(StringResources.GetString(587039825), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         CodeTextBox.Focus()
@@ -123,7 +123,7 @@ Public Class ProjectManagerForm
                     Exit Sub
                 End If
 
-                For i = 1 To ProjectCombo.ListCount
+                For i = 0 To ProjectCombo.ListCount - 1
                     ' Names are compared without regard to case.
                     If ProjectCombo.GetItemText(i, IM0).ToUpper() = NameTextBox.Text.ToUpper() Then
                         MessageBox.Show(StringResources.GetString(587039889), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -195,13 +195,13 @@ Public Class ProjectManagerForm
                 ' literal. Success requires exactly one affected row; otherwise the copied files
                 ' remain and the form still closes.
                 If DataAccess.Connection.RunNonQuery(StringResources.GetString(587031841) + ReportDataBridge.UserName.Replace("'", "''") + StringResources.GetString(587031811) + NameTextBox.Text.Replace("'", "''") + StringResources.GetString(587040157) + CStr(Now.Year) + StringResources.GetString(587031829), String.Empty) = 1 Then
-                    My.Forms.MainForm.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportHeader
+                    My.Forms.MainForm2.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportHeader
 
                     ' A new project starts with only the current year listed.
-                    My.Forms.MainForm.YearCombo.Items.Clear()
+                    My.Forms.MainForm2.YearComboBox.Items.Clear()
 
-                    My.Forms.MainForm.YearCombo.Items.Add(ReportDataBridge.DataSourceName)
-                    My.Forms.MainForm.YearCombo.Text = ReportDataBridge.DataSourceName
+                    My.Forms.MainForm2.YearComboBox.Items.Add(ReportDataBridge.DataSourceName)
+                    My.Forms.MainForm2.YearComboBox.Text = ReportDataBridge.DataSourceName
 
                     MessageBox.Show(StringResources.GetString(587039310) + NameTextBox.Text + StringResources.GetString(587039295), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
@@ -229,8 +229,8 @@ Public Class ProjectManagerForm
 
 
                 If t1 <> String.Empty Then
-                    My.Forms.AccessForm.ShowDialog()
-                    If My.Forms.AccessForm.DialogResult = DialogResult.Cancel Then
+                    My.Forms.PasswordDialog.ShowDialog()
+                    If My.Forms.PasswordDialog.DialogResult = DialogResult.Cancel Then
                         ReportDataBridge.CompanyName = t2
                         DataAccess.Connection = New DatabaseHelper(ReportDataBridge.CompanyName)
                         Exit Sub
@@ -248,7 +248,7 @@ Public Class ProjectManagerForm
 
                 all = Directory.GetFiles(ReportDataBridge.ExportFolder + StringResources.GetString(587020229) + ReportDataBridge.UserName, StringResources.GetString(587017881))
 
-                My.Forms.MainForm.YearCombo.Items.Clear()
+                My.Forms.MainForm2.YearComboBox.Items.Clear()
 
                 For Each sll In all
 
@@ -257,19 +257,19 @@ Public Class ProjectManagerForm
                     ' name without the separator makes Substring throw.
                     ReportDataBridge.DataSourceName = sll.Substring(sll.LastIndexOf(StringResources.GetString(587009927)) - 4, 4)
 
-                    My.Forms.MainForm.YearCombo.Items.Add(ReportDataBridge.DataSourceName)
+                    My.Forms.MainForm2.YearComboBox.Items.Add(ReportDataBridge.DataSourceName)
 
                 Next
 
                 ' Four-digit years sort correctly as text, so the last item is the newest year.
                 ' With no files, the index is -1 and nothing is selected.
-                My.Forms.MainForm.YearCombo.Sorted = True
-                My.Forms.MainForm.YearCombo.SelectedIndex = My.Forms.MainForm.YearCombo.Items.Count - 1
+                My.Forms.MainForm2.YearComboBox.Sorted = True
+                My.Forms.MainForm2.YearComboBox.SelectedIndex = My.Forms.MainForm2.YearComboBox.Items.Count - 1
 
                 DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                 DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
-                My.Forms.MainForm.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportHeader
+                My.Forms.MainForm2.Text = StringResources.GetString(587039346) + ReportDataBridge.ReportHeader
 
             ElseIf DeleteRadio.Checked = True Then
                 If DeleteCombo.Text = String.Empty Then

@@ -17,6 +17,49 @@ Partial Public NotInheritable Class RecordListForm
     Const olb_Text6M As Integer = 180
     Const olb_Text12M As Integer = 360
 
+    ' Constantes do programa de cedências (SQL, campos, legendas e mensagens de conteúdo desconhecido)
+    Const gc_Sql_CedintePend As String = ""
+    Const gc_sql_editarCedintePend As String = ""
+    Const gc_sql_editarCedintePend_NPeriodo As String = ""
+    Const gc_sql_editarCedintePend4 As String = ""
+    Const gc_sql_remCedEntrega As String = ""
+    Const gc_sql_remCedEntrega2 As String = ""
+    Const gc_sql_Plano As String = ""
+    Const gc_sql_Plano2b As String = ""
+    Const gc_sql_Plano2c As String = ""
+    Const gc_sql_Itens As String = ""
+    Const gc_Prazo As String = ""
+    Const gc_data As String = ""
+    Const gc_Nome_Cli As String = ""
+    Const gc_id As String = ""
+    Const gc_Item As String = ""
+    Const gc_obj_TextPreco As String = ""
+    Const gc_dbQdevolv As String = ""
+    Const gc_DbQtdFalta As String = ""
+    Const olc_Prazo1 As String = ""
+    Const olc_Prazo7 As String = ""
+    Const olc_Prazo14 As String = ""
+    Const olc_Prazo30 As String = ""
+    Const olc_Prazo60 As String = ""
+    Const olc_Prazo90 As String = ""
+    Const olc_Prazo180 As String = ""
+    Const olc_DateLong As String = ""
+    Const gc_Msg_EditCedREmpt As String = ""
+    Const gc_err_EditCedREmpt As String = ""
+    Const gc_Msg_CanRemEnt As String = ""
+    Const gc_Msg_CanRemEnt2 As String = ""
+    Const gc_err_CanRemCedEnt As String = ""
+    Const gc_ER_AlterarPendenteMac As String = ""
+    Const gc_err_AlterarGeral As String = ""
+    Const gc_final_Msg As String = ""
+    Const gc_Msg_QtTitle As String = ""
+    Const gc_Msg_descTitle As String = ""
+    Const ReportCedinte As String = ""
+    Const HelpCedintes As String = ""
+    ' Separador das colunas no AddItem da grelha e formato dos valores
+    Const gc_deli As String = vbTab
+    Const olc_MoneyNumber2 As String = "#,##0.00"
+
 
     '
     Private FirstPage% ' Hold beginning page to print for preview
@@ -209,7 +252,7 @@ Partial Public NotInheritable Class RecordListForm
 
     End Sub
 
-    Private Sub EliminarToolStripButtonHist_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
+    Private Sub EliminarToolStripButtonHist_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim vL_RowsAffected As Long = 0
 
@@ -286,7 +329,7 @@ Partial Public NotInheritable Class RecordListForm
 
     End Sub
 
-    Private Sub AdicionarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
+    Private Sub AdicionarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click, OpenMenuItem.Click
 
         F_CedintesAddEdit.Show()
 
@@ -304,8 +347,8 @@ Partial Public NotInheritable Class RecordListForm
 
                 Me.PrintDocument.PrinterSettings = Me.PrintDialog.PrinterSettings
                 Me.PrintPreviewDialog.Document = Me.PrintDocument
-                Me.PrintPreviewDialog.Width = Main.Width
-                Me.PrintPreviewDialog.Height = Main.Height
+                Me.PrintPreviewDialog.Width = MainForm2.Width
+                Me.PrintPreviewDialog.Height = MainForm2.Height
                 Me.PrintPreviewDialog.Left = 0
                 Me.PrintPreviewDialog.Top = 0
                 Me.PrintPreviewDialog.Show()
@@ -318,7 +361,7 @@ Partial Public NotInheritable Class RecordListForm
 
     Private Sub AjudaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
 
-        Help.ShowHelp(Me, HELPFILE, HelpNavigator.TopicId, CStr(HelpCedintes))
+        Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, CStr(HelpCedintes))
 
     End Sub
     Private Sub PrintToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
@@ -357,20 +400,20 @@ Partial Public NotInheritable Class RecordListForm
 
             Me.Cursor = Cursors.WaitCursor
 
-            LineFont = New Font(GetSetting(OrValorPrint, OrPrintFont, StringResources.GetString(587021271), OrFontNome), CSng(GetSetting(OrValorPrint, OrPrintFont, StringResources.GetString(587021220), OrFontSize)), FontStyle.Regular)
-            LineFontItalic = New Font(OrFontNome, 8, FontStyle.Italic)
-            BoldFontPrintTitle = New Font(OrFontNome, 14, FontStyle.Regular)
+            LineFont = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, StringResources.GetString(587021271), ReportDataBridge.FontName), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, StringResources.GetString(587021220), ReportDataBridge.TamCelulasTamanho)), FontStyle.Regular)
+            LineFontItalic = New Font(ReportDataBridge.FontName, 8, FontStyle.Italic)
+            BoldFontPrintTitle = New Font(ReportDataBridge.FontName, 14, FontStyle.Regular)
 
-            LineBoldFontUlineLargest = New Font(OrFontNome, 12, (FontStyle.Bold Or FontStyle.Underline))
-            LineBoldFont = New Font(OrFontNome, 11, FontStyle.Regular)
-            LineBoldFontUlineLarger = New Font(GetSetting(OrValorPrint, OrPrintFont, StringResources.GetString(587021271), OrFontNome), CSng(GetSetting(OrValorPrint, OrPrintFont, StringResources.GetString(587021220), OrFontSize)), (FontStyle.Bold Or FontStyle.Underline))
+            LineBoldFontUlineLargest = New Font(ReportDataBridge.FontName, 12, (FontStyle.Bold Or FontStyle.Underline))
+            LineBoldFont = New Font(ReportDataBridge.FontName, 11, FontStyle.Regular)
+            LineBoldFontUlineLarger = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, StringResources.GetString(587021271), ReportDataBridge.FontName), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, StringResources.GetString(587021220), ReportDataBridge.TamCelulasTamanho)), (FontStyle.Bold Or FontStyle.Underline))
 
-            pSize = e.Graphics.MeasureString(ScrChar, LineFont)
+            pSize = e.Graphics.MeasureString(StringResources.GetString(587021245), LineFont)
             LineFontHeigth = pSize.Height
 
             'IMPRIMIR TITULO E CASA-ADDRESS
-            RideMargin = CInt(CSng(GetSetting(OrValorPrint, OrPrintFont, OrMarginLeft, OrMargemLePadrao)) * 3.94)
-            LeftPos = CInt((CDbl(GetSetting(OrValorPrint, OrPrintFont, OrMarginRight, OrFontSize)) + 5) * 3.94)
+            RideMargin = CInt(CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeMargemTopo, ReportDataBridge.TamMargemTopo)) * 3.94)
+            LeftPos = CInt((CDbl(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeMargemEsquerda, ReportDataBridge.TamCelulasTamanho)) + 5) * 3.94)
 
             'espaçamento entre a borda e o título
             BottonPos = RideMargin
@@ -390,10 +433,10 @@ Partial Public NotInheritable Class RecordListForm
             RightPos = vFlt_TempWidth - LeftPos
             'print title
             e.Graphics.DrawString(ReportCedinte, BoldFontPrintTitle, Brushes.Black, LeftPos, BottonPos)
-            BottonPos = BottonPos + CInt(e.Graphics.MeasureString(ScrChar, BoldFontPrintTitle).Height)
+            BottonPos = BottonPos + CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), BoldFontPrintTitle).Height)
 
             e.Graphics.DrawString(ReportDataBridge.ReportHeader, LineBoldFontUlineLargest, Brushes.Black, LeftPos, BottonPos)
-            BottonPos = BottonPos + 2 * CInt(e.Graphics.MeasureString(ScrChar, LineBoldFontUlineLargest).Height)
+            BottonPos = BottonPos + 2 * CInt(e.Graphics.MeasureString(StringResources.GetString(587021245), LineBoldFontUlineLargest).Height)
             'alinhamento das colunas à esquerda
             ' Para as colunas alinhadas à esquerda simplesmente temos que desenhar as strings, uma após outra.
             'descrição do negócio
@@ -438,8 +481,8 @@ Partial Public NotInheritable Class RecordListForm
 
                 If BottonPos >= vFlt_TempHeight Then
 
-                    e.Graphics.DrawString(AndaNaFolh, LineFontItalic, Brushes.Black, LeftPos, vFlt_TempHeight + 25)
-                    e.Graphics.DrawString(ReportPagina & CStr(pPage), LineFontItalic, Brushes.Black, vFlt_TempWidth - e.Graphics.MeasureString(ReportPagina & CStr(pPage), LineFontItalic).Width, vFlt_TempHeight + 25)
+                    e.Graphics.DrawString(StringResources.GetString(587013732), LineFontItalic, Brushes.Black, LeftPos, vFlt_TempHeight + 25)
+                    e.Graphics.DrawString(StringResources.GetString(587020429) & CStr(pPage), LineFontItalic, Brushes.Black, vFlt_TempWidth - e.Graphics.MeasureString(StringResources.GetString(587020429) & CStr(pPage), LineFontItalic).Width, vFlt_TempHeight + 25)
                     e.HasMorePages = True
                     Return
 
@@ -447,8 +490,8 @@ Partial Public NotInheritable Class RecordListForm
 
             Next row
 
-            e.Graphics.DrawString(AndaNaFolh, LineFontItalic, Brushes.Black, LeftPos, vFlt_TempHeight + 25)
-            e.Graphics.DrawString(ReportPagina & CStr(pPage), LineFontItalic, Brushes.Black, vFlt_TempWidth - e.Graphics.MeasureString(ReportPagina & CStr(pPage), LineFontItalic).Width, vFlt_TempHeight + 25)
+            e.Graphics.DrawString(StringResources.GetString(587013732), LineFontItalic, Brushes.Black, LeftPos, vFlt_TempHeight + 25)
+            e.Graphics.DrawString(StringResources.GetString(587020429) & CStr(pPage), LineFontItalic, Brushes.Black, vFlt_TempWidth - e.Graphics.MeasureString(StringResources.GetString(587020429) & CStr(pPage), LineFontItalic).Width, vFlt_TempHeight + 25)
             e.HasMorePages = False
 
             ' Put printing indexes back to initial state.

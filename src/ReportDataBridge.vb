@@ -28,6 +28,9 @@ Friend Module ReportDataBridge
     Public gsNomeArqBD, gsNomeArqConfig, gsNomeArqAux, gsNomePlanilha, gsNomeHelp As String
     Public VersaoBDConfig As Integer
 
+    ' Formato das datas gravadas em tblStatus_contas_pagas (listagem dos resumos anuais)
+    Public gVarGobal As String = String.Empty
+
     Public Sub ShowRecordsInGrid(costCenterCode As String)
         Dim reader As OleDbDataReader = Nothing
 

@@ -472,7 +472,7 @@ Public Class ReportForm
 #Region "Menu ContextMenu"
 
     Private Sub ShowFormMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowFormMenuItem.Click
-        ObjectProviders.GetFormsInstance().BarHomeMenu.Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
 
     End Sub
 
@@ -501,8 +501,8 @@ Public Class ReportForm
                 PrintDocument.DefaultPageSettings.Landscape = True
 
                 PrintPreviewDialog.Document = PrintDocument
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().BarHomeMargen.Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().BarHomeMargen.Height
+                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
                 PrintPreviewDialog.Show()
@@ -720,14 +720,14 @@ Public Class ReportForm
         Try
 
             If selectedRow > 0 AndAlso selectedRow < Me.Grid.Rows.Count AndAlso Not (CStr(Me.Grid.Item(selectedRow, 7)) = String.Empty) Then
-                ObjectProviders.GetFormsInstance().TransactionForm.MdiParent = ObjectProviders.GetFormsInstance().BarHomeMargen
-                ObjectProviders.GetFormsInstance().TransactionForm.WindowState = FormWindowState.Maximized
-                ObjectProviders.GetFormsInstance().TransactionForm.Text = StringResources.GetString(587020583)
-                ObjectProviders.GetFormsInstance().TransactionForm.Show()
+                ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
+                ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
+                ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587020583)
+                ObjectProviders.GetFormsInstance().MovementsForm.Show()
 
                 With Me.Grid
-                    ObjectProviders.GetFormsInstance().TransactionForm.DescriptionBox.SelectedText = CStr(.Item(selectedRow, 0))
-                    ObjectProviders.GetFormsInstance().TransactionForm.LoadTransaction(CStr(.Item(selectedRow, 7)))
+                    ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(.Item(selectedRow, 0))
+                    ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(.Item(selectedRow, 7)))
                 End With
             End If
 

@@ -412,7 +412,7 @@ Public Class ReportForm10
     End Sub
 
     Private Sub FormsMenuItem_Click(sender As Object, e As EventArgs) Handles FormsMenuItem.Click
-        ObjectProviders.GetFormsInstance().ReportsForm.Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
     End Sub
 
     Private Sub PreviewMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewMenuItem.Click
@@ -432,8 +432,8 @@ Public Class ReportForm10
                 If .ShowDialog <> DialogResult.Cancel Then
                     ReportDocument.PrinterSettings = PrintDialogInstance.PrinterSettings
                     PrintPreviewDialogInstance.Document = ReportDocument
-                    PrintPreviewDialogInstance.Width = ObjectProviders.GetFormsInstance().MainForm.Width
-                    PrintPreviewDialogInstance.Height = ObjectProviders.GetFormsInstance().MainForm.Height
+                    PrintPreviewDialogInstance.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                    PrintPreviewDialogInstance.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                     PrintPreviewDialogInstance.Left = 0
                     PrintPreviewDialogInstance.Top = 0
                     PrintPreviewDialogInstance.Show()
@@ -499,8 +499,8 @@ Public Class ReportForm10
             Dim alturalinha As Integer = CInt(altura_da_linha.Height)
 
             '-- Margens ajustáveis
-            Dim margem_sup As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), "margsupx", StringResources.GetString(587021208))) * 3.94)
-            Dim margem_esq As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), "margesqx", StringResources.GetString(587021236))) * 3.94)
+            Dim margem_sup As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021192), StringResources.GetString(587021208))) * 3.94)
+            Dim margem_esq As Integer = CInt(CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587020385), StringResources.GetString(587021236))) * 3.94)
 
             ' Both margins come from saved settings in millimetres and are multiplied by 3.94 to
             ' get page units. For example, 10 mm becomes 39.
@@ -625,7 +625,7 @@ Public Class ReportForm10
             If linhacmenu > 0 Then
                 If CStr(ResultGrid(linhacmenu, 3)) <> String.Empty Then
 
-                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm
+                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
                     ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
                     ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587020583)
                     ObjectProviders.GetFormsInstance().MovementsForm.Show()

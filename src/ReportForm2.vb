@@ -173,10 +173,11 @@ Public Class ReportForm2
                 If g.Rows.Count > 1 Then
 
                     ' When there is a previous balance, it is appended as an extra last row with
-                    ' its amount in column 3. When there is none, the last movement's balance is
-                    ' just its own payment minus receipt.
+                    ' its amount in column 3 and as its balance in column 5. When there is none,
+                    ' the last movement's balance is just its own payment minus receipt.
                     If TotalAnterior <> 0 Then
                         DataGrid.AddItem("Saldo Anterior" & vbTab & vbTab & vbTab & Format(TotalAnterior, "###,###,###,##0.00"))
+                        g(g.Rows.Count - 1, 5) = TotalAnterior
                     Else
                         g(g.Rows.Count - 1, 5) = CDbl(g(g.Rows.Count - 1, 3)) - CDbl(g(g.Rows.Count - 1, 4))
                     End If
@@ -191,7 +192,6 @@ Public Class ReportForm2
 
             End If
 
-            ' This is skipped if an exception occurs above, which leaves Redraw off.
             g.Redraw = reRender
 
             DataAccess.ActiveConnection.CloseConnection()
@@ -205,6 +205,7 @@ Public Class ReportForm2
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            DataGrid.Redraw = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
 
@@ -401,8 +402,8 @@ Public Class ReportForm2
     ''' </summary>
     Private Sub ReportForm2_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
-        ObjectProviders.GetFormsInstance().cua.Close()
-        ObjectProviders.GetFormsInstance().cus.Close()
+        ObjectProviders.GetFormsInstance().FindForm.Close()
+        ObjectProviders.GetFormsInstance().SearchForm2.Close()
 
     End Sub
 
@@ -717,7 +718,7 @@ Public Class ReportForm2
 
     ''' <summary>
     ''' Uses the same document and counters as printing. The preview is non-modal and sized like
-    ''' cvh.
+    ''' MainForm2.
     ''' </summary>
     Private Sub VisualizarPräviaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewMenuItem.Click
 
@@ -737,8 +738,8 @@ Public Class ReportForm2
                     ReportDocument.PrinterSettings = .PrinterSettings
                     PreviewDialog.Document = ReportDocument
 
-                    PreviewDialog.Width = ObjectProviders.GetFormsInstance().cvh.Width
-                    PreviewDialog.Height = ObjectProviders.GetFormsInstance().cvh.Height
+                    PreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                    PreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                     PreviewDialog.Left = 0
                     PreviewDialog.Top = 0
 
@@ -758,7 +759,7 @@ Public Class ReportForm2
 
     Private Sub FichAnalMensaisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListMenuItem.Click
 
-        ObjectProviders.GetFormsInstance().cui.Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
 
     End Sub
 
@@ -773,10 +774,10 @@ Public Class ReportForm2
             g = DataGrid
             ' Row 0 is the header, and rows with an empty column 0 cannot be edited.
             If row_atual > 0 AndAlso CStr(g.Item(row_atual, 0)) <> String.Empty Then
-                ObjectProviders.GetFormsInstance().cvv.Show()
-                ObjectProviders.GetFormsInstance().cvv.__nfbc9037c7db9d0eda54261a9.Value = CStr(g.Item(row_atual, 0))
-                ObjectProviders.GetFormsInstance().cvv.wh(CInt(ObjectProviders.GetFormsInstance().cvv.__nfbc9037c7db9d0eda54261a9.Text))
-                ObjectProviders.GetFormsInstance().cvv.TopLevel = True
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.Show()
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Value = CStr(g.Item(row_atual, 0))
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.GetOffSetRoW(CInt(ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Text))
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.TopLevel = True
             End If
             g = Nothing
 
@@ -812,10 +813,10 @@ Public Class ReportForm2
 
             If g.Row > 0 Then
 
-                ObjectProviders.GetFormsInstance().cvv.Show()
-                ObjectProviders.GetFormsInstance().cvv.__nfbc9037c7db9d0eda54261a9.Value = CStr(g.Item(g.Row, 0))
-                ObjectProviders.GetFormsInstance().cvv.wh(CInt(ObjectProviders.GetFormsInstance().cvv.__nfbc9037c7db9d0eda54261a9.Text))
-                ObjectProviders.GetFormsInstance().cvv.TopLevel = True
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.Show()
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Value = CStr(g.Item(g.Row, 0))
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.GetOffSetRoW(CInt(ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Text))
+                ObjectProviders.GetFormsInstance().PaymentAllocationForm.TopLevel = True
 
             End If
             g = Nothing
@@ -883,7 +884,7 @@ Public Class ReportForm2
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchButton.Click
 
-        ObjectProviders.GetFormsInstance().cua.Show()
+        ObjectProviders.GetFormsInstance().FindForm.Show()
 
     End Sub
 
@@ -1040,7 +1041,7 @@ Public Class ReportForm2
     End Sub
 
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportButton.Click
-        ObjectProviders.GetFormsInstance().cus.Show()
+        ObjectProviders.GetFormsInstance().SearchForm2.Show()
     End Sub
 
 End Class

@@ -8,7 +8,7 @@ Partial Class ReportForm3
     Friend WithEvents OkButton As System.Windows.Forms.Button
     Friend WithEvents AmountLabel As System.Windows.Forms.Label
     Friend WithEvents UnitLabel As System.Windows.Forms.Label
-    Friend WithEvents QuantityEdit As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents C1NumericEdit2 As C1.Win.C1Input.C1NumericEdit
     Friend WithEvents PageCombo As C1.Win.C1List.C1Combo
     Friend WithEvents ComboLabel As System.Windows.Forms.Label
     Friend Shadows WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip

@@ -11,7 +11,7 @@ Partial Public NotInheritable Class ReportForm3
         Try
 
 
-            If GetLabel3().Text = StringResources.GetString(587012208) Then
+            If Label3.Text = StringResources.GetString(587012208) Then
                 condicao = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020229) & e & StringResources.GetString(587016711)
             Else
                 condicao = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & ReportDataBridge.UserName & StringResources.GetString(587020229) & e & StringResources.GetString(587017051)
@@ -23,11 +23,11 @@ Partial Public NotInheritable Class ReportForm3
             con1.Open()
             comando.Connection = con1
 
-            If GetC1FlexGrid2().Rows.Count > 1 Then
-                primeiraGrade = GetC1FlexGrid2()
+            If C1FlexGrid1.Rows.Count > 1 Then
+                primeiraGrade = C1FlexGrid1
 
                 For linha = 1 To primeiraGrade.Rows.Count - 1
-                    If GetLabel3().Text = StringResources.GetString(587012208) Then
+                    If Label3.Text = StringResources.GetString(587012208) Then
                         comando.CommandText = StringResources.GetString(587025287) & primeiraGrade(linha, 2) & StringResources.GetString(587009973) & Replace(primeiraGrade(linha, 3), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 4), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 5), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 6), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 7), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 8), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 9), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 10), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 11), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 12), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 13), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 14), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(primeiraGrade(linha, 1), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009944)
 
                     Else
@@ -40,11 +40,11 @@ Partial Public NotInheritable Class ReportForm3
 
             End If
 
-            If GetC1FlexGrid3().Rows.Count > 1 Then
-                segundaGrade = GetC1FlexGrid3()
+            If C1FlexGrid3.Rows.Count > 1 Then
+                segundaGrade = C1FlexGrid3
 
                 For linha = 1 To segundaGrade.Rows.Count - 1
-                    If GetLabel3().Text = StringResources.GetString(587012208) Then
+                    If Label3.Text = StringResources.GetString(587012208) Then
                         comando.CommandText = StringResources.GetString(587024712) & segundaGrade(linha, 2) & StringResources.GetString(587009973) & Replace(segundaGrade(linha, 3), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 4), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 5), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 6), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 7), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 8), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 9), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 10), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 11), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 12), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 13), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 14), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009935) & Replace(segundaGrade(linha, 1), StringResources.GetString(587009983), StringResources.GetString(587009927)) & StringResources.GetString(587009944)
 
                     Else

@@ -2,7 +2,7 @@ Partial Public NotInheritable Class ReportForm3
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Rows whose "Credito" starts with the marker go to flxmov01 and the rest to C1FlexGrid3, each
+    ''' Rows whose "Credito" starts with the marker go to C1FlexGrid1 and the rest to C1FlexGrid3, each
     ''' with its own total of "Valor". Errors are shown in a message box, not rethrown.
     ''' </summary>
     Sub LoadPrimaryReport(ByVal e As String)
@@ -19,6 +19,7 @@ Partial Public NotInheritable Class ReportForm3
         Try
             ClearPrimaryGrid()
             ClearSecondaryGrid()
+            C1FlexGrid1.Rows.Count = 1 : C1FlexGrid3.Rows.Count = 1
             ' Report name is the file name without folder or extension, e.g.
             ' "C:\dados\orcamento.mdb" gives "orcamento". With no dot, or a dot before the last
             ' backslash, Substring throws and the Catch reports it.
@@ -49,7 +50,7 @@ Partial Public NotInheritable Class ReportForm3
                             StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_01"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_02"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_03"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_04"))),
                             StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_05"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_06"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_07"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_08"))),
                             StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_09"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_10"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_11"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_12")))}
-                        flxmov01.AddItem(String.Concat(dec))
+                        C1FlexGrid1.AddItem(String.Concat(dec))
                         ' The total is built only from "Valor", never from the twelve monthly
                         ' values.
                         stotentrada = stotentrada + CDbl(reader.Item("Valor"))
@@ -69,6 +70,7 @@ Partial Public NotInheritable Class ReportForm3
                 ' previous totals on screen.
                 Label6.Text = Format(stotentrada, StringResources.GetString(587020421))
                 TitleLabel.Text = Format(stotsaida, StringResources.GetString(587020421))
+                _accumulatedTotal = stotentrada : _runningTotal = stotsaida
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -93,6 +95,7 @@ Partial Public NotInheritable Class ReportForm3
         Try
             ClearPrimaryGrid()
             ClearSecondaryGrid()
+            C1FlexGrid1.Rows.Count = 1 : C1FlexGrid3.Rows.Count = 1
 
             rmnome = e.LastIndexOf("\") + 1
             npos = e.LastIndexOf(".")
@@ -117,7 +120,7 @@ Partial Public NotInheritable Class ReportForm3
                             StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_05"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_06"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_07"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_08"))),
                             StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_09"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_10"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_11"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Mes_12")))}
 
-                        flxmov01.AddItem(String.Concat(dec))
+                        C1FlexGrid1.AddItem(String.Concat(dec))
                         stotentrada = stotentrada + CDbl(reader.Item("Valor"))
                     Else
                         dec = {DatabaseHelpers.GetTextFromQuery(CStr(reader.Item("BddCod_e"))), StringResources.GetString(587013637), CStr(CDbl(reader.Item("Valor"))), StringResources.GetString(587013637), CStr(reader.Item("BddCod_e")),
@@ -132,6 +135,7 @@ Partial Public NotInheritable Class ReportForm3
                     ' sums; if a row throws, they show the sums up to the last good row.
                     Label6.Text = Format(stotentrada, StringResources.GetString(587020421))
                     TitleLabel.Text = Format(stotsaida, StringResources.GetString(587020421))
+                    _accumulatedTotal = stotentrada : _runningTotal = stotsaida
                 End While
 
 
@@ -143,7 +147,7 @@ Partial Public NotInheritable Class ReportForm3
 
 
     ''' <summary>
-    ''' Resets rows 0 to 11 of C1FlexGrid2, not flxmov01. The grid needs at least 12 rows and 3
+    ''' Resets rows 0 to 11 of C1FlexGrid2, not C1FlexGrid1. The grid needs at least 12 rows and 3
     ''' columns or the indexer throws.
     ''' </summary>
     Sub ClearPrimaryGrid()
@@ -175,23 +179,23 @@ Partial Public NotInheritable Class ReportForm3
             If drselcon1.HasRows Then
                 ' Lists are cleared only when the query returns rows, so an empty result leaves
                 ' the old items.
-                cmbcon01.ClearItems()
+                C1Combo1.ClearItems()
                 PageCombo.ClearItems()
-                cmbcon01.AddItemTitles("Cart„o|Banco|Codigo")
-                PageCombo.AddItemTitles("Cart„o|Banco|Codigo")
+                C1Combo1.AddItemTitles("Cartão|Banco|Codigo")
+                PageCombo.AddItemTitles("Cartão|Banco|Codigo")
                 While drselcon1.Read
                     campo = CStr(drselcon1(StringResources.GetString(587010788)))
                     ' Rows whose type matches neither value are skipped.
                     Select Case campo
                         Case StringResources.GetString(587010695)
-                            cmbcon01.AddItem(CStr(drselcon1(StringResources.GetString(587012208))) & ";" & CStr(drselcon1("Credito")))
+                            C1Combo1.AddItem(CStr(drselcon1(StringResources.GetString(587012208))) & ";" & CStr(drselcon1("Credito")))
                         Case StringResources.GetString(587010867)
                             PageCombo.AddItem(CStr(drselcon1(StringResources.GetString(587012208))) & ";" & CStr(drselcon1("Credito")))
                     End Select
                 End While
             End If
             DataAccess.Connection.CloseConnection()
-            ' Sizes flxmov01 and C1FlexGrid3, not the two lists.
+            ' Sizes C1FlexGrid1 and C1FlexGrid3, not the two lists.
             FitLookupGridColumns()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -210,15 +214,15 @@ Partial Public NotInheritable Class ReportForm3
         Try
             drselcon1 = DataAccess.Connection.QueryReader(StringResources.GetString(587023892))
             If drselcon1.HasRows Then
-                cmbcon01.ClearItems()
+                C1Combo1.ClearItems()
                 PageCombo.ClearItems()
-                cmbcon01.AddItemTitles("Cartao|Conta")
+                C1Combo1.AddItemTitles("Cartao|Conta")
                 PageCombo.AddItemTitles("Cartao|Conta")
                 While drselcon1.Read
                     campo = CStr(drselcon1(StringResources.GetString(587010788)))
                     Select Case campo
                         Case StringResources.GetString(587010695)
-                            cmbcon01.AddItem(CStr(drselcon1(StringResources.GetString(587012145))) & ";" & CStr(drselcon1("BddCod_e")))
+                            C1Combo1.AddItem(CStr(drselcon1(StringResources.GetString(587012145))) & ";" & CStr(drselcon1("BddCod_e")))
                         Case StringResources.GetString(587010867)
                             PageCombo.AddItem(CStr(drselcon1(StringResources.GetString(587012145))) & ";" & CStr(drselcon1("BddCod_e")))
                     End Select
@@ -264,7 +268,7 @@ Partial Public NotInheritable Class ReportForm3
     End Sub
 
     Sub FitLookupGridColumns()
-        With flxmov01
+        With C1FlexGrid1
             Dim factor As Single = 0
             ' Column 1 gets 30% and column 0 the rest less 3. At width 500: 150 and 347.
             factor = .Width / 100

@@ -9,15 +9,15 @@ Partial Public NotInheritable Class ReportForm3
     ''' <summary>
     ''' Clears all twelve month rows and the amount so a new entry can begin.
     ''' </summary>
-    Private Sub ClearEntryForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearEntryForm(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton10.Click
 
         Dim index As Integer
 
         OkButton.Text = StringResources.GetString(587024031)
 
         ' habilita criação de categoria
-        ValueInput.Enabled = True
-        ValueInput.Value = Nothing
+        C1NumericEdit2.Enabled = True
+        C1NumericEdit2.Value = Nothing
 
         ' prepara flex de ensaios
         For index = 0 To 11
@@ -25,7 +25,7 @@ Partial Public NotInheritable Class ReportForm3
             ' value.
             Grid(index, 1) = False
             Grid(index, 2) = Nothing
-            ValueInput.Focus()
+            C1NumericEdit2.Focus()
         Next
 
     End Sub
@@ -34,7 +34,7 @@ Partial Public NotInheritable Class ReportForm3
     ''' Works in two modes chosen by the button text. One overwrites the row at _currentRow, and the
     ''' other appends a new cost centre row. Month columns are 3 to 14, month index plus 3.
     ''' </summary>
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
 
         Dim index As Integer
 
@@ -44,13 +44,13 @@ Partial Public NotInheritable Class ReportForm3
             If OkButton.Text = StringResources.GetString(587024085) Then
 
                 ' verifica se coeficiente foi informado
-                If ValueInput.Text = String.Empty Then
+                If C1NumericEdit2.Text = String.Empty Then
                     MessageBox.Show(StringResources.GetString(587024037), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ValueInput.Focus()
+                    C1NumericEdit2.Focus()
                     Exit Sub
-                ElseIf ValueInput.Text = 0 Then
+                ElseIf C1NumericEdit2.Text = 0 Then
                     MessageBox.Show(StringResources.GetString(587024037), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ValueInput.Focus()
+                    C1NumericEdit2.Focus()
                     Exit Sub
                 End If
 
@@ -65,7 +65,8 @@ Partial Public NotInheritable Class ReportForm3
                 ' acrescenta item na matriz
                 With C1FlexGrid3
                     ' descrição da categoria
-                    .Item(_currentRow, 1) = ValueInput.Text
+                    _runningTotal -= CDbl(.Item(_currentRow, 1))
+                    .Item(_currentRow, 1) = C1NumericEdit2.Text
                     ' Unchecked months are stored as 0, which OnGridRowSelected reads back as
                     ' unchecked.
                     For index = 0 To 11
@@ -75,15 +76,15 @@ Partial Public NotInheritable Class ReportForm3
                 End With
 
                 ' incrementa total de coficientes
-                _runningTotal += ValueInput.Text
+                _runningTotal += C1NumericEdit2.Text
                 TitleLabel.Text = Format(_runningTotal, StringResources.GetString(587020421))
 
                 PageCombo.SelectedIndex = -1
                 Call ClearSecondaryGrid()
                 Call PageCombo.Focus()
 
-                ValueInput.Enabled = False
-                ActionLabel.Text = StringResources.GetString(587024031)
+                C1NumericEdit2.Enabled = False
+                OkButton.Text = StringResources.GetString(587024031)
 
                 ' habilita criação de novas categorias
                 Call FitLookupGridColumns()
@@ -112,13 +113,13 @@ Partial Public NotInheritable Class ReportForm3
                 End With
 
                 ' verifica se coeficiente foi informado
-                If ValueInput.Text = String.Empty Then
+                If C1NumericEdit2.Text = String.Empty Then
                     MessageBox.Show(StringResources.GetString(587024037), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ValueInput.Focus()
+                    C1NumericEdit2.Focus()
                     Exit Sub
-                ElseIf ValueInput.Text = 0 Then
+                ElseIf C1NumericEdit2.Text = 0 Then
                     MessageBox.Show(StringResources.GetString(587024037), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ValueInput.Focus()
+                    C1NumericEdit2.Focus()
                     Exit Sub
                 End If
 
@@ -132,7 +133,7 @@ Partial Public NotInheritable Class ReportForm3
                 With C1FlexGrid3
                     ' The separator splits the text into columns 0, 1 and 2, which are the code,
                     ' the amount and the second list column.
-                    .AddItem(PageCombo.GetItemText(PageCombo.SelectedIndex, 0) & StringResources.GetString(587013637) & ValueInput.Text & StringResources.GetString(587013637) & PageCombo.GetItemText(PageCombo.SelectedIndex, 1))
+                    .AddItem(PageCombo.GetItemText(PageCombo.SelectedIndex, 0) & StringResources.GetString(587013637) & C1NumericEdit2.Text & StringResources.GetString(587013637) & PageCombo.GetItemText(PageCombo.SelectedIndex, 1))
 
                     For index = 0 To 11
                         ' AddItem appends, so the new row is the last one.
@@ -142,14 +143,14 @@ Partial Public NotInheritable Class ReportForm3
                 End With
 
                 ' incrementa total de coficientes
-                _runningTotal += ValueInput.Text
+                _runningTotal += C1NumericEdit2.Text
                 TitleLabel.Text = Format(_runningTotal, StringResources.GetString(587020421))
 
                 PageCombo.SelectedIndex = -1
                 Call ClearSecondaryGrid()
                 Call PageCombo.Focus()
 
-                ValueInput.Enabled = False
+                C1NumericEdit2.Enabled = False
 
                 ' habilita criação de novas categorias
                 Call FitLookupGridColumns()
@@ -162,7 +163,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub ResetSelectedRow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetSelectedRow(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
         Grid.Item(_selectedRow, 2) = Nothing
         Grid.Item(_selectedRow, 1) = False
     End Sub
@@ -173,7 +174,7 @@ Partial Public NotInheritable Class ReportForm3
     ''' 300 each gives 600. When the remainder is zero, or the amount is empty, the month is left as
     ''' it was.
     ''' </summary>
-    Private Sub UpdateRowTotal(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateRowTotal(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
 
         Dim index As Integer
         Dim total As Double = 0
@@ -184,8 +185,8 @@ Partial Public NotInheritable Class ReportForm3
         With Grid
 
             ' total do ensaio
-            If ValueInput.Text <> String.Empty Then
-                total = ValueInput.Text
+            If C1NumericEdit2.Text <> String.Empty Then
+                total = C1NumericEdit2.Text
                 For index = 0 To 11
                     ' The selected row is skipped so that its own previous value does not reduce
                     ' the remainder. VB's And evaluates both sides.
@@ -205,7 +206,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnCalculateClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCalculateClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton13.Click
         Call ComputeSecondaryTotal(sender, e)
     End Sub
 
@@ -213,7 +214,7 @@ Partial Public NotInheritable Class ReportForm3
     ''' Keeps each month row consistent. Column 1 is checked only while column 2 holds a non-zero
     ''' value, and an empty or zero value clears both.
     ''' </summary>
-    Private Sub OnGridCellChanged(ByVal sender As Object, ByVal e As RowColEventArgs)
+    Private Sub OnGridCellChanged(ByVal sender As Object, ByVal e As RowColEventArgs) Handles Grid.AfterEdit
 
         With Grid
 
@@ -242,16 +243,16 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnGridMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub OnGridMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Grid.MouseDown
         ' Records the month row under the mouse for UpdateRowTotal and ResetSelectedRow.
         _selectedRow = Grid.MouseRow
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs) Handles Grid.SizeChanged
         FitGridColumns()
     End Sub
 
-    Private Sub OnGridRowSelected(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnGridRowSelected(ByVal sender As Object, ByVal e As EventArgs) Handles C1FlexGrid3.DoubleClick
 
         Dim index As Integer
 
@@ -265,9 +266,9 @@ Partial Public NotInheritable Class ReportForm3
                 If .Row > 0 Then
 
                     ' edição
-                    ValueInput.Enabled = True
+                    C1NumericEdit2.Enabled = True
                     ' Row 0 is never loaded for editing.
-                    ValueInput.Text = .Item(.Row, 1)
+                    C1NumericEdit2.Text = .Item(.Row, 1)
                     OkButton.Text = StringResources.GetString(587024085)
 
                     ' prepara flex de ensaios
@@ -293,7 +294,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnCreateFileClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCreateFileClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
 
         Dim fileName As String = String.Empty
         Dim filePath As String = String.Empty
@@ -330,16 +331,16 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnOpenSettingsClick(ByVal sender As Object, ByVal e As EventArgs)
-        ObjectProviders.GetFormsInstance().GetSettingsForm().Show()
+    Private Sub OnOpenSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem3.Click
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
     End Sub
 
-    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem1.Click
 
         Try
             ' The page counters start over for every preview, so each job begins at page 1.
             _currentPage = 1
-            _pageCount = 0
+            _pageCount = 0 : _secondRow = 1
 
             ' preparar as configurações da impressão
             PrintDialog1.AllowSomePages = False
@@ -357,8 +358,8 @@ Partial Public NotInheritable Class ReportForm3
                 PrintPreviewDialog1.Document = PrintDocument1
 
                 'Mostra o diálogo de visualização 
-                PrintPreviewDialog1.Width = ObjectProviders.GetFormsInstance().GetMainForm().Width
-                PrintPreviewDialog1.Height = ObjectProviders.GetFormsInstance().GetMainForm().Height
+                PrintPreviewDialog1.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                PrintPreviewDialog1.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog1.Left = 0
                 PrintPreviewDialog1.Top = 0
                 ' The preview is modeless and is sized to the main form at the screen origin.
@@ -372,12 +373,12 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem2.Click
 
         Try
             ' The page counters start over for every print job.
             _currentPage = 1
-            _pageCount = 0
+            _pageCount = 0 : _secondRow = 1
 
             ' preparar as configurações da impressão 
             PrintDialog1.AllowSomePages = False

@@ -9,7 +9,7 @@ Partial Public Class ReportForm3
     '/////////////////////////////////////////////////////////////////////////////////
     'Impressao do relatorio pivot, 2 datagrids do mesmo formato, mesmo numero de colunas
     '/////////////////////////////////////////////////////////////////////////////////
-    Private Sub RenderPrintPage(ByVal e As Object, ByVal s As PrintPageEventArgs)
+    Private Sub RenderPrintPage(ByVal e As Object, ByVal s As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim TextFont As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
@@ -59,7 +59,7 @@ Partial Public Class ReportForm3
             ' Counts pages across PrintPage calls for the footer. It is reset only when the whole
             ' report has been printed.
             _pageCount = _pageCount + 1
-            Dim tempRows As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid2
+            Dim tempRows As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
             Dim i As Integer, j As Integer, temp As String = String.Empty
             s.Graphics.DrawString(StringResources.GetString(587016722), HeaderFont, Brushes.Black, xPos, iPos)
             iPos = iPos + k
@@ -97,13 +97,12 @@ Partial Public Class ReportForm3
             iPos = iPos + k
             tempRows = Nothing
             Dim tempCols As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
-            ' The same _currentPage field now counts rows of the second grid. It starts at 1, so
-            ' row 0 is skipped.
-            _currentPage = 1
+            ' The second grid has its own row counter, _secondRow. It starts at 1, so row 0 is
+            ' skipped, and a page break inside the second table resumes there.
             iPos = iPos + k
             s.Graphics.DrawString(StringResources.GetString(587023394), HeaderFont, Brushes.Black, xPos, iPos)
             iPos = iPos + k
-            For i = _currentPage To tempCols.Rows.Count - 1
+            For i = _secondRow To tempCols.Rows.Count - 1
                 For j = CStr(tempCols.Item(i, 0)).Length To 1 Step -1
                     If CInt(s.Graphics.MeasureString(CStr(tempCols.Item(i, 0)).Substring(0, j), TextFont).Width / 3.94) < CInt((RightTableCorner - xPos) / 3.94) - 1 Then
                         temp = CStr(tempCols.Item(i, 0)).Substring(0, j)
@@ -113,7 +112,7 @@ Partial Public Class ReportForm3
                 s.Graphics.DrawString(temp, TextFont, Brushes.Black, xPos, iPos)
                 s.Graphics.DrawString(Format(tempCols.Item(i, 1), StringResources.GetString(587020421)), TextFont, Brushes.Black, borderLeft - s.Graphics.MeasureString(Format(tempCols.Item(i, 1), StringResources.GetString(587020421)), TextFont).Width, iPos)
                 iPos = iPos + k
-                _currentPage = i + 1
+                _secondRow = i + 1
                 If iPos >= borderBottom Then
                     s.Graphics.DrawString(StringResources.GetString(587013732), hintFont, Brushes.Black, xPos, borderBottom + 25)
                     s.Graphics.DrawString(StringResources.GetString(587020429) & _pageCount, hintFont, Brushes.Black, pageRight - s.Graphics.MeasureString(StringResources.GetString(587020429) & _pageCount, hintFont).Width, borderBottom + 25)
@@ -127,9 +126,9 @@ Partial Public Class ReportForm3
             s.Graphics.DrawString(StringResources.GetString(587013732), hintFont, Brushes.Black, xPos, borderBottom + 25)
             s.Graphics.DrawString(StringResources.GetString(587020429) & _pageCount, hintFont, Brushes.Black, pageRight - s.Graphics.MeasureString(StringResources.GetString(587020429) & _pageCount, hintFont).Width, borderBottom + 25)
             s.HasMorePages = False
-            ' Resets both counters after the last page, so the next print or preview starts again
+            ' Resets the counters after the last page, so the next print or preview starts again
             ' at row 1 and page 1.
-            _currentPage = 1 : _pageCount = 0
+            _currentPage = 1 : _pageCount = 0 : _secondRow = 1
         Catch ex As Exception
             ' Any failure while drawing shows its message, and Finally restores the cursor either
             ' way.
@@ -139,15 +138,15 @@ Partial Public Class ReportForm3
         End Try
     End Sub
     '/////////////////////////////////////////////////////////////////////////////////
-    Private Sub CloseFromMenu(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub CloseFromMenu(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem5.Click
         Me.Close()
     End Sub
-    Private Sub CloseFromToolbar(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub CloseFromToolbar(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripButton5.Click
         Me.Close()
     End Sub
 #End Region
 
-    Private Sub SaveReport(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub SaveReport(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripButton3.Click
         Dim CatFromTB As String = String.Empty
         Dim CompleteCatFromTB As String = String.Empty
         Dim bCmd As New OleDbCommand
@@ -197,60 +196,60 @@ Partial Public Class ReportForm3
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub HandlePrintRequest(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub HandlePrintRequest(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem8.Click
         OnCreateFileClick(e, s)
     End Sub
-    Private Sub HandlePreviewRequest(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub HandlePreviewRequest(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem6.Click
         OnPrintPreviewClick(e, s)
     End Sub
     ''' <summary>
     ''' Runs on a cancelable event and relabels the menu item to match the mode in Label3.
     ''' </summary>
-    Private Sub UpdateModeLabel(ByVal e As Object, ByVal s As System.ComponentModel.CancelEventArgs)
+    Private Sub UpdateModeLabel(ByVal e As Object, ByVal s As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         If Label3.Text = StringResources.GetString(587012208) Then
             ToolStripMenuItem7.Text = StringResources.GetString(587016366)
         Else : ToolStripMenuItem7.Text = StringResources.GetString(587016331)
         End If
     End Sub
-    Private Sub OpenSelectedRecord(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OpenSelectedRecord(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripButton2.Click
         Try
             ' Only rows above 0 are opened. Row 0 is excluded, and MouseRow gives -1 when the
             ' click was not on a row.
             If _selectedRow > 0 Then
                 If Label3.Text = StringResources.GetString(587012208) Then
-                    ObjectProviders.GetFormsInstance().PrimaryRecordForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm
-                    ObjectProviders.GetFormsInstance().PrimaryRecordForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().PrimaryRecordForm.Text = StringResources.GetString(587020583)
+                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
+                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
+                    ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587020583)
                     ' The window is shown before the record is loaded into it.
-                    ObjectProviders.GetFormsInstance().PrimaryRecordForm.Show()
+                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
                     ' _currentCode, set by the last mouse-down, tells which grid _selectedRow
                     ' belongs to. Column 0 fills the search box and column 2 is passed to
-                    ' ShowRecord.
+                    ' LoadMovements.
                     If _currentCode = StringResources.GetString(587025596) Then
-                        Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid2
-                        ObjectProviders.GetFormsInstance().PrimaryRecordForm.SearchBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().PrimaryRecordForm.ShowRecord(CStr(tempGrid.Item(_selectedRow, 2)))
+                        Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
+                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     Else
                         Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
-                        ObjectProviders.GetFormsInstance().PrimaryRecordForm.SearchBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().PrimaryRecordForm.ShowRecord(CStr(tempGrid.Item(_selectedRow, 2)))
+                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     End If
                 Else
-                    ObjectProviders.GetFormsInstance().SecondaryRecordForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm
-                    ObjectProviders.GetFormsInstance().SecondaryRecordForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().SecondaryRecordForm.Text = StringResources.GetString(587016266)
-                    ObjectProviders.GetFormsInstance().SecondaryRecordForm.Show()
+                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
+                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
+                    ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587016266)
+                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
                     If _currentCode = StringResources.GetString(587025596) Then
-                        Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid2
-                        ObjectProviders.GetFormsInstance().SecondaryRecordForm.SearchBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().SecondaryRecordForm.ShowRecord(CStr(tempGrid.Item(_selectedRow, 2)))
+                        Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
+                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     Else
                         Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
-                        ObjectProviders.GetFormsInstance().SecondaryRecordForm.SearchBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().SecondaryRecordForm.ShowRecord(CStr(tempGrid.Item(_selectedRow, 2)))
+                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     End If
                 End If
@@ -259,26 +258,26 @@ Partial Public Class ReportForm3
             MessageBox.Show(StringResources.GetString(587011914) + exc.Message + String.Empty, ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub OnIdleEmptyA(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnIdleEmptyA(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid1.Click
     End Sub
-    Private Sub SelectFirstGridRow(ByVal e As System.Object, ByVal s As System.Windows.Forms.MouseEventArgs)
+    Private Sub SelectFirstGridRow(ByVal e As System.Object, ByVal s As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid1.MouseDown
         _currentCode = StringResources.GetString(587025596)
         ' MouseRow is stored as it is, including -1 when the pointer is off the rows. The tests
         ' for values above 0 in OpenSelectedRecord and DeleteSelectedRow screen that out.
-        _selectedRow = C1FlexGrid2.MouseRow
+        _selectedRow = C1FlexGrid1.MouseRow
 
     End Sub
-    Private Sub OnIdleEmptyB(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnIdleEmptyB(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid3.Click
 
     End Sub
-    Private Sub SelectSecondGridRow(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs)
+    Private Sub SelectSecondGridRow(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid3.MouseDown
         _currentCode = StringResources.GetString(587025382)
         _selectedRow = C1FlexGrid3.MouseRow
     End Sub
 
 #Region "MouseWheel event"
-    Private Sub ScrollFirstGrid(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs)
-        Dim tempRow As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid2
+    Private Sub ScrollFirstGrid(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid1.MouseWheel
+        Dim tempRow As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
         ' Scrolls one row per wheel event, whatever the size of Delta.
         If s.Delta < 0 Then
             tempRow.TopRow = tempRow.TopRow + 1
@@ -287,7 +286,7 @@ Partial Public Class ReportForm3
         End If
         tempRow = Nothing
     End Sub
-    Private Sub ScrollSecondGrid(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs)
+    Private Sub ScrollSecondGrid(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid3.MouseWheel
         Dim tempRow As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
         If s.Delta < 0 Then
             tempRow.TopRow = tempRow.TopRow + 1
@@ -298,44 +297,45 @@ Partial Public Class ReportForm3
     End Sub
 #End Region
 
-    Private Sub HandleOpenRecord(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub HandleOpenRecord(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem7.Click
         OpenSelectedRecord(e, s)
     End Sub
-    Private Sub ApplyFirstInputValue(ByVal e As Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+    Private Sub ApplyFirstInputValue(ByVal e As Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles C1NumericEdit1.KeyDown
         ' Keys.Add is the keypad plus key. The calculator opens even when the field is empty, and
         ' a value is handed over only when there is text.
         If s.KeyCode = Keys.Add Then
             ObjectProviders.GetFormsInstance().CalculatorForm.Show()
             If C1NumericEdit1.Text <> String.Empty Then
-                ObjectProviders.GetFormsInstance().CalculatorForm.ValueBox.Text = CStr(CDbl(C1NumericEdit1.Text))
-                ObjectProviders.GetFormsInstance().CalculatorForm.Values(0) = CDbl(C1NumericEdit1.Text)
-                ' The two handlers differ only in the field they read and the CallerCode they set.
-                ObjectProviders.GetFormsInstance().CalculatorForm.CallerCode = StringResources.GetString(587021830)
-                ObjectProviders.GetFormsInstance().CalculatorForm.ValueBox.Focus()
+                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Text = CStr(CDbl(C1NumericEdit1.Text))
+                ObjectProviders.GetFormsInstance().CalculatorForm._operands(0) = CDbl(C1NumericEdit1.Text)
+                ' The two handlers differ only in the field they read and the _copyTarget they set.
+                ObjectProviders.GetFormsInstance().CalculatorForm._copyTarget = StringResources.GetString(587021830)
+                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Focus()
             End If
 
         End If
     End Sub
-    Private Sub ApplySecondInputValue(ByVal e As Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+    Private Sub ApplySecondInputValue(ByVal e As Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles C1NumericEdit2.KeyDown
         If s.KeyCode = Keys.Add Then
             ObjectProviders.GetFormsInstance().CalculatorForm.Show()
             If C1NumericEdit2.Text <> String.Empty Then
-                ObjectProviders.GetFormsInstance().CalculatorForm.ValueBox.Text = CStr(CDbl(C1NumericEdit2.Text))
-                ObjectProviders.GetFormsInstance().CalculatorForm.Values(0) = CDbl(C1NumericEdit2.Text)
-                ObjectProviders.GetFormsInstance().CalculatorForm.CallerCode = StringResources.GetString(587021851)
-                ObjectProviders.GetFormsInstance().CalculatorForm.ValueBox.Focus()
+                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Text = CStr(CDbl(C1NumericEdit2.Text))
+                ObjectProviders.GetFormsInstance().CalculatorForm._operands(0) = CDbl(C1NumericEdit2.Text)
+                ObjectProviders.GetFormsInstance().CalculatorForm._copyTarget = StringResources.GetString(587021851)
+                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Focus()
             End If
 
         End If
     End Sub
-    Private Sub DeleteSelectedRow(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub DeleteSelectedRow(ByVal e As Object, ByVal s As System.EventArgs) Handles RefreshButton.Click
         Try
             If _selectedRow > 0 Then
                 If _currentCode = StringResources.GetString(587025596) Then
-                    Dim tempI As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid2
+                    Dim tempI As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
                     ' The row is removed only after the user answers Yes to the question that
                     ' names it.
                     If MessageBox.Show(StringResources.GetString(587023591) + CStr(tempI.Item(_selectedRow, 0)) + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                        _accumulatedTotal -= CDbl(tempI.Item(_selectedRow, 1)) : Label6.Text = Format(_accumulatedTotal, StringResources.GetString(587020421))
                         tempI.RemoveItem(_selectedRow)
                         ClearPrimaryGrid()
                     End If
@@ -343,6 +343,7 @@ Partial Public Class ReportForm3
                 Else
                     Dim tempI As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
                     If MessageBox.Show(StringResources.GetString(587023591) + CStr(tempI.Item(_selectedRow, 0)) + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                        _runningTotal -= CDbl(tempI.Item(_selectedRow, 1)) : TitleLabel.Text = Format(_runningTotal, StringResources.GetString(587020421))
                         tempI.RemoveItem(_selectedRow)
                         ClearSecondaryGrid()
                     End If
@@ -353,24 +354,24 @@ Partial Public Class ReportForm3
             MessageBox.Show(StringResources.GetString(587011914) + ex.Message + String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub ResetEmptyFirstInput(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ResetEmptyFirstInput(ByVal e As Object, ByVal s As System.EventArgs) Handles C1NumericEdit1.LostFocus
         ' An empty field is set to 0 so that it holds a number instead of no value.
         If C1NumericEdit1.Text = String.Empty Then
             C1NumericEdit1.Value = 0
         End If
     End Sub
-    Private Sub ResetEmptySecondInput(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ResetEmptySecondInput(ByVal e As Object, ByVal s As System.EventArgs) Handles C1NumericEdit2.LostFocus
         If C1NumericEdit2.Text = String.Empty Then
             C1NumericEdit2.Value = 0
         End If
     End Sub
-    Private Sub RefreshData(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub RefreshData(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid3.SizeChanged
         FitLookupGridColumns()
     End Sub
-    Private Sub HandleDeleteRequest(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub HandleDeleteRequest(ByVal e As Object, ByVal s As System.EventArgs) Handles ExportMenuItem.Click
         DeleteSelectedRow(e, s)
     End Sub
-    Private Sub ShowContextHelp(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ShowContextHelp(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripButton4.Click
         ' The caption must be at least 5 characters long, or Substring throws. Its first five
         ' characters choose between the two help topics.
         If Text.Substring(0, 5) = StringResources.GetString(587023576) Then

@@ -23,6 +23,7 @@ Partial Public NotInheritable Class ReportForm3
     ''' </summary>
     Dim _currentPage As Integer
     Dim _pageCount As Integer
+    Dim _secondRow As Integer = 1
     Dim _selectedRow As Integer = 0
     Dim _currentRow As Integer = 0
     ''' <summary>

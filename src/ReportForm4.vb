@@ -74,6 +74,7 @@ Public NotInheritable Class ReportForm4
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            Me.Grid.Redraw = True
             Me.Cursor = Cursors.Default
         End Try
 
@@ -139,7 +140,7 @@ Public NotInheritable Class ReportForm4
     End Sub
 
     Private Sub DetailMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailMenuItem.Click
-        My.Forms.FrmRelatorio.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     Private Sub PrintMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
@@ -196,10 +197,10 @@ Public NotInheritable Class ReportForm4
             With Me.Grid
                 If .Row > 0 Then    'para não ser header
 
-                    My.Forms.FrmDeposito.Show()
-                    My.Forms.FrmDeposito.TextBox1.Value = CType(.Item(.Row, 0), String)
-                    My.Forms.FrmDeposito.Preencher_Campos(CInt(My.Forms.FrmDeposito.TextBox1.Text))
-                    My.Forms.FrmDeposito.TopLevel = True
+                    My.Forms.PaymentAllocationForm.Show()
+                    My.Forms.PaymentAllocationForm.pcaiva.Value = CType(.Item(.Row, 0), String)
+                    My.Forms.PaymentAllocationForm.GetOffSetRoW(CInt(My.Forms.PaymentAllocationForm.pcaiva.Text))
+                    My.Forms.PaymentAllocationForm.TopLevel = True
                 End If
             End With
 
@@ -236,10 +237,10 @@ Public NotInheritable Class ReportForm4
             With Me.Grid
                 If .Row > 0 Then    'para não ser header
 
-                    My.Forms.FrmDeposito.Show()
-                    My.Forms.FrmDeposito.TextBox1.Value = CType(.Item(.Row, 0), String)
-                    My.Forms.FrmDeposito.Preencher_Campos(CInt(My.Forms.FrmDeposito.TextBox1.Text))
-                    My.Forms.FrmDeposito.TopLevel = True
+                    My.Forms.PaymentAllocationForm.Show()
+                    My.Forms.PaymentAllocationForm.pcaiva.Value = CType(.Item(.Row, 0), String)
+                    My.Forms.PaymentAllocationForm.GetOffSetRoW(CInt(My.Forms.PaymentAllocationForm.pcaiva.Text))
+                    My.Forms.PaymentAllocationForm.TopLevel = True
                 End If
             End With
 
@@ -272,8 +273,8 @@ Public NotInheritable Class ReportForm4
             If Me.PrintDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
                 Me.PrintDocument.PrinterSettings = Me.PrintDialog.PrinterSettings
                 Me.PrintPreview.Document = Me.PrintDocument
-                Me.PrintPreview.Width = My.Forms.FrmPrincipal.Width
-                Me.PrintPreview.Height = My.Forms.FrmPrincipal.Height
+                Me.PrintPreview.Width = My.Forms.MainForm2.Width
+                Me.PrintPreview.Height = My.Forms.MainForm2.Height
                 Me.PrintPreview.Left = 0
                 Me.PrintPreview.Top = 0
                 Me.PrintPreview.Show()
@@ -427,14 +428,14 @@ Public NotInheritable Class ReportForm4
     Private Sub OpenButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenButton.Click
         Try
             If Me.Grid.Row > 0 Then
-                My.Forms.FrmDepositoDetalhe.MdiParent = My.Forms.FrmPrincipal
-                My.Forms.FrmDepositoDetalhe.WindowState = FormWindowState.Maximized
-                My.Forms.FrmDepositoDetalhe.Text = StringResources.GetString(587020583)
-                My.Forms.FrmDepositoDetalhe.Show()
+                My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                My.Forms.MovementsForm.Text = StringResources.GetString(587020583)
+                My.Forms.MovementsForm.Show()
 
                 With Me.Grid
-                    My.Forms.FrmDepositoDetalhe.TextBox1.SelectedText = CType(.Item(.Row, 3), String)
-                    My.Forms.FrmDepositoDetalhe.Preencher_Campos(CType(.Item(.Row, 8), String))
+                    My.Forms.MovementsForm.SearchTextBox.SelectedText = CType(.Item(.Row, 3), String)
+                    My.Forms.MovementsForm.LoadMovements(CType(.Item(.Row, 8), String))
                 End With
             End If
         Catch ex As Exception
@@ -442,7 +443,7 @@ Public NotInheritable Class ReportForm4
         End Try
     End Sub
     Private Sub ViewButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewButton.Click
-        My.Forms.FrmConsulta.Show()
+        My.Forms.SearchForm3.Show()
     End Sub
 
 #Region "Eventos do contextmenu"

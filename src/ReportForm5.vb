@@ -72,7 +72,7 @@ Public Class ReportForm5
                 While qRead.Read
 
                     Dim qReadTrans As OleDbDataReader = _
-                                            DataAccess.ActiveConnection.QueryReader("t.DESCRICAO,t.DEBITO ,t.CREDITO,t.ID_OPERACAO from transacao t" + _
+                                            DataAccess.ActiveConnection.QueryReader("select t.DESCRICAO,t.DEBITO ,t.CREDITO,t.ID_OPERACAO from transacao t" + _
                                             " where t.ID_CONTA_D='" & CStr(qRead(StringResources.GetString(587013685))) & "' and t.DT_FAC >='" & Format(DateFrom.Value, "yyyy-MM-dd") & "' and t.DT_FAC <='" & Format(DateTo.Value, "yyyy-MM-dd") & "'")
 
 
@@ -98,7 +98,7 @@ Public Class ReportForm5
                         ' as zero and the account gets no row.
                         If Format(despesatotal, "0.00") <> "0.00" Then
                             ' The cells are separated by tabs: name, amount, then the value that
-                            ' DetailButton_Click passes to apresentarTransacao. Title, total and
+                            ' DetailButton_Click passes to LoadMovements. Title, total and
                             ' blank rows leave the third cell empty, so they cannot be opened.
                             Grid.AddItem(CStr(qRead(StringResources.GetString(587012208))) & vbTab & _
                             Format(despesatotal, "0.00") & vbTab & CStr(qRead(StringResources.GetString(587013685))))
@@ -140,7 +140,7 @@ Public Class ReportForm5
                 While qRead.Read
 
                     Dim qReadTrans As OleDbDataReader = _
-                                           DataAccess.ActiveConnection.QueryReader("t.DESCRICAO,t.DEBITO ,t.CREDITO,t.ID_OPERACAO from transacao t" + _
+                                           DataAccess.ActiveConnection.QueryReader("select t.DESCRICAO,t.DEBITO ,t.CREDITO,t.ID_OPERACAO from transacao t" + _
                                            " where t.ID_CONTA_D='" & CStr(qRead(StringResources.GetString(587013685))) & "' and t.DT_FAC >='" & Format(DateFrom.Value, "yyyy-MM-dd") & "' and t.DT_FAC <='" & Format(DateTo.Value, "yyyy-MM-dd") & "'")
 
 
@@ -312,7 +312,7 @@ Public Class ReportForm5
     End Sub
 
     Private Sub OptionsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
-        ObjectProviders.GetFormsInstance().OptionsForm.Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
     End Sub
 
     Private Sub PrintPreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewMenuItem.Click
@@ -334,8 +334,8 @@ Public Class ReportForm5
 
 
                 ' The preview opens at the top-left corner, sized to match the main form.
-                PrintPreview.Width = ObjectProviders.GetFormsInstance().MainForm.Width
-                PrintPreview.Height = ObjectProviders.GetFormsInstance().MainForm.Height
+                PrintPreview.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                PrintPreview.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
 
                 PrintPreview.Left = 0
                 PrintPreview.Top = 0
@@ -501,15 +501,15 @@ Public Class ReportForm5
             If CStr(Me.Grid.Item(mi, 2)) <> String.Empty Then
                 ' The accounts form is shown before the account name and transactions are set on
                 ' it.
-                ObjectProviders.GetFormsInstance().AccountsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm
-                ObjectProviders.GetFormsInstance().AccountsForm.WindowState = FormWindowState.Maximized
-                ObjectProviders.GetFormsInstance().AccountsForm.Text = "Contas"
-                ObjectProviders.GetFormsInstance().AccountsForm.Show()
+                ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
+                ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
+                ObjectProviders.GetFormsInstance().MovementsForm.Text = "Contas"
+                ObjectProviders.GetFormsInstance().MovementsForm.Show()
 
                 Dim fl As C1.Win.C1FlexGrid.C1FlexGrid = Grid
 
-                ObjectProviders.GetFormsInstance().AccountsForm.cbConta.SelectedText = CStr(fl.Item(mi, 0))
-                ObjectProviders.GetFormsInstance().AccountsForm.apresentarTransacao(CStr(fl.Item(mi, 2)))
+                ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(fl.Item(mi, 0))
+                ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(fl.Item(mi, 2)))
                 fl = Nothing
             End If
         End If

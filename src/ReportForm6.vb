@@ -197,7 +197,7 @@ Public NotInheritable Class ReportForm6
 
             ' The open listing is refreshed only while its grid is visible.
             If ReportDataBridge.IsGridVisible = True Then
-                ObjectProviders.GetFormsInstance().ListingForm.RefreshList()
+                ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
 
             End If
 
@@ -297,7 +297,7 @@ Public NotInheritable Class ReportForm6
 
     Private Sub HelpButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
         ' ajuda para o usuário se estiver habilitada
-        Help.ShowHelp(Me, NOME_ARQ_AJUDA, HelpNavigator.TopicId, "ir_af1.htm")
+        Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, "ir_af1.htm")
 
     End Sub
 

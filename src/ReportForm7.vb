@@ -43,7 +43,7 @@ Public NotInheritable Class ReportForm7
                         dTotalConcepto = 0
                         While dataReader2.Read
                             'Meto los datos del concepto actual en la línea
-                            If CInt(dataReader("conceptoPadre")) = 2 Or CInt(dataReader("conceptoPadre")) = 3 Then 'Es un gasto
+                            If CInt(ConceptoPadre) = 2 Or CInt(ConceptoPadre) = 3 Then 'Es un gasto
                                 ' The sign depends on the parent type: under 2 or 3 the first
                                 ' column minus the second is added, otherwise the reverse. With
                                 ' the columns at 50 and 20, a row adds 30 in the first case and
@@ -363,7 +363,7 @@ Public NotInheritable Class ReportForm7
     End Sub
 
     Private Sub ShowWindowMenuItem_Click(sender As Object, e As EventArgs) Handles ShowWindowMenuItem.Click
-        frmConfigurarImpresion.Show()
+        SettingsForm.Show()
     End Sub
 
 
@@ -390,9 +390,9 @@ Public NotInheritable Class ReportForm7
 
                 PrintPreviewDialog1.Document = PrintDocument
 
-                ' The preview window is sized to frmPrincipal and placed at the top-left corner.
-                PrintPreviewDialog1.Width = frmPrincipal.Width
-                PrintPreviewDialog1.Height = frmPrincipal.Height
+                ' The preview window is sized to MainForm2 and placed at the top-left corner.
+                PrintPreviewDialog1.Width = MainForm2.Width
+                PrintPreviewDialog1.Height = MainForm2.Height
 
                 PrintPreviewDialog1.Left = 0
                 PrintPreviewDialog1.Top = 0
@@ -480,12 +480,12 @@ Public NotInheritable Class ReportForm7
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            Dim impreFuente As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), FontStyle.Regular)
+            Dim impreFuente As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
             Dim impreFuenteNP As Font = New Font("Microsoft Sans Serif", 8, FontStyle.Italic)
             Dim impreFuenteCab As Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
             Dim impreFuenteMonth As Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold Or FontStyle.Underline)
             Dim impreFuenteResumen As Font = New Font("Microsoft Sans Serif", 11, FontStyle.Regular)
-            Dim impreFuenteMontos As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), FontStyle.Bold Or FontStyle.Underline)
+            Dim impreFuenteMontos As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
 
             sSize = e.Graphics.MeasureString("A", impreFuente)
             iIntervalos = sSize.Height
@@ -571,15 +571,15 @@ Public NotInheritable Class ReportForm7
         If iPaginaActual > 0 AndAlso CStr(Grid.Item(iPaginaActual, 2)) <> String.Empty Then
             'Obtenemos el código en menú principal del ítem cuyo contenido se desea editar
 
-            frmEditarConceptos.MdiParent = frmPrincipal
-            frmEditarConceptos.WindowState = FormWindowState.Maximized
-            frmEditarConceptos.Text = StringResources.GetString(587020583)
-            frmEditarConceptos.Show()
+            MovementsForm.MdiParent = MainForm2
+            MovementsForm.WindowState = FormWindowState.Maximized
+            MovementsForm.Text = StringResources.GetString(587020583)
+            MovementsForm.Show()
 
             'Posicionamos el combo en la apertura del item cuyo contenido se desea editar
             With Grid
-                frmEditarConceptos.cboConceptos.SelectedText = .Item(iPaginaActual, 0)
-                frmEditarConceptos.doMostrarConcepto(.Item(iPaginaActual, 2))
+                MovementsForm.SearchTextBox.SelectedText = .Item(iPaginaActual, 0)
+                MovementsForm.LoadMovements(.Item(iPaginaActual, 2))
             End With
 
 

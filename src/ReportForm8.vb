@@ -54,9 +54,7 @@ Public Class ReportForm8
             Dim inidice_despesa, inidice_receita, inidice_conta, indice_total, indice_retroativo, indice_subsequente, indice_subtipo As Integer
             receita = 0
             despesa = 0
-            ' See the sorting blocks: a start of 1 rather than 0 makes the despesa block always
-            ' run.
-            inidice_despesa = 1
+            inidice_despesa = 0
             inidice_receita = 0
             inidice_conta = 0
             indice_total = 0
@@ -644,7 +642,7 @@ Public Class ReportForm8
     End Sub
 
     Private Sub ReportForm8_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.TitleLabel.Text = "Saldo em Conta Movimento (" & ReportDataBridge.DataSourceName & ")" & ReportDataBridge.DataSourceName & String.Empty
+        Me.TitleLabel.Text = "Saldo em Conta Movimento (" & ReportDataBridge.DataSourceName & ")" & String.Empty
         LoadReport()
     End Sub
 
@@ -728,7 +726,7 @@ Public Class ReportForm8
     End Sub
 
     Private Sub ShowViewerMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowViewerMenuItem.Click
-        My.Forms.Ajuda.Show()
+        My.Forms.MainForm.Show()
     End Sub
 
     Private Sub PreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PreviewMenuItem.Click
@@ -743,8 +741,8 @@ Public Class ReportForm8
 
                 ReportDocument.PrinterSettings = PrinterDialog.PrinterSettings
                 PreviewDialog.Document = ReportDocument
-                PreviewDialog.Width = My.Forms.TelaHome.Width
-                PreviewDialog.Height = My.Forms.TelaHome.Height
+                PreviewDialog.Width = My.Forms.MainForm2.Width
+                PreviewDialog.Height = My.Forms.MainForm2.Height
                 PreviewDialog.Left = 0
                 PreviewDialog.Top = 0
                 ' Show is modeless, so this handler returns while the preview is still open. The
@@ -918,15 +916,15 @@ Public Class ReportForm8
         ' VB a Nothing cell equals "", so subtotal, spacer and grand total rows, which have no
         ' code in column 4, open nothing.
         If indexLinha > 0 AndAlso CStr(DataGrid.Item(indexLinha, 4)) <> "" Then
-            My.Forms.iMov.MdiParent = My.Forms.TelaHome
-            My.Forms.iMov.WindowState = FormWindowState.Maximized
-            My.Forms.iMov.Text = "Extrato da Conta"
-            My.Forms.iMov.Show()
+            My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+            My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+            My.Forms.MovementsForm.Text = "Extrato da Conta"
+            My.Forms.MovementsForm.Show()
             With DataGrid
                 ' The combo shows the display name, while the search itself uses the raw code from
                 ' column 4.
-                My.Forms.iMov.cbbPesquisa.SelectedText = CStr(.Item(indexLinha, 0))
-                My.Forms.iMov.Pesquisar(CStr(.Item(indexLinha, 4)))
+                My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(indexLinha, 0))
+                My.Forms.MovementsForm.LoadMovements(CStr(.Item(indexLinha, 4)))
             End With
         End If
     End Sub
@@ -964,7 +962,7 @@ Public Class ReportForm8
     End Sub
 
     Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
-        Help.ShowHelp(Me, Globalizacao.CaminhoAjuda, HelpNavigator.TopicId, "Ajuda_RelatorioESMS")
+        Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, "Ajuda_RelatorioESMS")
     End Sub
 
 #End Region

@@ -144,6 +144,7 @@ Public Class ReportForm9
 
         Finally
             'ダイナミックカーソル解除
+            Me.ResultGrid.Redraw = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
 
@@ -284,7 +285,7 @@ Public Class ReportForm9
     End Sub
 
     Private Sub ExcelMenuItem_Click(sender As Object, e As EventArgs) Handles ExcelMenuItem.Click
-        My.Forms.ExcelExportForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
 
@@ -303,8 +304,8 @@ Public Class ReportForm9
                 PrintDocument.PrinterSettings = PrintDialog.PrinterSettings
 
                 PrintPreviewDialog.Document = PrintDocument
-                PrintPreviewDialog.Width = My.Forms.MainForm.Width   '配置場所を指定します。
-                PrintPreviewDialog.Height = My.Forms.MainForm.Height
+                PrintPreviewDialog.Width = My.Forms.MainForm2.Width   '配置場所を指定します。
+                PrintPreviewDialog.Height = My.Forms.MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
@@ -531,10 +532,10 @@ Public Class ReportForm9
             With Me.ResultGrid
                 ' Accepts only data rows, which excludes the header, the spacer and the total row.
                 If GridMousDclick > 0 And GridMousDclick < .Rows.Count - 2 Then
-                    My.Forms.EntryForm.Show()
-                    My.Forms.EntryForm.IdEdit.Value = CStr(.Item(GridMousDclick, 0))
-                    My.Forms.EntryForm.LoadEntry(CInt(My.Forms.EntryForm.IdEdit.Text))
-                    My.Forms.EntryForm.TopLevel = True
+                    My.Forms.PaymentAllocationForm.Show()
+                    My.Forms.PaymentAllocationForm.pcaiva.Value = CStr(.Item(GridMousDclick, 0))
+                    My.Forms.PaymentAllocationForm.GetOffSetRoW(CInt(My.Forms.PaymentAllocationForm.pcaiva.Text))
+                    My.Forms.PaymentAllocationForm.TopLevel = True
                 End If
             End With
         Catch ex As Exception
@@ -545,13 +546,13 @@ Public Class ReportForm9
     Private Sub EditButton_Click(sender As Object, e As EventArgs) Handles EditButton.Click
         Try
             If GridMousDclick > 0 Then
-                My.Forms.DetailListForm.MdiParent = My.Forms.MainForm
-                My.Forms.DetailListForm.WindowState = FormWindowState.Maximized
-                My.Forms.DetailListForm.Text = StringResources.GetString(587020583)
-                My.Forms.DetailListForm.Show()
+                My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                My.Forms.MovementsForm.Text = StringResources.GetString(587020583)
+                My.Forms.MovementsForm.Show()
                 With Me.ResultGrid
-                    My.Forms.DetailListForm.CategoryCombo.SelectedText = CStr(.Item(GridMousDclick, 2))
-                    My.Forms.DetailListForm.ShowCategory(CStr(.Item(GridMousDclick, 5)))
+                    My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(GridMousDclick, 2))
+                    My.Forms.MovementsForm.LoadMovements(CStr(.Item(GridMousDclick, 5)))
                 End With
             End If
         Catch ex As Exception
@@ -565,7 +566,7 @@ Public Class ReportForm9
         Dim Id As Integer
 
         With Me.ResultGrid
-            If .Row > 0 Then
+            If GridMousDclick > 0 And GridMousDclick < .Rows.Count - 2 Then
                 Id = CInt(.Item(GridMousDclick, 0))
                 If MessageBox.Show(StringResources.GetString(587036437) & Id & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                     ' -1 only shows the message and leaves the grid unchanged.

@@ -359,7 +359,7 @@ Partial Public NotInheritable Class SalesReportForm
     End Sub
 
     Private Sub OpenViewerMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenViewerMenuItem.Click
-        ObjectProviders.GetFormsInstance().cui().Show()
+        ObjectProviders.GetFormsInstance().SettingsForm.Show()
     End Sub
 
     Private Sub PrintPreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewMenuItem.Click
@@ -380,8 +380,8 @@ Partial Public NotInheritable Class SalesReportForm
 
                 PrintPreviewDialog.Document = PrintDocument
 
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().cvh().Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().cvh().Height
+                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
+                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
@@ -665,9 +665,9 @@ Partial Public NotInheritable Class SalesReportForm
 
                 'Limpar
                 Row = 0
-                ' This clears row 0 (year headings) and months 1 to 12. Row 13 of each run column
-                ' is rewritten after that year's months.
-                Do While Row <= 12
+                ' This clears row 0 (year headings), months 1 to 12 and the yearly totals in row 13.
+                ' Row 13 of each run column is rewritten after that year's months.
+                Do While Row <= 13
                     Fld = 1
                     Do While Fld <= 5
                         .Item(Row, Fld) = String.Empty
@@ -754,6 +754,7 @@ Partial Public NotInheritable Class SalesReportForm
                         ' This is written after all twelve months, so it equals the sum of the
                         ' non-blank cells above it in this column.
                         .Item(13, Col) = Format(Stot(Col), StringResources.GetString(587020421))
+                        oConn.Close()
                     Next
                 Else
 

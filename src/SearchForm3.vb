@@ -109,7 +109,7 @@ Muestra:
     Private Sub SearchForm3_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' This fires while a child control has focus only because KeyPreview is True.
-            Call Help.ShowHelp(Me, MODCOD & FILCOD, HelpNavigator.TopicId, "FRMC_BUSQUE")
+            Call Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, "FRMC_BUSQUE")
         End If
     End Sub
 

@@ -1,4 +1,11 @@
 Public NotInheritable Class SettingsForm
+
+  ' Chaves das preferências que só este formulário usa (texto não conhecido)
+  Private ChavePreferencesCorFundoGrid As String = String.Empty
+  Private ChaveNumeroLinhasPreferences As String = String.Empty
+  Private NumeroLinhasPreferences As String = String.Empty
+  Private ajudaPreferences As String = String.Empty
+
   Public Sub New()
 
     ' This call is required by the Windows Form Designer.
@@ -23,10 +30,10 @@ Public NotInheritable Class SettingsForm
         FontCombo.Items.Add(ff.Name)
       Next
 
-      FontCombo.SelectedItem = GetSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTipoFonte, ReportDataBridge.FontName)
-      ChoiceCombo.Text = GetSetting(NomeProjeto, ModuloPreferences, ChavePreferencesCorFundoGrid, "Vermelho")
-      SecondValueEdit.Text = GetSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTamanhoFonte, "Vermelho")
-      FirstValueEdit.Text = GetSetting(NomeProjeto, ModuloPreferences, ChaveNumeroLinhasPreferences, NumeroLinhasPreferences)
+      FontCombo.SelectedItem = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, ReportDataBridge.FontName)
+      ChoiceCombo.Text = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChavePreferencesCorFundoGrid, "Vermelho")
+      SecondValueEdit.Text = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)
+      FirstValueEdit.Text = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChaveNumeroLinhasPreferences, NumeroLinhasPreferences)
 
     Catch ex As Exception
       MessageBox.Show(" Erro: " & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -49,7 +56,7 @@ Public NotInheritable Class SettingsForm
         SecondValueEdit.Focus()
         Exit Sub
       Else
-        SaveSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTamanhoFonte, SecondValueEdit.Text)
+        SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, SecondValueEdit.Text)
       End If
 
       If FirstValueEdit.Text = String.Empty Then
@@ -57,12 +64,12 @@ Public NotInheritable Class SettingsForm
         FirstValueEdit.Focus()
         Exit Sub
       Else
-        SaveSetting(NomeProjeto, ModuloPreferences, ChaveNumeroLinhasPreferences, FirstValueEdit.Text)
+        SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChaveNumeroLinhasPreferences, FirstValueEdit.Text)
       End If
 
       ' The font and colour are saved only after both numbers pass their checks.
-      SaveSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTipoFonte, FontCombo.Text)
-      SaveSetting(NomeProjeto, ModuloPreferences, ChavePreferencesCorFundoGrid, ChoiceCombo.Text)
+      SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, FontCombo.Text)
+      SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChavePreferencesCorFundoGrid, ChoiceCombo.Text)
       Me.Close()
 
     Catch ex As Exception
@@ -72,7 +79,7 @@ Public NotInheritable Class SettingsForm
   End Sub
 
   Private Sub btnAjuda_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
-    Help.ShowHelp(Me, NomeArquivoAjuda, HelpNavigator.TopicId, ajudaPreferences)
+    Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, ajudaPreferences)
   End Sub
 
 End Class

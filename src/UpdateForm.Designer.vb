@@ -54,7 +54,7 @@ Partial Class UpdateForm
         Me.CloseButton.Name = "Button1"
         Me.CloseButton.Size = New System.Drawing.Size(75, 25)
         Me.CloseButton.TabIndex = 14
-        Me.CloseButton.Text = "Ayuda"
+        Me.CloseButton.Text = "Cerrar"
         Me.CloseButton.UseVisualStyleBackColor = True
         '
         'Button2
@@ -64,7 +64,7 @@ Partial Class UpdateForm
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(75, 25)
         Me.Button2.TabIndex = 13
-        Me.Button2.Text = "Cerrar"
+        Me.Button2.Text = "Ayuda"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'CheckUpdateButton

@@ -198,16 +198,16 @@ Partial Public NotInheritable Class UpdateForm
     Private Sub Check_Click(sender As Object, e As EventArgs) Handles AutoCheckBox.CheckedChanged
 
         If Me.AutoCheckBox.Checked Then
-            SaveSetting("ConfigPC", "Reg", "Busq", "1")
+            SaveSetting("PContaCasa", "Opcoes", "VerificarAtualizacao", "Sim")
         Else
-            SaveSetting("ConfigPC", "Reg", "Busq", "0")
+            SaveSetting("PContaCasa", "Opcoes", "VerificarAtualizacao", "Não")
         End If
 
     End Sub
 
     Private Sub Idel_GotFocus(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' The default is "1", so the startup check stays on until the box is cleared.
-        If GetSetting("ConfigPC", "Reg", "Busq", "1") = "1" Then
+        ' The default is "Sim", so the startup check stays on until the box is cleared.
+        If GetSetting("PContaCasa", "Opcoes", "VerificarAtualizacao", "Sim") = "Sim" Then
             Me.AutoCheckBox.Checked = True
         Else
             Me.AutoCheckBox.Checked = False

@@ -1,0 +1,43 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ItemReportForm
+    Inherits System.Windows.Forms.Form
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ItemSelector = New System.Windows.Forms.ComboBox()
+        Me.SuspendLayout()
+        '
+        'ItemSelector
+        '
+        Me.ItemSelector.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ItemSelector.Name = "ItemSelector"
+        Me.ItemSelector.TabIndex = 0
+        '
+        'ItemReportForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.Controls.Add(Me.ItemSelector)
+        Me.Name = "ItemReportForm"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents ItemSelector As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,152 @@
+Public Class ReportFormsTests
+
+    ' ReportForm: a caixa do intervalo de datas liga e desliga as duas datas do filtro
+    <Fact>
+    Public Sub RankingDateRangeBoxTurnsTheDateEditsOnAndOff()
+        Using f As New ReportForm()
+            f.UseRangeCheckBox.Checked = False
+            Assert.False(f.FromDateEdit.Enabled)
+            Assert.False(f.ToDateEdit.Enabled)
+
+            f.UseRangeCheckBox.Checked = True
+            Assert.True(f.FromDateEdit.Enabled)
+            Assert.True(f.ToDateEdit.Enabled)
+        End Using
+    End Sub
+
+    ' ReportForm2: com mais linhas do que cabem, a coluna do comentário fica com o resto da largura
+    ' menos a barra de deslocamento
+    <Fact>
+    Public Sub CardAnalysisCommentColumnTakesTheRestBesideTheScrollBar()
+        Using f As New ReportForm2()
+            With f.DataGrid
+                .Cols.Count = 7
+                .Rows.MinSize = 20
+                .Rows.Count = 100
+
+                f.ResizeColumns()
+
+                Assert.Equal(.Width - .Cols(0).Width - .Cols(1).Width - .Cols(3).Width - .Cols(4).Width - .Cols(5).Width - .Cols(6).Width - 4 - SystemInformation.VerticalScrollBarWidth, .Cols(2).Width)
+                Assert.Equal(30, .Rows(0).Height)
+            End With
+        End Using
+    End Sub
+
+    ' ReportForm4: a coluna do texto do lançamento fica com a largura que as outras deixam
+    <Fact>
+    Public Sub RecordsListTextColumnTakesTheRest()
+        Using f As New ReportForm4()
+            With f.Grid
+                .Cols.Count = 9
+                .Rows.Count = 1
+
+                f.ResizeGridColumns()
+
+                Assert.Equal(.Width - .Cols(0).Width - .Cols(1).Width - .Cols(2).Width - .Cols(3).Width - .Cols(5).Width - .Cols(6).Width - 4, .Cols(4).Width)
+            End With
+        End Using
+    End Sub
+
+    ' ReportForm5: o valor ocupa um quinto da grelha e o nome da conta o resto
+    <Fact>
+    Public Sub ExpenseMapNameColumnTakesTheRest()
+        Using f As New ReportForm5()
+            With f.Grid
+                .Rows.Count = 1
+
+                f.ResizeGridColumns()
+
+                Assert.True(.Cols(1).Width > 0)
+                Assert.Equal(.Width - .Cols(1).Width - 4, .Cols(0).Width)
+            End With
+        End Using
+    End Sub
+
+    ' ReportForm7: com a grelha cheia, a coluna do conceito cede a largura da barra de deslocamento
+    <Fact>
+    Public Sub ConceptBalanceNameColumnLeavesRoomForTheScrollBar()
+        Using f As New ReportForm7()
+            With f.Grid
+                .Rows.MinSize = 20
+                .Rows.Count = 200
+
+                f.ResizeGridColumns()
+
+                Assert.Equal(.Width - .Cols(1).Width - 4 - SystemInformation.VerticalScrollBarWidth, .Cols(0).Width)
+            End With
+        End Using
+    End Sub
+
+    ' ReportForm8: as três colunas de valores têm a mesma largura e a da conta fica com o resto
+    <Fact>
+    Public Sub AccountBalancesValueColumnsShareTheWidth()
+        Using f As New ReportForm8()
+            With f.DataGrid
+                .Cols.Count = 5
+                .Rows.Count = 1
+
+                f.ResizeColumns()
+
+                Assert.Equal(.Cols(1).Width, .Cols(2).Width)
+                Assert.Equal(.Cols(1).Width, .Cols(3).Width)
+                Assert.Equal(.Width - (.Cols(1).Width + .Cols(2).Width + .Cols(3).Width + 3), .Cols(0).Width)
+            End With
+        End Using
+    End Sub
+
+    ' ReportForm9: a coluna do texto fica com a largura que o número, a data, a conta e o valor deixam
+    <Fact>
+    Public Sub ContentsTextColumnTakesTheRest()
+        Using f As New ReportForm9()
+            With f.ResultGrid
+                .Cols.Count = 6
+                .Rows.Count = 1
+
+                f.ResizeColumns()
+
+                Assert.Equal(.Width - .Cols(0).Width - .Cols(1).Width - .Cols(2).Width - .Cols(4).Width - 4, .Cols(3).Width)
+            End With
+        End Using
+    End Sub
+
+    ' ReportForm10: escolher "Saídas" muda o título da janela e do relatório
+    <Fact>
+    Public Sub AccountTotalsModeSetsTheTitle()
+        Using f As New ReportForm10()
+            f.DailyRadio.Checked = True
+
+            Assert.Equal("Histórico Total dos  Artigos", f.TitleLabel.Text)
+            Assert.Equal("Histórico Total dos  Artigos", f.Text)
+        End Using
+    End Sub
+
+    ' PriceReportForm: o produto fica com a largura que as colunas de quantidades e preços deixam
+    <Fact>
+    Public Sub SalesMapProductColumnTakesTheRest()
+        Using f As New PriceReportForm()
+            With f.ReportGrid
+                .Cols.Count = 10
+                .Rows.Count = 1
+
+                f.ResizeColumns()
+
+                Assert.Equal(.Width - .Cols(1).Width - .Cols(2).Width - .Cols(3).Width - .Cols(4).Width - .Cols(5).Width - .Cols(6).Width - .Cols(7).Width - .Cols(9).Width - 3, .Cols(0).Width)
+            End With
+        End Using
+    End Sub
+
+    ' SalesReportForm: escolher a lista de contas liga a lista e desliga o grupo de contas, e ao contrário
+    <Fact>
+    Public Sub YearComparisonListOrGroupChoiceSwitchesTheCombos()
+        Using f As New SalesReportForm()
+            f.ListRadioButton.Checked = True
+            Assert.True(f.NameCombo.Enabled)
+            Assert.False(f.CodeCombo.Enabled)
+
+            f.CodeRadioButton.Checked = True
+            Assert.False(f.NameCombo.Enabled)
+            Assert.True(f.CodeCombo.Enabled)
+        End Using
+    End Sub
+
+End Class
