@@ -45,20 +45,13 @@ Namespace C1.Win.C1FlexGrid
         ActualSize = 0
         FitToPageWidth = 1
         FitToPage = 2
-        ShowPreviewDialog = 4
-        ShowPageSetupDialog = 8
         ShowPrintDialog = 16
     End Enum
 
     Public Enum SelectionModeEnum
         [Default] = 0
-        Cell = 1
-        CellRange = 2
         Row = 3
         RowRange = 4
-        Column = 5
-        ColumnRange = 6
-        ListBox = 7
     End Enum
 
     Public Enum VisualStyle
@@ -407,11 +400,10 @@ Namespace C1.Win.C1FlexGrid
             For Each r As Integer In rows
                 dataH += _grid.RowHeight(r)
             Next
+            ' the grid is only ever shrunk: to the page width, and with FitToPage to the page height too
             _scale = 1
-            If totalW > 0 AndAlso (totalW > area.Width OrElse (Flags And (PrintGridFlags.FitToPageWidth Or PrintGridFlags.FitToPage)) <> 0) Then
-                _scale = area.Width / totalW
-            End If
-            If (Flags And PrintGridFlags.FitToPage) <> 0 AndAlso fixedH + dataH > 0 Then _scale = Math.Min(_scale, area.Height / (fixedH + dataH))
+            If totalW > area.Width Then _scale = area.Width / totalW
+            If (Flags And PrintGridFlags.FitToPage) <> 0 AndAlso fixedH + dataH > area.Height Then _scale = Math.Min(_scale, area.Height / (fixedH + dataH))
             _pages = New List(Of Integer) From {0}
             Dim y As Single = fixedH * _scale
             For i As Integer = 0 To rows.Count - 1
@@ -501,6 +493,7 @@ Namespace C1.Win.C1FlexGrid
         Private ReadOnly _normal As New CellStyle("Normal")
         Private ReadOnly _fixedStyle As New CellStyle("Fixed")
         Private _printer As GridPrinter
+        Private _buffer As Bitmap
         Private ReadOnly _vs As New VScrollBar()
         Private ReadOnly _hs As New HScrollBar()
         Private ReadOnly _editor As New TextBox()
@@ -544,8 +537,8 @@ Namespace C1.Win.C1FlexGrid
         Public Property VisualStyle As VisualStyle = VisualStyle.Custom
 
         Public Sub New()
-            SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or
-                     ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+            ' painted through an own bitmap: Mono's double buffer crashes in its finalizer at exit
+            SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
             _rows = New RowCollection(Me)
             _cols = New ColumnCollection(Me)
             _fixedStyle.BackColor = SystemColors.Control
@@ -627,6 +620,8 @@ Namespace C1.Win.C1FlexGrid
                 Dim p As Integer = _columnInfo.IndexOf("Columns:", StringComparison.Ordinal)
                 Dim head() As String = If(p >= 0, _columnInfo.Substring(0, p), _columnInfo).Split(","c)
                 Dim n As Integer
+                ' A lone number (no comma, no "Columns:") is not a column layout.
+                If p < 0 AndAlso head.Length < 2 Then Return
                 If head.Length > 0 AndAlso Integer.TryParse(head(0).Trim(), n) Then _cols.Count = Math.Max(1, n)
                 If head.Length > 1 AndAlso Integer.TryParse(head(1).Trim(), n) Then _cols.Fixed = n
                 If p < 0 Then Return
@@ -674,16 +669,6 @@ Namespace C1.Win.C1FlexGrid
 
         Public Sub RemoveItem(index As Integer)
             _rows.Remove(index)
-        End Sub
-
-        ''' <summary>Clears the contents and cell styles of every cell.</summary>
-        Public Sub Clear()
-            FinishEditing(True)
-            For Each r As Row In _rows._list
-                r._data.Clear()
-                r._styles = Nothing
-            Next
-            Repaint()
         End Sub
 
         Public Function GetCellRange(row1 As Integer, col1 As Integer, row2 As Integer, col2 As Integer) As CellRange
@@ -735,7 +720,7 @@ Namespace C1.Win.C1FlexGrid
 
         Private ReadOnly Property RowMode As Boolean
             Get
-                Return _selectionMode = SelectionModeEnum.Row OrElse _selectionMode = SelectionModeEnum.RowRange OrElse _selectionMode = SelectionModeEnum.ListBox
+                Return _selectionMode = SelectionModeEnum.Row OrElse _selectionMode = SelectionModeEnum.RowRange
             End Get
         End Property
 
@@ -752,7 +737,7 @@ Namespace C1.Win.C1FlexGrid
             rowSel = Math.Max(-1, Math.Min(rowSel, _rows.Count - 1))
             col = Math.Max(-1, Math.Min(col, _cols.Count - 1))
             colSel = Math.Max(-1, Math.Min(colSel, _cols.Count - 1))
-            If _selectionMode = SelectionModeEnum.Cell OrElse _selectionMode = SelectionModeEnum.Row Then
+            If _selectionMode = SelectionModeEnum.Row Then
                 rowSel = row
                 colSel = col
             End If
@@ -814,12 +799,6 @@ Namespace C1.Win.C1FlexGrid
         Public ReadOnly Property MouseRow As Integer
             Get
                 Return _mouseRow
-            End Get
-        End Property
-
-        Public ReadOnly Property MouseCol As Integer
-            Get
-                Return _mouseCol
             End Get
         End Property
 
@@ -1046,7 +1025,7 @@ Namespace C1.Win.C1FlexGrid
         ' ---------------------------------------------------------------- printing
 
         ''' <summary>
-        ''' Prints through PrintParameters.PrintDocument after the dialogs the flags ask for. Header and
+        ''' Prints through PrintParameters.PrintDocument, after a PrintDialog when the flags ask. Header and
         ''' footer are "left[tab]center[tab]right" texts where {0} is the page number and {1} the page count.
         ''' </summary>
         Public Sub PrintGrid(docName As String, flags As PrintGridFlags, header As String, footer As String)
@@ -1056,12 +1035,6 @@ Namespace C1.Win.C1FlexGrid
             p.Header = If(header, "")
             p.Footer = If(footer, "")
             p.Flags = flags
-            If (flags And PrintGridFlags.ShowPageSetupDialog) <> 0 Then
-                Using dlg As New PageSetupDialog()
-                    dlg.Document = p.PrintDocument
-                    If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
-                End Using
-            End If
             If (flags And PrintGridFlags.ShowPrintDialog) <> 0 Then
                 Using dlg As New PrintDialog()
                     dlg.Document = p.PrintDocument
@@ -1069,14 +1042,7 @@ Namespace C1.Win.C1FlexGrid
                     If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
                 End Using
             End If
-            If (flags And PrintGridFlags.ShowPreviewDialog) <> 0 Then
-                Using dlg As New PrintPreviewDialog()
-                    dlg.Document = p.PrintDocument
-                    dlg.ShowDialog(Me)
-                End Using
-            Else
-                p.PrintDocument.Print()
-            End If
+            p.PrintDocument.Print()
         End Sub
 
         ' ---------------------------------------------------------------- layout
@@ -1370,10 +1336,29 @@ Namespace C1.Win.C1FlexGrid
             End Using
         End Sub
 
+        Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
+        End Sub
+
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            If Not _redraw Then Return
+            If Not _redraw OrElse ClientSize.Width <= 0 OrElse ClientSize.Height <= 0 Then Return
+            If _buffer Is Nothing OrElse _buffer.Size <> ClientSize Then
+                If _buffer IsNot Nothing Then _buffer.Dispose()
+                _buffer = New Bitmap(ClientSize.Width, ClientSize.Height)
+            End If
+            Using g As Graphics = Graphics.FromImage(_buffer)
+                PaintGrid(g)
+            End Using
+            e.Graphics.DrawImageUnscaled(_buffer, 0, 0)
+            MyBase.OnPaint(e)
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _buffer IsNot Nothing Then _buffer.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Private Sub PaintGrid(g As Graphics)
             EnsureLayout()
-            Dim g As Graphics = e.Graphics
             Dim area As Rectangle = CellArea()
             g.FillRectangle(SystemBrushes.AppWorkspace, ClientRectangle)
 
@@ -1430,7 +1415,6 @@ Namespace C1.Win.C1FlexGrid
                 Case Util.BaseControls.BorderStyleEnum.Light3D
                     ControlPaint.DrawBorder3D(g, ClientRectangle, Border3DStyle.SunkenOuter)
             End Select
-            MyBase.OnPaint(e)
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)

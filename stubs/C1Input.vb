@@ -345,6 +345,8 @@ Namespace C1.Win.C1Input
         Inherits C1DropDownControl
 
         Private ReadOnly _calendar As New DropDownCalendar()
+        Private _popup As ToolStripDropDown
+        Private _monthCalendar As MonthCalendar
 
         Public Sub New()
             DataType = GetType(Date)
@@ -363,52 +365,59 @@ Namespace C1.Win.C1Input
             End Get
         End Property
 
+        ''' <summary>Shows the calendar (built once, with Today and Clear buttons when they have a text) under the field.</summary>
         Protected Overrides Sub OnDropDown()
-            Dim popup As New ToolStripDropDown()
-            Dim panel As New Panel()
-            Dim cal As New MonthCalendar()
-            cal.MaxSelectionCount = 1
-            If _calendar.TodayDate > Date.MinValue Then cal.TodayDate = _calendar.TodayDate
+            If _popup Is Nothing Then
+                _popup = New ToolStripDropDown()
+                _popup.Padding = Padding.Empty
+                _monthCalendar = New MonthCalendar()
+                _monthCalendar.MaxSelectionCount = 1
+                AddHandler _monthCalendar.DateSelected, Sub(s, e) Pick(e.Start.Date)
+                Dim panel As New Panel()
+                panel.Font = Font
+                panel.Controls.Add(_monthCalendar)
+                ' the calendar sizes itself to its font, so it is measured after the font is set
+                Dim w As Integer = _monthCalendar.Width, h As Integer = _monthCalendar.Height
+                panel.Size = New Size(w, h)
+                Dim texts() As String = {_calendar.TodayText, _calendar.ClearText}
+                For i As Integer = 0 To 1
+                    If String.IsNullOrEmpty(texts(i)) Then Continue For
+                    Dim b As New Button()
+                    b.Text = texts(i)
+                    b.SetBounds(If(i = 0, 2, w \ 2 + 1), h + 2, w \ 2 - 3, b.PreferredSize.Height)
+                    If i = 0 Then
+                        AddHandler b.Click, Sub(s, e) Pick(If(_calendar.TodayDate > Date.MinValue, _calendar.TodayDate, Date.Today))
+                    Else
+                        AddHandler b.Click, Sub(s, e) Pick(DBNull.Value)
+                    End If
+                    panel.Controls.Add(b)
+                    panel.Size = New Size(w, b.Bottom + 2)
+                Next
+                Dim host As New ToolStripControlHost(panel)
+                host.Margin = Padding.Empty
+                host.Padding = Padding.Empty
+                host.AutoSize = False
+                host.ControlAlign = ContentAlignment.TopLeft
+                host.Font = Font
+                host.Size = panel.Size
+                _popup.Items.Add(host)
+            End If
+            If _calendar.TodayDate > Date.MinValue Then _monthCalendar.TodayDate = _calendar.TodayDate
             Dim current As Object = Value
-            If TypeOf current Is Date Then cal.SetDate(CDate(current))
-            panel.Controls.Add(cal)
-            Dim buttonsH As Integer = 0
-            Dim texts() As String = {_calendar.TodayText, _calendar.ClearText}
-            For i As Integer = 0 To 1
-                If String.IsNullOrEmpty(texts(i)) Then Continue For
-                Dim b As New Button()
-                b.Text = texts(i)
-                b.Tag = i
-                b.SetBounds(If(i = 0, 2, cal.Width \ 2 + 1), cal.Height + 2, cal.Width \ 2 - 3, 23)
-                AddHandler b.Click, Sub(s, e)
-                                        If CInt(CType(s, Button).Tag) = 0 Then
-                                            Value = If(_calendar.TodayDate > Date.MinValue, _calendar.TodayDate, Date.Today)
-                                        Else
-                                            Value = DBNull.Value
-                                        End If
-                                        popup.Close()
-                                    End Sub
-                panel.Controls.Add(b)
-                buttonsH = 27
-            Next
-            panel.Size = New Size(cal.Width, cal.Height + buttonsH)
-            AddHandler cal.DateSelected, Sub(s, e)
-                                             Value = e.Start.Date
-                                             popup.Close()
-                                         End Sub
-            Dim host As New ToolStripControlHost(panel)
-            host.Margin = Padding.Empty
-            host.Padding = Padding.Empty
-            host.AutoSize = False
-            host.Size = panel.Size
-            popup.Padding = Padding.Empty
-            popup.Items.Add(host)
-            AddHandler popup.Closed, Sub(s, e)
-                                         Focus()
-                                         BeginInvoke(New MethodInvoker(AddressOf popup.Dispose))
-                                     End Sub
-            popup.Show(Me, New Point(0, Height))
-            cal.Focus()
+            If TypeOf current Is Date Then _monthCalendar.SetDate(CDate(current))
+            _popup.Show(Me, New Point(0, Height))
+            _monthCalendar.Focus()
+        End Sub
+
+        Private Sub Pick(value As Object)
+            Me.Value = value
+            _popup.Close()
+            Focus()
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _popup IsNot Nothing Then _popup.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 

@@ -27,7 +27,6 @@ Namespace C1.Win.C1List
 
     Public Enum LineStyleEnum
         None = 0
-        [Single] = 1
     End Enum
 
     Public Enum DataModeEnum
@@ -37,7 +36,6 @@ Namespace C1.Win.C1List
 
     Public Enum ComboStyleEnum
         DropdownCombo = 0
-        SimpleCombo = 1
         DropdownList = 2
     End Enum
 
@@ -50,7 +48,6 @@ Namespace C1.Win.C1List
     Public Class Style
         Public Property Font As Font
         Public Property ForeColor As Color = Color.Empty
-        Public Property BackColor As Color = Color.Empty
     End Class
 
     Public Class StyleCollection
@@ -139,11 +136,7 @@ Namespace C1.Win.C1List
             End Get
             Set(value As ComboStyleEnum)
                 _comboStyle = value
-                Select Case value
-                    Case ComboStyleEnum.DropdownList : DropDownStyle = ComboBoxStyle.DropDownList
-                    Case ComboStyleEnum.SimpleCombo : DropDownStyle = ComboBoxStyle.Simple
-                    Case Else : DropDownStyle = ComboBoxStyle.DropDown
-                End Select
+                DropDownStyle = If(value = ComboStyleEnum.DropdownList, ComboBoxStyle.DropDownList, ComboBoxStyle.DropDown)
             End Set
         End Property
 
@@ -262,7 +255,6 @@ Namespace C1.Win.C1List
                     If Not applies OrElse cs.Style Is Nothing Then Continue For
                     If cs.Style.Font IsNot Nothing Then font = cs.Style.Font
                     If Not cs.Style.ForeColor.IsEmpty Then fore = cs.Style.ForeColor
-                    If Not cs.Style.BackColor.IsEmpty Then back = cs.Style.BackColor
                 Next
             End If
             Using b As New SolidBrush(back)

@@ -47,10 +47,6 @@ Namespace C1.Win.C1Sizer
             Next
         End Sub
 
-        Public Function GetAutoResize(form As Control) As Boolean
-            Return form IsNot Nothing AndAlso _forms.ContainsKey(form)
-        End Function
-
         Public Sub SetAutoResize(form As Control, value As Boolean)
             If form Is Nothing Then Return
             If value Then

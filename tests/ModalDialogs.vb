@@ -1,0 +1,23 @@
+' Fecha cada janela modal (as caixas de mensagem do programa) que se abrir enquanto a ação corre,
+' para que nenhum teste fique à espera de um clique.
+Friend Module ModalDialogs
+
+    Friend Function CloseEach(ByVal action As Action) As Integer
+        Dim fechadas As Integer = 0
+        Using relogio As New Timer()
+            relogio.Interval = 50
+            AddHandler relogio.Tick, Sub()
+                                         For Each janela As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                             If janela.Modal Then
+                                                 janela.Close()
+                                                 fechadas += 1
+                                             End If
+                                         Next
+                                     End Sub
+            relogio.Start()
+            action()
+        End Using
+        Return fechadas
+    End Function
+
+End Module
