@@ -338,8 +338,8 @@ Public Class MainForm2
     End Sub
 
     Private Sub RestoreItem_Click(sender As Object, e As EventArgs) Handles RestoreItem.Click
-        CalculatorForm.Show()
-        ' When IsGridVisible is set, ReportForm4 is closed once the calculator window has been
+        AllocationForm.Show()
+        ' When IsGridVisible is set, ReportForm4 is closed once the receipts window has been
         ' shown.
         If ReportDataBridge.IsGridVisible = True Then ReportForm4.Close()
     End Sub

@@ -1,11 +1,16 @@
 Public NotInheritable Class SettingsForm
 
-  ' Chaves das preferências que só este formulário usa (texto não conhecido)
-  Private ChavePreferencesCorFundoGrid As String = String.Empty
-  Private ChaveNumeroLinhasPreferences As String = String.Empty
-  Private NumeroLinhasPreferences As String = String.Empty
-  Private ajudaPreferences As String = String.Empty
-
+  ' Chaves das preferências: as mesmas que os relatórios lêem ao imprimir
+  Private ReadOnly NomeProjeto As String = ReportDataBridge.NomeAplicacao
+  Private ReadOnly ModuloPreferences As String = ReportDataBridge.NomeSubChave
+  Private ReadOnly ChavePreferencesTipoFonte As String = ReportDataBridge.NomeCelulasFonte
+  Private ReadOnly ChavePreferencesTamanhoFonte As String = ReportDataBridge.NomeCelulasTamanho
+  ' Chaves que só este formulário usa, com o nome da própria constante
+  Private ReadOnly ChavePreferencesCorFundoGrid As String = NameOf(ChavePreferencesCorFundoGrid)
+  Private ReadOnly ChaveNumeroLinhasPreferences As String = NameOf(ChaveNumeroLinhasPreferences)
+  Private ReadOnly NumeroLinhasPreferences As String = String.Empty
+  Private ReadOnly NomeArquivoAjuda As String = StringResources.GetString(587011206)
+  Private ReadOnly ajudaPreferences As String = String.Empty
   Public Sub New()
 
     ' This call is required by the Windows Form Designer.
@@ -30,10 +35,10 @@ Public NotInheritable Class SettingsForm
         FontCombo.Items.Add(ff.Name)
       Next
 
-      FontCombo.SelectedItem = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, ReportDataBridge.FontName)
-      ChoiceCombo.Text = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChavePreferencesCorFundoGrid, "Vermelho")
-      SecondValueEdit.Text = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)
-      FirstValueEdit.Text = GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChaveNumeroLinhasPreferences, NumeroLinhasPreferences)
+      FontCombo.SelectedItem = GetSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTipoFonte, ReportDataBridge.FontName)
+      ChoiceCombo.Text = GetSetting(NomeProjeto, ModuloPreferences, ChavePreferencesCorFundoGrid, "Vermelho")
+      SecondValueEdit.Text = GetSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTamanhoFonte, ReportDataBridge.TamCelulasTamanho)
+      FirstValueEdit.Text = GetSetting(NomeProjeto, ModuloPreferences, ChaveNumeroLinhasPreferences, NumeroLinhasPreferences)
 
     Catch ex As Exception
       MessageBox.Show(" Erro: " & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -56,7 +61,7 @@ Public NotInheritable Class SettingsForm
         SecondValueEdit.Focus()
         Exit Sub
       Else
-        SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, SecondValueEdit.Text)
+        SaveSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTamanhoFonte, SecondValueEdit.Text)
       End If
 
       If FirstValueEdit.Text = String.Empty Then
@@ -64,12 +69,12 @@ Public NotInheritable Class SettingsForm
         FirstValueEdit.Focus()
         Exit Sub
       Else
-        SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChaveNumeroLinhasPreferences, FirstValueEdit.Text)
+        SaveSetting(NomeProjeto, ModuloPreferences, ChaveNumeroLinhasPreferences, FirstValueEdit.Text)
       End If
 
       ' The font and colour are saved only after both numbers pass their checks.
-      SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, FontCombo.Text)
-      SaveSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ChavePreferencesCorFundoGrid, ChoiceCombo.Text)
+      SaveSetting(NomeProjeto, ModuloPreferences, ChavePreferencesTipoFonte, FontCombo.Text)
+      SaveSetting(NomeProjeto, ModuloPreferences, ChavePreferencesCorFundoGrid, ChoiceCombo.Text)
       Me.Close()
 
     Catch ex As Exception
@@ -79,7 +84,7 @@ Public NotInheritable Class SettingsForm
   End Sub
 
   Private Sub btnAjuda_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
-    Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, ajudaPreferences)
+    Help.ShowHelp(Me, NomeArquivoAjuda, HelpNavigator.TopicId, ajudaPreferences)
   End Sub
 
 End Class

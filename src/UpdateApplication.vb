@@ -22,6 +22,13 @@ Partial Friend NotInheritable Class MyApplication
     Protected Overrides Sub OnCreateMainForm()
         Me.MainForm = Global.MainWindow
     End Sub
+
+    ' Uma exceção que o código não tratou é mostrada como as outras mensagens do programa, e o
+    ' programa continua, como faz o diálogo de erro do .NET (sob Mono a janela deixaria de responder).
+    Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+        MessageBox.Show(e.Exception.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        e.ExitApplication = False
+    End Sub
 End Class
 
 End Namespace

@@ -1,21 +1,31 @@
 Public Class MainForm2Tests
 
     <Fact>
-    Public Sub ChoosingAYearPointsTheYearDatabaseAtThatYear()
-        ReportDataBridge.ExportFolder = Path.Combine(Path.GetTempPath(), "PContaCasa")
-        ReportDataBridge.UserName = "Maria"
+    Public Sub RunBackupCreatesTheTargetFolderAndWritesTheJobRegister()
+        Dim pasta As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim destino As String = Path.Combine(pasta, "destino")
+        Directory.CreateDirectory(destino)
+        ReportDataBridge.ExportFolder = pasta & Path.DirectorySeparatorChar
+        ' A pasta do utilizador existe, vazia: nada a copiar, só o registo do trabalho
+        Directory.CreateDirectory(ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & "Maria" & StringResources.GetString(587020229))
+        Dim registo As String = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & "Maria" & StringResources.GetString(587027325)
+        Try
+            Using janela As New MainForm2()
+                janela.RunBackup("Maria", destino, "Semanal", 7, True)
+            End Using
 
-        Using janela As New MainForm2()
-            janela.YearComboBox.Items.Add("2023")
-            janela.YearComboBox.Items.Add("2024")
-            janela.YearComboBox.SelectedIndex = 1
-
-            Assert.Equal("2024", ReportDataBridge.DataSourceName)
-            Assert.StartsWith(ReportDataBridge.ExportFolder, ReportDataBridge.ReportTitle)
-            Assert.Contains("Maria", ReportDataBridge.ReportTitle)
-            Assert.Contains("2024", ReportDataBridge.ReportTitle)
-            Assert.NotNull(DataAccess.ActiveConnection)
-        End Using
+            Assert.True(Directory.Exists(destino & StringResources.GetString(587027587)))
+            Using leitor As New BinaryReader(File.OpenRead(registo))
+                Assert.Equal("Maria", leitor.ReadString())
+                Assert.Equal("Semanal", leitor.ReadString())
+                Assert.Equal(destino, leitor.ReadString())
+                Assert.Equal(7, leitor.ReadInt32())
+                Assert.Equal(Date.Today, Date.FromOADate(leitor.ReadDouble()))
+                Assert.True(leitor.ReadBoolean())
+            End Using
+        Finally
+            Directory.Delete(pasta, True)
+        End Try
     End Sub
 
 End Class

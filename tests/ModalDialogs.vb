@@ -1,3 +1,7 @@
+' Os formulários partilham o estado global do programa (ReportDataBridge, DataAccess, My.Forms):
+' os testes correm um de cada vez.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' Fecha cada janela modal (as caixas de mensagem do programa) que se abrir enquanto a ação corre,
 ' para que nenhum teste fique à espera de um clique.
 Friend Module ModalDialogs
