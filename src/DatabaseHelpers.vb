@@ -522,7 +522,7 @@ Friend Module DatabaseHelpers
                             deleteResult = DataAccess.QueryGateway.RunNonQuery(StringResources.GetString(587012943) & linkedId & String.Empty, String.Empty)
 
                             'verificando se houve erro 
-                            If deleteResult = -1 Then
+                            If deleteResult = 0 Then
 
                                 MessageBox.Show(StringResources.GetString(587012922), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 EnsureUniqueRecord = -1
@@ -536,7 +536,7 @@ Friend Module DatabaseHelpers
                         deleteResult = DataAccess.QueryGateway.RunNonQuery(StringResources.GetString(587012943) & linkedId & String.Empty, String.Empty)
 
                         'verificando se houve erro 
-                        If deleteResult = -1 Then
+                        If deleteResult = 0 Then
 
                             MessageBox.Show(StringResources.GetString(587012922), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             EnsureUniqueRecord = -1
