@@ -36,6 +36,27 @@ Public NotInheritable Class ReportForm4
                 End If
 
 
+                AddRecordRows(Me.Grid, objReader)
+
+
+                .Redraw = redraw_status
+
+            End With
+
+            DataAccess.ActiveConnection.CloseConnection()
+            Call ResizeGridColumns()
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Grid.Redraw = True
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+    ' Acrescenta à grelha uma linha por lançamento lido (também usado pela janela de movimentos)
+    Friend Shared Sub AddRecordRows(ByVal grade As C1FlexGrid, ByVal objReader As System.Data.OleDb.OleDbDataReader)
+        With grade
                 Dim descricao_deposito As String
 
                 If objReader.HasRows Then
@@ -62,22 +83,7 @@ Public NotInheritable Class ReportForm4
                     End While
 
                 End If
-
-
-                .Redraw = redraw_status
-
-            End With
-
-            DataAccess.ActiveConnection.CloseConnection()
-            Call ResizeGridColumns()
-
-        Catch ex As Exception
-            MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        Finally
-            Me.Grid.Redraw = True
-            Me.Cursor = Cursors.Default
-        End Try
-
+        End With
     End Sub
     Public Sub ResizeGridColumns()
         Dim PercLarg As Single
