@@ -212,4 +212,29 @@ Public Class DialogsTests
         End Try
     End Sub
 
+    ' RangeFilterForm: OK entrega o intervalo de contadores à janela principal, que abre a lista dos
+    ' registos (ReportForm4) nesse intervalo
+    <Fact>
+    Public Sub RangeFilterFormOpensTheRecordsListForTheCounterRange()
+        Using janela As New RangeFilterForm()
+            janela.NumericRangeRadio.Checked = True
+            janela.NumericFromEdit.Text = "3"
+            janela.NumericToEdit.Text = "8"
+            janela.DateFromEdit.Value = New Date(2024, 1, 1)
+            janela.DateToEdit.Value = New Date(2024, 12, 31)
+
+            ModalDialogs.CloseEach(Sub() Clicar(janela.OkButton))
+        End Using
+
+        Dim lista As ReportForm4 = ObjectProviders.GetFormsInstance().ReportForm4
+        Try
+            Assert.Same(ObjectProviders.GetFormsInstance().MainForm2, lista.MdiParent)
+            Assert.Equal(StringResources.GetString(587036235), lista.SearchMode)
+            Assert.Equal(3L, lista.RangeStart)
+            Assert.Equal(8L, lista.RangeEnd)
+        Finally
+            lista.Close()
+        End Try
+    End Sub
+
 End Class
