@@ -112,7 +112,7 @@ Public NotInheritable Class ProjectListForm
 
     Private Sub Seleciona_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Then
-            Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
+            Help.ShowHelp(Me, ReportDataBridge.gsNomeHelp, HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
         End If
     End Sub
 
@@ -311,7 +311,7 @@ Public NotInheritable Class ProjectListForm
     ''' Shows the same help topic as F1.
     ''' </summary>
     Private Sub btnEdita_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdita.Click
-        System.Windows.Forms.Help.ShowHelp(Me, StringResources.GetString(587011206), HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
+        System.Windows.Forms.Help.ShowHelp(Me, ReportDataBridge.gsNomeHelp, HelpNavigator.TopicId, CObj(STR_LINK_TELA_SELECIONA_PLANILHA))
     End Sub
 
 #End Region

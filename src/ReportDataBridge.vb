@@ -25,7 +25,9 @@ Friend Module ReportDataBridge
     Public NomeMargemEsquerda As String = StringResources.GetString(587020385)
 
     ' Ficheiros das planilhas (exercícios) do projeto
-    Public gsNomeArqBD, gsNomeArqConfig, gsNomeArqAux, gsNomePlanilha, gsNomeHelp As String
+    Public gsNomeArqBD, gsNomeArqConfig, gsNomeArqAux, gsNomePlanilha As String
+    ' Ficheiro de ajuda (o mesmo que os outros formulários abrem)
+    Public gsNomeHelp As String = StringResources.GetString(587011206)
     Public VersaoBDConfig As Integer
 
     ' Formato das datas gravadas em tblStatus_contas_pagas (listagem dos resumos anuais)
