@@ -1,11 +1,4 @@
-Imports System.Reflection
-
 Public Class DialogsTests
-
-    ' Dispara o evento Click do botão (e o tratador que o programa lhe liga), como um clique do utilizador
-    Private Shared Sub Clicar(botao As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(botao, New Object() {EventArgs.Empty})
-    End Sub
 
     ' FindForm (aberto pela ReportForm2): Procurar vai à primeira célula da coluna que contém o texto e
     ' Procurar seguinte à próxima

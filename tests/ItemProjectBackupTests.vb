@@ -2,11 +2,6 @@ Imports System.Reflection
 
 Public Class ItemProjectBackupTests
 
-    ' Carrega num botão como o utilizador (o formulário não é mostrado, por isso sem o seu Load)
-    Private Shared Sub Clicar(ByVal botao As Button)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(botao, New Object() {EventArgs.Empty})
-    End Sub
-
     ' Põe um número no visor da calculadora como fazem os formulários que a abrem
     Private Shared Sub Entrada(ByVal calc As CalculatorForm, ByVal valor As Double)
         calc.DisplayLabel.Text = CStr(valor)

@@ -25,3 +25,13 @@ Friend Module ModalDialogs
     End Function
 
 End Module
+
+' Dispara o evento Click de um controlo (e o tratador que o programa lhe liga), como um clique do
+' utilizador, sem que o formulário seja mostrado.
+Friend Module Cliques
+
+    Friend Sub Clicar(ByVal botao As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(botao, New Object() {EventArgs.Empty})
+    End Sub
+
+End Module
