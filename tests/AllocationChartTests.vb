@@ -4,7 +4,7 @@ Public Class AllocationChartTests
     ' dígitos seguintes estão entre 3 e 7
     <Fact>
     Public Sub AllocationFindsTheCashRow()
-        Using f As New AllocationForm()
+        Using f As New AllocationForm(), liberta As New Liberta(f)
             With f.ItemGrid
                 .Cols.Count = 8
                 .Rows.Count = 4
@@ -20,7 +20,7 @@ Public Class AllocationChartTests
     ' PaymentAllocationForm: o saldo das linhas é a soma dos débitos menos a dos créditos
     <Fact>
     Public Sub PaymentAllocationBalanceIsDebitsLessCredits()
-        Using f As New PaymentAllocationForm()
+        Using f As New PaymentAllocationForm(), liberta As New Liberta(f)
             With f.FlexEdit
                 .Cols.Count = 5
                 .Rows.Count = 3
@@ -37,7 +37,7 @@ Public Class AllocationChartTests
     ' MonthlyChartForm: o botão das etiquetas liga/desliga o valor em todos os pontos do gráfico
     <Fact>
     Public Sub ChartLabelButtonTurnsValueLabelsOffOnEveryPoint()
-        Using f As New MonthlyChartForm()
+        Using f As New MonthlyChartForm(), liberta As New Liberta(f)
             With f.MainChart.Series(0)
                 .Points.Clear()
                 .Points.Add(10.0)
@@ -57,7 +57,7 @@ Public Class AllocationChartTests
     ' depois do final puxa o final para ele
     <Fact>
     Public Sub ComparisonMonthRangeKeepsStartBeforeEnd()
-        Using f As New MonthlyComparisonForm()
+        Using f As New MonthlyComparisonForm(), liberta As New Liberta(f)
             f.AllMonthsRadio.Checked = False
             Assert.True(f.cbomeso.Enabled)
             Assert.Equal(0, f.cbomeso.SelectedIndex)
@@ -78,7 +78,7 @@ Public Class AllocationChartTests
             ' Registos de 10 caracteres: código (4) e valor (6)
             File.WriteAllBytes(ficheiro, System.Text.Encoding.ASCII.GetBytes("5001100003" & "5002200015"))
 
-            Using f As New ExportForm()
+            Using f As New ExportForm(), liberta As New Liberta(f)
                 Assert.Equal("100003", f.ReadCodeText(ficheiro, "5001"))
                 Assert.Equal(15L, f.ReadCodeNumber(ficheiro, "5002"))
             End Using

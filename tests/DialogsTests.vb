@@ -13,7 +13,7 @@ Public Class DialogsTests
         grelha(3, 2) = "Farmácia"
         grelha(4, 2) = "Luz de presença"
 
-        Using janela As New FindForm()
+        Using janela As New FindForm(), liberta As New Liberta(janela)
             janela.ColumnComboBox.SelectedIndex = 2
             janela.SearchTextBox.Text = "luz"
 
@@ -37,7 +37,7 @@ Public Class DialogsTests
         grelha(2, 0) = "Rui" : grelha(2, 4) = "Pratica OBRAS 7"
         grelha(3, 0) = "Obras Lda"
 
-        Using janela As New SearchForm()
+        Using janela As New SearchForm(), liberta As New Liberta(janela)
             janela.ColumnBox.SelectedIndex = 5
             janela.SearchBox.Text = "obras"
 
@@ -62,7 +62,7 @@ Public Class DialogsTests
         grelha(2, 3) = "Seguro"
         grelha(3, 3) = "Renda de garagem"
 
-        Using janela As New SearchForm3()
+        Using janela As New SearchForm3(), liberta As New Liberta(janela)
             janela.ColumnComboBox.SelectedIndex = 1
             janela.SearchTextBox.Text = "RENDA"
 
@@ -87,7 +87,7 @@ Public Class DialogsTests
         grelha(3, 2) = "Gasolina Lisboa"
         grelha(4, 2) = "Farmácia"
 
-        Using janela As New SearchForm2()
+        Using janela As New SearchForm2(), liberta As New Liberta(janela)
             janela.SearchTextBox.Text = "Gasolina"
 
             Clicar(janela.OkButton)
@@ -102,7 +102,7 @@ Public Class DialogsTests
     ' intervalo escolhido à janela que o abriu
     <Fact>
     Public Sub DueDateDialogShowsTheNextDueDateAndHandsTheIntervalBack()
-        Using janela As New DueDateDialog()
+        Using janela As New DueDateDialog(), liberta As New Liberta(janela)
             janela._baseDate = New Date(2024, 1, 15)
             janela.OneMonthRadio.Checked = False
             janela.OneMonthRadio.Checked = True
@@ -116,7 +116,7 @@ Public Class DialogsTests
     ' ItemPickerForm (aberto pelo MonthlyChartForm): a conta escolhida (nome,código) volta ao gráfico
     <Fact>
     Public Sub ItemPickerFormHandsTheChosenAccountBackToTheChart()
-        Using janela As New ItemPickerForm()
+        Using janela As New ItemPickerForm(), liberta As New Liberta(janela)
             janela.LevelCombo.SelectedIndex = 0
             janela.TableCombo.AddItem("Conta Ordenado BPI,17")
             janela.TableCombo.SelectedIndex = 0
@@ -134,7 +134,7 @@ Public Class DialogsTests
     ' ItemPickerForm2 (aberto pelo MonthlyChartForm): o lançamento escolhido volta ao gráfico
     <Fact>
     Public Sub ItemPickerForm2HandsTheChosenEntryBackToTheChart()
-        Using janela As New ItemPickerForm2()
+        Using janela As New ItemPickerForm2(), liberta As New Liberta(janela)
             janela.ItemCombo.AddItem("Electricidade;E12")
             janela.ItemCombo.SelectedIndex = 0
 
@@ -149,7 +149,7 @@ Public Class DialogsTests
     ' AgreementForm: a opção escolhida volta como resultado do diálogo
     <Fact>
     Public Sub AgreementFormReturnsTheChosenOption()
-        Using janela As New AgreementForm()
+        Using janela As New AgreementForm(), liberta As New Liberta(janela)
             janela.DeclineRadio.Checked = True
 
             Clicar(janela.OkButton)
@@ -161,7 +161,7 @@ Public Class DialogsTests
     ' UpdateForm: a caixa "procurar actualizações ao iniciar" grava a chave que a SplashForm lê
     <Fact>
     Public Sub UpdateFormStoresTheStartupCheckWhereTheSplashReadsIt()
-        Using janela As New UpdateForm()
+        Using janela As New UpdateForm(), liberta As New Liberta(janela)
             Try
                 janela.AutoCheckBox.Checked = True
                 janela.AutoCheckBox.Checked = False
@@ -189,7 +189,7 @@ Public Class DialogsTests
         If File.Exists(copia) Then File.Delete(copia)
 
         Try
-            Using janela As New PresetManagerForm()
+            Using janela As New PresetManagerForm(), liberta As New Liberta(janela)
                 janela.CreateRadio.Checked = True
                 janela.NewNameTextBox.Text = "4321"
 
@@ -209,7 +209,7 @@ Public Class DialogsTests
     ' registos (ReportForm4) nesse intervalo
     <Fact>
     Public Sub RangeFilterFormOpensTheRecordsListForTheCounterRange()
-        Using janela As New RangeFilterForm()
+        Using janela As New RangeFilterForm(), liberta As New Liberta(janela)
             janela.NumericRangeRadio.Checked = True
             janela.NumericFromEdit.Text = "3"
             janela.NumericToEdit.Text = "8"

@@ -11,7 +11,7 @@ Public Class ItemProjectBackupTests
     ' CalculatorForm: as operações encadeadas fazem-se da esquerda para a direita (2 + 3 × 4 = 20)
     <Fact>
     Public Sub CalculatorChainsOperationsLeftToRight()
-        Using calc As New CalculatorForm()
+        Using calc As New CalculatorForm(), liberta As New Liberta(calc)
             Entrada(calc, 2) : Clicar(calc.PlusButton)
             Entrada(calc, 3) : Clicar(calc.MultiplyButton)
             Entrada(calc, 4) : Clicar(calc.EqualsButton)
@@ -23,7 +23,7 @@ Public Class ItemProjectBackupTests
     ' CalculatorForm: com uma soma pendente, a percentagem soma essa parte do total (200 + 10 % = 220)
     <Fact>
     Public Sub CalculatorPercentAddsThatPartOfTheTotal()
-        Using calc As New CalculatorForm()
+        Using calc As New CalculatorForm(), liberta As New Liberta(calc)
             Entrada(calc, 200) : Clicar(calc.PlusButton)
             Entrada(calc, 10) : Clicar(calc.PercentButton)
 
@@ -34,7 +34,7 @@ Public Class ItemProjectBackupTests
     ' CalculatorForm: M+ junta cada valor à memória e MR devolve o total guardado
     <Fact>
     Public Sub CalculatorMemoryKeepsTheSumOfTheEntries()
-        Using calc As New CalculatorForm()
+        Using calc As New CalculatorForm(), liberta As New Liberta(calc)
             Entrada(calc, 5) : Clicar(calc.MemoryAddButton)
             Entrada(calc, 7) : Clicar(calc.MemoryAddButton)
             Entrada(calc, 1) : Clicar(calc.MemoryRecallButton)
@@ -48,7 +48,7 @@ Public Class ItemProjectBackupTests
     Public Sub CalculatorSendsTheResultToTheCallerAmountBox()
         Dim lancamento As PaymentAllocationForm = ObjectProviders.GetFormsInstance().PaymentAllocationForm
         Try
-            Using calc As New CalculatorForm()
+            Using calc As New CalculatorForm(), liberta As New Liberta(calc)
                 calc._copyTarget = StringResources.GetString(587021857)
                 Entrada(calc, 42)
 
@@ -81,7 +81,7 @@ Public Class ItemProjectBackupTests
                 escritor.Write(False)
             End Using
 
-            Using f As New BackupForm()
+            Using f As New BackupForm(), liberta As New Liberta(f)
                 GetType(Form).GetMethod("OnLoad", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, New Object() {EventArgs.Empty})
 
                 Assert.True(f.EnableCheckBox.Checked)
@@ -97,7 +97,7 @@ Public Class ItemProjectBackupTests
     ' BalanceEntryForm: o total é a soma das vendas menos a soma das compras
     <Fact>
     Public Sub BalanceTotalIsSalesLessPurchases()
-        Using f As New BalanceEntryForm()
+        Using f As New BalanceEntryForm(), liberta As New Liberta(f)
             With f.DtsGridView
                 .Cols.Count = 5
                 .Rows.Count = 3
@@ -114,7 +114,7 @@ Public Class ItemProjectBackupTests
     ' BalanceEntryForm: a única linha a zero recebe a diferença que acerta vendas e compras
     <Fact>
     Public Sub BalanceRowsFillsTheZeroRowWithTheDifference()
-        Using f As New BalanceEntryForm()
+        Using f As New BalanceEntryForm(), liberta As New Liberta(f)
             With f.DtsGridView
                 .Cols.Count = 5
                 .Rows.Count = 4

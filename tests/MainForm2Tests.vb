@@ -10,7 +10,7 @@ Public Class MainForm2Tests
         Directory.CreateDirectory(ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & "Maria" & StringResources.GetString(587020229))
         Dim registo As String = ReportDataBridge.ExportFolder & StringResources.GetString(587020229) & "Maria" & StringResources.GetString(587027325)
         Try
-            Using janela As New MainForm2()
+            Using janela As New MainForm2(), liberta As New Liberta(janela)
                 janela.RunBackup("Maria", destino, "Semanal", 7, True)
             End Using
 

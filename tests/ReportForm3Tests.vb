@@ -3,7 +3,7 @@ Public Class ReportForm3Tests
     ' Sem meses marcados, o valor reparte-se pelos doze meses e todos ficam marcados
     <Fact>
     Public Sub BudgetAmountIsSpreadOverTheTwelveMonths()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1NumericEdit1.Text = "1200"
 
             f.ToolStripButton8.PerformClick()
@@ -18,7 +18,7 @@ Public Class ReportForm3Tests
     ' O mês escolhido recebe o que falta do valor depois dos outros meses marcados
     <Fact>
     Public Sub BudgetSelectedMonthTakesTheRemainder()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1NumericEdit1.Text = "1200"
             f.C1FlexGrid2(1, 1) = True : f.C1FlexGrid2(1, 2) = 300
             f.C1FlexGrid2(2, 1) = True : f.C1FlexGrid2(2, 2) = 400
@@ -33,7 +33,7 @@ Public Class ReportForm3Tests
     ' Limpar o mês escolhido tira-lhe o valor e a marca
     <Fact>
     Public Sub BudgetSelectedMonthIsCleared()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1FlexGrid2(0, 1) = True : f.C1FlexGrid2(0, 2) = 250
 
             f.ToolStripMenuItem10.PerformClick()
@@ -46,7 +46,7 @@ Public Class ReportForm3Tests
     ' Com o primeiro mês desmarcado, marcar todos marca os doze e deixa os valores
     <Fact>
     Public Sub BudgetAllMonthsAreTicked()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1FlexGrid2(4, 2) = 80
 
             f.ToolStripMenuItem11.PerformClick()
@@ -61,7 +61,7 @@ Public Class ReportForm3Tests
     ' Limpar a grelha dos meses desmarca e esvazia os doze meses
     <Fact>
     Public Sub BudgetMonthGridIsCleared()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1FlexGrid2(3, 1) = True : f.C1FlexGrid2(3, 2) = 90
             f.C1FlexGrid2(11, 1) = True : f.C1FlexGrid2(11, 2) = 10
 
@@ -77,7 +77,7 @@ Public Class ReportForm3Tests
     ' Sem valor escrito, a soma dos meses passa para a caixa do valor
     <Fact>
     Public Sub BudgetMonthTotalFillsTheEmptyAmount()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1NumericEdit1.Text = String.Empty
             f.C1FlexGrid2(0, 1) = True : f.C1FlexGrid2(0, 2) = 100
             f.C1FlexGrid2(5, 1) = True : f.C1FlexGrid2(5, 2) = 250
@@ -91,7 +91,7 @@ Public Class ReportForm3Tests
     ' Uma entrada nova liga a caixa do valor e limpa os meses
     <Fact>
     Public Sub BudgetNewEntryEnablesTheAmountAndClearsTheMonths()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.C1NumericEdit1.Enabled = False
             f.C1FlexGrid2(7, 1) = True : f.C1FlexGrid2(7, 2) = 60
 
@@ -106,7 +106,7 @@ Public Class ReportForm3Tests
     ' Grelha dos meses: 35% e 20% da largura para as duas primeiras colunas, o resto para a do valor
     <Fact>
     Public Sub BudgetMonthGridValueColumnTakesTheRest()
-        Using f As New ReportForm3()
+        Using f As New ReportForm3(), liberta As New Liberta(f)
             f.FitGridColumns()
 
             With f.C1FlexGrid2

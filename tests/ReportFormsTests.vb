@@ -3,7 +3,7 @@ Public Class ReportFormsTests
     ' ReportForm: a caixa do intervalo de datas liga e desliga as duas datas do filtro
     <Fact>
     Public Sub RankingDateRangeBoxTurnsTheDateEditsOnAndOff()
-        Using f As New ReportForm()
+        Using f As New ReportForm(), liberta As New Liberta(f)
             f.UseRangeCheckBox.Checked = False
             Assert.False(f.FromDateEdit.Enabled)
             Assert.False(f.ToDateEdit.Enabled)
@@ -18,7 +18,7 @@ Public Class ReportFormsTests
     ' menos a barra de deslocamento
     <Fact>
     Public Sub CardAnalysisCommentColumnTakesTheRestBesideTheScrollBar()
-        Using f As New ReportForm2()
+        Using f As New ReportForm2(), liberta As New Liberta(f)
             With f.DataGrid
                 .Cols.Count = 7
                 .Rows.MinSize = 20
@@ -35,7 +35,7 @@ Public Class ReportFormsTests
     ' ReportForm4: a coluna do texto do lançamento fica com a largura que as outras deixam
     <Fact>
     Public Sub RecordsListTextColumnTakesTheRest()
-        Using f As New ReportForm4()
+        Using f As New ReportForm4(), liberta As New Liberta(f)
             With f.Grid
                 .Cols.Count = 9
                 .Rows.Count = 1
@@ -50,7 +50,7 @@ Public Class ReportFormsTests
     ' ReportForm5: o valor ocupa um quinto da grelha e o nome da conta o resto
     <Fact>
     Public Sub ExpenseMapNameColumnTakesTheRest()
-        Using f As New ReportForm5()
+        Using f As New ReportForm5(), liberta As New Liberta(f)
             With f.Grid
                 .Rows.Count = 1
 
@@ -65,7 +65,7 @@ Public Class ReportFormsTests
     ' ReportForm7: com a grelha cheia, a coluna do conceito cede a largura da barra de deslocamento
     <Fact>
     Public Sub ConceptBalanceNameColumnLeavesRoomForTheScrollBar()
-        Using f As New ReportForm7()
+        Using f As New ReportForm7(), liberta As New Liberta(f)
             With f.Grid
                 .Rows.MinSize = 20
                 .Rows.Count = 200
@@ -80,7 +80,7 @@ Public Class ReportFormsTests
     ' ReportForm8: as três colunas de valores têm a mesma largura e a da conta fica com o resto
     <Fact>
     Public Sub AccountBalancesValueColumnsShareTheWidth()
-        Using f As New ReportForm8()
+        Using f As New ReportForm8(), liberta As New Liberta(f)
             With f.DataGrid
                 .Cols.Count = 5
                 .Rows.Count = 1
@@ -97,7 +97,7 @@ Public Class ReportFormsTests
     ' ReportForm9: a coluna do texto fica com a largura que o número, a data, a conta e o valor deixam
     <Fact>
     Public Sub ContentsTextColumnTakesTheRest()
-        Using f As New ReportForm9()
+        Using f As New ReportForm9(), liberta As New Liberta(f)
             With f.ResultGrid
                 .Cols.Count = 6
                 .Rows.Count = 1
@@ -112,7 +112,7 @@ Public Class ReportFormsTests
     ' ReportForm10: escolher "Saídas" muda o título da janela e do relatório
     <Fact>
     Public Sub AccountTotalsModeSetsTheTitle()
-        Using f As New ReportForm10()
+        Using f As New ReportForm10(), liberta As New Liberta(f)
             f.DailyRadio.Checked = True
 
             Assert.Equal("Histórico Total dos  Artigos", f.TitleLabel.Text)
@@ -123,7 +123,7 @@ Public Class ReportFormsTests
     ' PriceReportForm: o produto fica com a largura que as colunas de quantidades e preços deixam
     <Fact>
     Public Sub SalesMapProductColumnTakesTheRest()
-        Using f As New PriceReportForm()
+        Using f As New PriceReportForm(), liberta As New Liberta(f)
             With f.ReportGrid
                 .Cols.Count = 10
                 .Rows.Count = 1
@@ -138,7 +138,7 @@ Public Class ReportFormsTests
     ' SalesReportForm: escolher a lista de contas liga a lista e desliga o grupo de contas, e ao contrário
     <Fact>
     Public Sub YearComparisonListOrGroupChoiceSwitchesTheCombos()
-        Using f As New SalesReportForm()
+        Using f As New SalesReportForm(), liberta As New Liberta(f)
             f.ListRadioButton.Checked = True
             Assert.True(f.NameCombo.Enabled)
             Assert.False(f.CodeCombo.Enabled)
