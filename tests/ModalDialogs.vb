@@ -68,7 +68,7 @@ Friend NotInheritable Class LibertaJanelasAttribute
         GC.WaitForPendingFinalizers()
     End Sub
 
-    ' Fecha as janelas e apaga as fontes postas nos seus controlos (não as herdadas nem a de origem)
+    ' Fecha as janelas e apaga as fontes postas nos seus controlos (não as herdadas do pai nem a fonte por omissão)
     Friend Shared Sub Libertar(ByVal janelas As IEnumerable(Of Form))
         Dim fontes As New HashSet(Of Drawing.Font)
         For Each janela As Form In janelas
