@@ -205,7 +205,7 @@ Partial Class AllocationForm
         Me.AmountEdit.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.AmountEdit.Calculator.DisplayFormat = "###,###,###,##0.00"
         Me.AmountEdit.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AmountEdit.FormatType = C1.Win.C1Input.FormatTypeEnum.[Integer]
+        Me.AmountEdit.FormatType = C1.Win.C1Input.FormatTypeEnum.StandardNumber
         Me.AmountEdit.Location = New System.Drawing.Point(482, 300)
         Me.AmountEdit.MaximumSize = New System.Drawing.Size(200, 21)
         Me.AmountEdit.MinimumSize = New System.Drawing.Size(0, 21)
