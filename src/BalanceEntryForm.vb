@@ -182,7 +182,7 @@ Public Class BalanceEntryForm
 
                 For R = 1 To .Rows.Count - 1
                     i += 1
-                    myStringa = {"INSERT INTO VerificaIVA (IdTemp,IdTrans,ImportoVen,Descrizione,Conto,Colonna,Segno,Scadenza,ImportoAcq) VALUES (", ImpAcq, ",", ImpVen, ",", i, ",", Format(DateBox.Value, StringResources.GetString(587010004)), ",'", Replace(CStr(.Item(R, 4)), "'", "''"), "','", Replace(CStr(.Item(R, 1)), "'", "''"), "','", Replace(MemoBox.Text, "'", "''"), "',", IIf(CDbl(.Item(R, 2)) = 0, StringResources.GetString(587008628), Replace(CStr(.Item(R, 2)), ",", ".")), ",", IIf(CStr(.Item(R, 3)) = String.Empty, StringResources.GetString(587008628), Replace(CStr(.Item(R, 3)), ",", ".")), ")"}
+                    myStringa = {"INSERT INTO VerificaIVA (IdTemp,IdTrans,Segno,Scadenza,Conto,Colonna,Descrizione,ImportoVen,ImportoAcq) VALUES (", ImpAcq, ",", ImpVen, ",", i, ",", Format(DateBox.Value, StringResources.GetString(587010004)), ",'", Replace(CStr(.Item(R, 4)), "'", "''"), "','", Replace(CStr(.Item(R, 1)), "'", "''"), "','", Replace(MemoBox.Text, "'", "''"), "',", IIf(CDbl(.Item(R, 2)) = 0, StringResources.GetString(587008628), Replace(CStr(.Item(R, 2)), ",", ".")), ",", IIf(CStr(.Item(R, 3)) = String.Empty, StringResources.GetString(587008628), Replace(CStr(.Item(R, 3)), ",", ".")), ")"}
 
                     DataAccess.ActiveConnection.RunNonQuery(String.Concat(myStringa), String.Empty)
                 Next
