@@ -363,14 +363,14 @@ Public NotInheritable Class CalculatorForm
     End Sub
 
     ''' <summary>
-    ''' Parse failures, such as on an emptied display, are swallowed by the empty Catch.
+    ''' An emptied display sets the entry to 0. Other parse failures are swallowed by the empty Catch.
     ''' </summary>
     Private Sub BackspaceButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackspaceButton.Click
         'Apaga um caracter do numero atribuido 
         Try
             If DisplayLabel.Text.Length > 0 Then
                 DisplayLabel.Text = DisplayLabel.Text.Substring(0, DisplayLabel.Text.Length - 1)
-                _operands(0) = CDbl(DisplayLabel.Text)
+                _operands(0) = If(DisplayLabel.Text = String.Empty, 0, CDbl(DisplayLabel.Text))
             End If
             DisplayLabel.Focus()
         Catch

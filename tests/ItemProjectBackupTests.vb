@@ -43,6 +43,18 @@ Public Class ItemProjectBackupTests
         End Using
     End Sub
 
+    ' CalculatorForm: apagar o único algarismo deixa a entrada a zero (2 + 7, apagar, = dá 2)
+    <Fact>
+    Public Sub CalculatorBackspaceOnTheLastDigitLeavesZero()
+        Using calc As New CalculatorForm(), liberta As New Liberta(calc)
+            Entrada(calc, 2) : Clicar(calc.PlusButton)
+            Entrada(calc, 7) : Clicar(calc.BackspaceButton)
+            Clicar(calc.EqualsButton)
+
+            Assert.Equal(2.0, calc._operands(0))
+        End Using
+    End Sub
+
     ' CalculatorForm: "enviar" escreve o resultado na caixa do valor do formulário que a abriu
     <Fact>
     Public Sub CalculatorSendsTheResultToTheCallerAmountBox()
