@@ -12,7 +12,9 @@ Module CryptoFiles
 
         Dim input As New FileStream(inputPath, FileMode.Open, _
                                    FileAccess.Read)
-        Dim output As New FileStream(outputPath, FileMode.Create, _
+        Dim output As FileStream = Nothing
+        Try
+        output = New FileStream(outputPath, FileMode.Create, _
                                   FileAccess.Write)
 
 
@@ -29,13 +31,15 @@ Module CryptoFiles
         cryptoStream.Write(buffer, 0, buffer.Length)
         cryptoStream.Close()
         cryptoStream.Dispose()
-        input.Dispose()
-        output.Dispose()
+        Finally
+            input.Dispose()
+            If output IsNot Nothing Then output.Dispose()
+        End Try
 
     End Sub
 
     Public Sub DecryptFile(ByVal inputPath As String, ByVal outputPath As String, ByVal key As String)
-        Dim writer As StreamWriter
+        Dim writer As FileStream = Nothing
 
         Dim cryptoStream As CryptoStream
         Dim des As DESCryptoServiceProvider
@@ -50,21 +54,24 @@ Module CryptoFiles
 
         Dim input As New FileStream(inputPath, FileMode.Open, _
                                     FileAccess.Read)
+        Try
         transform = des.CreateDecryptor()
         cryptoStream = New CryptoStream(input, transform, _
                         CryptoStreamMode.Read)
 
-        writer = New StreamWriter(outputPath)
+        writer = New FileStream(outputPath, FileMode.Create, FileAccess.Write)
 
-        writer.Write(New StreamReader(cryptoStream).ReadToEnd)
+        cryptoStream.CopyTo(writer)
 
 
         writer.Flush()
         writer.Close()
 
         cryptoStream.Dispose()
-        writer.Dispose()
-        input.Dispose()
+        Finally
+            If writer IsNot Nothing Then writer.Dispose()
+            input.Dispose()
+        End Try
 
     End Sub
 End Module
