@@ -164,6 +164,7 @@ Public NotInheritable Class DatabaseHelper
 
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            CloseConnection()
         End Try
 
         Return result
@@ -194,6 +195,7 @@ Public NotInheritable Class DatabaseHelper
 
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            CloseConnection()
         End Try
 
         Return result
@@ -221,6 +223,7 @@ Public NotInheritable Class DatabaseHelper
 
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            CloseConnection()
         End Try
 
         Return result
@@ -248,6 +251,7 @@ Public NotInheritable Class DatabaseHelper
 
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            CloseConnection()
         End Try
 
         Return result
