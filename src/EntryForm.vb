@@ -32,6 +32,7 @@ Partial Public NotInheritable Class EntryForm
                 If e.KeyCode <> Keys.Back Then bloquearTecla = True
             End If
         End If
+        If e.Shift AndAlso e.KeyCode <> Keys.Back Then bloquearTecla = True
     End Sub
 
     Private Sub ExistingCodeBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ExistingCodeBox.KeyPress
@@ -282,6 +283,10 @@ Partial Public NotInheritable Class EntryForm
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If LerLista IsNot Nothing AndAlso Not LerLista.IsClosed Then LerLista.Close()
+            If rrconta IsNot Nothing AndAlso Not rrconta.IsClosed Then rrconta.Close()
+            If dbConexao IsNot Nothing Then dbConexao.Close()
         End Try
     End Sub
 
