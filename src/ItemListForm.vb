@@ -40,11 +40,11 @@ Public NotInheritable Class ItemListForm
 
     Private Sub CodeTextBox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CodeTextBox.KeyDown
         keyNotAllowed = False
-        ' KeyDown flags every key other than the top-row digits, the keypad digits and Backspace.
+        ' KeyDown flags every key other than the unshifted top-row digits, the keypad digits and Backspace.
         ' KeyPress then drops the flagged character, so only digits are typed, and with MaxLength
         ' 3 a typed code is at most three digits. Keys that raise no KeyPress, such as the arrows
         ' or Delete, are never blocked.
-        If Not (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) Then
+        If Not (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 AndAlso Not e.Shift) Then
             If Not (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
                 If Not e.KeyCode = Keys.Back Then
 
@@ -100,7 +100,7 @@ Public NotInheritable Class ItemListForm
 
             ' inserisce il nuovo capitolo
             DataAccess.Connection.RunNonQuery("insert Into anagraficaCCLibera values (" & CStr(CInt(Me.CodeTextBox.Text)) & StringResources.GetString(587007948) & Me.NameTextBox.Text.Replace("'", "''") & StringResources.GetString(587008435), String.Empty)
-            grid.AddItem(Me.CodeTextBox.Text & vbTab & Me.NameTextBox.Text)
+            grid.AddItem(CStr(CInt(Me.CodeTextBox.Text)) & vbTab & Me.NameTextBox.Text)
             ' The new row is appended at the end, so sorting on column 0 keeps the list in code
             ' order.
             grid.Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, 0)
@@ -310,16 +310,21 @@ Public NotInheritable Class ItemListForm
         Dim contatore As Integer
         Dim stampata As String
         stampata = String.Empty
+        Dim fontRighe As System.Drawing.Font = Nothing
+        Dim fontDescrizione As System.Drawing.Font = Nothing
+        Dim fontTitolo1 As System.Drawing.Font = Nothing
+        Dim fontTitolo2 As System.Drawing.Font = Nothing
+        Dim fontIntestazione As System.Drawing.Font = Nothing
 
         Try
             Me.Cursor = Cursors.WaitCursor
 
             'setta i caratteri da utilizzare per disegnare sul foglio
-            Dim fontRighe As New System.Drawing.Font(GetSetting("PContaCasa", "generale", "font", "Segoe UI"), CSng(GetSetting("PContaCasa", "generale", "dimensione_carattere_report", StringResources.GetString(587021236))), FontStyle.Regular)
-            Dim fontDescrizione As New System.Drawing.Font("Segoe UI", 8, FontStyle.Italic)
-            Dim fontTitolo1 As New System.Drawing.Font("Segoe UI", 14, FontStyle.Regular)
-            Dim fontTitolo2 As New System.Drawing.Font("Segoe UI", 12, FontStyle.Bold Or FontStyle.Underline)
-            Dim fontIntestazione As New System.Drawing.Font(GetSetting("PContaCasa", "generale", "font", "Segoe UI"), CSng(GetSetting("PContaCasa", "generale", "dimensione_carattere_report", StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
+            fontRighe = New System.Drawing.Font(GetSetting("PContaCasa", "generale", "font", "Segoe UI"), CSng(GetSetting("PContaCasa", "generale", "dimensione_carattere_report", StringResources.GetString(587021236))), FontStyle.Regular)
+            fontDescrizione = New System.Drawing.Font("Segoe UI", 8, FontStyle.Italic)
+            fontTitolo1 = New System.Drawing.Font("Segoe UI", 14, FontStyle.Regular)
+            fontTitolo2 = New System.Drawing.Font("Segoe UI", 12, FontStyle.Bold Or FontStyle.Underline)
+            fontIntestazione = New System.Drawing.Font(GetSetting("PContaCasa", "generale", "font", "Segoe UI"), CSng(GetSetting("PContaCasa", "generale", "dimensione_carattere_report", StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
 
             Dim taglia As SizeF
             Dim dimensioneCarattere As Integer
@@ -384,7 +389,7 @@ Public NotInheritable Class ItemListForm
                 ' previous one stopped.
                 For i = nextRowToPrint To (.Rows.Count - 1)
                     'stampa il capitolo
-                    e.Graphics.DrawString(CStr(.Item(i, 0)), fontRighe, Brushes.Black, partenzaX - 25 - (e.Graphics.MeasureString(CStr(.Item(i, 0)), fontDescrizione)).Width, partenzaY)
+                    e.Graphics.DrawString(CStr(.Item(i, 0)), fontRighe, Brushes.Black, partenzaX - 25 - (e.Graphics.MeasureString(CStr(.Item(i, 0)), fontRighe)).Width, partenzaY)
 
                     'verifico quanti caratteri entrano nello spazio a disposizione
                     For q As Integer = CStr(.Item(i, 1)).Length To 1 Step -1
@@ -436,6 +441,11 @@ Public NotInheritable Class ItemListForm
             ' Finally also runs on the Exit Sub taken when a page is full, so the cursor is always
             ' restored.
             Me.Cursor = Cursors.Default
+            If fontRighe IsNot Nothing Then fontRighe.Dispose()
+            If fontDescrizione IsNot Nothing Then fontDescrizione.Dispose()
+            If fontTitolo1 IsNot Nothing Then fontTitolo1.Dispose()
+            If fontTitolo2 IsNot Nothing Then fontTitolo2.Dispose()
+            If fontIntestazione IsNot Nothing Then fontIntestazione.Dispose()
         End Try
 
     End Sub
