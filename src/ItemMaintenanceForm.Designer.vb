@@ -96,7 +96,7 @@ Partial Class ItemMaintenanceForm
         Me.SelectorCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.SelectorCombo.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SelectorCombo.FormattingEnabled = True
-        Me.SelectorCombo.Items.AddRange(New Object() {"JANEIRO", "FEVEREIRO", "MARÇO", "ABRIL", "MAIO", "JUNHO"})
+        Me.SelectorCombo.Items.AddRange(New Object() {"JANEIRO", "FEVEREIRO", "MARÇO", "ABRIL", "MAIO", "JUNHO", "JULHO", "AGOSTO", "SETEMBRO", "OUTUBRO", "NOVEMBRO", "DEZEMBRO"})
         Me.SelectorCombo.Location = New System.Drawing.Point(300, 57)
         Me.SelectorCombo.Name = "ComboBox1"
         Me.SelectorCombo.Size = New System.Drawing.Size(275, 24)
@@ -133,7 +133,7 @@ Partial Class ItemMaintenanceForm
         Me.GridModeRadio.Size = New System.Drawing.Size(74, 20)
         Me.GridModeRadio.TabIndex = 2
         Me.GridModeRadio.TabStop = True
-        Me.GridModeRadio.Text = "Meses"
+        Me.GridModeRadio.Text = "Movimentos"
         Me.GridModeRadio.UseVisualStyleBackColor = True
         '
         'ListModeRadio

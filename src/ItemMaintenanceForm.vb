@@ -152,7 +152,7 @@ Public Class ItemMaintenanceForm
     End Sub
 
     ''' <summary>
-    ''' Selector indexes 0 to 5 become months 1 to 6 for the queries. A cleared selection (-1)
+    ''' Selector indexes 0 to 11 become months 1 to 12 for the queries. A cleared selection (-1)
     ''' becomes 0.
     ''' </summary>
     Private Sub SelectorCombo_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles SelectorCombo.SelectedIndexChanged
