@@ -107,10 +107,11 @@ Public NotInheritable Class ItemPickerForm
                 End While
                 tcp = Nothing
             End If
-            ' This is reached after a normal read, with or without rows.
-            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            ' This is reached after every read, whether it succeeds or fails.
+            DataAccess.Connection.CloseConnection()
         End Try
 
     End Sub
