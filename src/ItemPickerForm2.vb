@@ -105,9 +105,11 @@ Public NotInheritable Class ItemPickerForm2
                 End With
             End If
 
-            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
     Private Sub ItemPickerForm2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
