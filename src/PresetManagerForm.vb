@@ -6,14 +6,14 @@ Public NotInheritable Class PresetManagerForm
 
     ''' <summary>
     ''' KeyDown fires before KeyPress for the same key, so this flag is reset and recomputed on
-    ''' every key and then read by the KeyPress handler below. Top-row digits, keypad digits and
+    ''' every key and then read by the KeyPress handler below. Unshifted top-row digits, keypad digits and
     ''' Backspace are allowed; any other key marks the keystroke as rejected.
     ''' </summary>
     Private Sub NewNameTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NewNameTextBox.KeyDown
 
         Me.NumberHasErrors = False
 
-        If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+        If e.Shift OrElse e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
             If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                 If e.KeyCode <> Keys.Back Then
 
