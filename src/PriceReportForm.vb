@@ -55,7 +55,7 @@ Public NotInheritable Class PriceReportForm
                                 Try
                                     ' A new price is asked for only when the product name differs
                                     ' from the last row added, so consecutive rows for the same
-                                    ' product reuse cc_Ltr. Rows are ordered by client name, so a
+                                    ' product reuse the answer in cc_PvdNx. Rows are ordered by client name, so a
                                     ' product that reappears after a different product prompts
                                     ' again. The first comparison is against the header row.
                                     If Not cc_Mtd = CStr(.Item(.Rows.Count - 1, 0)) Then
@@ -67,8 +67,8 @@ Public NotInheritable Class PriceReportForm
                                         ' An empty or non-numeric answer makes CSng throw. The
                                         ' Catch below then adds the short row without the
                                         ' new-price columns and adds nothing to cc_Av.
-                                        cc_Ltr = CSng(cc_PvdNx)
                                     End If
+                                    cc_Ltr = CSng(cc_PvdNx)
                                     cc_Pvd = cc_QtdsVD * CDbl(cc_LeitorDados.Item("Preco_Venda"))
                                     cc_Vl = cc_QtdsVD * cc_Ltr
                                     ' The extended row holds the current total cc_Pvd, the new
@@ -96,11 +96,12 @@ Public NotInheritable Class PriceReportForm
                 If Not ConvertCurrency Then : .AddItem("Preço de Venda Total-->>" & cc_PVC) : Else : .AddItem("Preço de Venda Total-->>" & cc_PVC & StringResources.GetString(587021309) & cc_Av & StringResources.GetString(587013637) & (cc_Av - cc_PVC)) : End If
 
             End With
-            If Not cc_LeitorDados.IsClosed Then : cc_LeitorDados.Close() : End If
-            If cc_LigacaoDados.State = ConnectionState.Open Then : cc_LigacaoDados.Close() : End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If cc_LeitorDados IsNot Nothing AndAlso Not cc_LeitorDados.IsClosed Then : cc_LeitorDados.Close() : End If
+            If cc_LigacaoDados IsNot Nothing AndAlso cc_LigacaoDados.State = ConnectionState.Open Then : cc_LigacaoDados.Close() : End If
         End Try
 
     End Sub
@@ -168,10 +169,10 @@ Public NotInheritable Class PriceReportForm
                     Me.PrintDocument.DefaultPageSettings.Landscape = True
                     Me.PrintPreviewDialog.Document = Me.PrintDocument
                     ' The preview is sized to the main window and placed at the top-left corner.
-                    ' Show does not block.
+                    ' ShowDialog blocks until the preview is closed.
                     Me.PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
                     Me.PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
-                    Me.PrintPreviewDialog.Left = 0 : Me.PrintPreviewDialog.Top = 0 : Me.PrintPreviewDialog.Show()
+                    Me.PrintPreviewDialog.Left = 0 : Me.PrintPreviewDialog.Top = 0 : Me.PrintPreviewDialog.ShowDialog()
                 End If
             End With
         Catch ex As Exception
@@ -199,16 +200,17 @@ Public NotInheritable Class PriceReportForm
 
     Private Sub PrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument.PrintPage
         Dim cc_Linha_Txt As String = String.Empty
+        Dim cc_Font, cc_FontLs, cc_FontPN, cc_FontT, cc_FontC, cc_FontCi As Font
         Try
             Me.Cursor = Cursors.WaitCursor
             ' The font name and size come from the stored settings with these defaults, and the
             ' size is reduced by 2 points, so the default 8.25 prints at 6.25.
-            Dim cc_Font As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), "8.25")) - 2, FontStyle.Regular)
-            Dim cc_FontLs As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), "8.25")) - 2, FontStyle.Bold)
-            Dim cc_FontPN As New Font("Microsoft Sans Serif", 8, FontStyle.Italic)
-            Dim cc_FontT As New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
-            Dim cc_FontC As New Font("Microsoft Sans Serif", 12, FontStyle.Bold Or FontStyle.Underline)
-            Dim cc_FontCi As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), "8.25")) - 2, FontStyle.Bold Or FontStyle.Underline)
+            cc_Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), "8.25")) - 2, FontStyle.Regular)
+            cc_FontLs = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), "8.25")) - 2, FontStyle.Bold)
+            cc_FontPN = New Font("Microsoft Sans Serif", 8, FontStyle.Italic)
+            cc_FontT = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
+            cc_FontC = New Font("Microsoft Sans Serif", 12, FontStyle.Bold Or FontStyle.Underline)
+            cc_FontCi = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), "8.25")) - 2, FontStyle.Bold Or FontStyle.Underline)
             Dim cc_Tfl As SizeF = e.Graphics.MeasureString(" ", cc_Font)
             Dim cc_Lnh As Integer = CInt(cc_Tfl.Height)
             ' Margin settings are treated as millimetres and multiplied by 3.94 to get hundredths
@@ -300,6 +302,12 @@ Public NotInheritable Class PriceReportForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If cc_Font IsNot Nothing Then cc_Font.Dispose()
+            If cc_FontLs IsNot Nothing Then cc_FontLs.Dispose()
+            If cc_FontPN IsNot Nothing Then cc_FontPN.Dispose()
+            If cc_FontT IsNot Nothing Then cc_FontT.Dispose()
+            If cc_FontC IsNot Nothing Then cc_FontC.Dispose()
+            If cc_FontCi IsNot Nothing Then cc_FontCi.Dispose()
         End Try
     End Sub
 
