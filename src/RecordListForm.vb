@@ -111,8 +111,8 @@ Partial Public NotInheritable Class RecordListForm
     Private Sub OnLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim StrPeriodo As String = String.Empty
+        Dim rs As OleDbDataReader = Nothing
         Try
-            Dim rs As OleDbDataReader
 
             'incluir as cedências com movimento.
             rs = DataAccess.Connection.QueryReader(gc_Sql_CedintePend)
@@ -147,6 +147,10 @@ Partial Public NotInheritable Class RecordListForm
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then
+                rs.Close()
+            End If
         End Try
 
     End Sub
@@ -284,7 +288,7 @@ Partial Public NotInheritable Class RecordListForm
     Private Sub ConsultarToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewButton.Click
 
         Dim vfgHist As C1FlexGrid
-        Dim rs As OleDbDataReader
+        Dim rs As OleDbDataReader = Nothing
         Dim vStr_Sql As String()
         Dim vDbl_Val As Double = 0
         Dim vStr_cod As String = String.Empty
@@ -325,6 +329,10 @@ Partial Public NotInheritable Class RecordListForm
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then
+                rs.Close()
+            End If
         End Try
 
     End Sub
@@ -457,6 +465,7 @@ Partial Public NotInheritable Class RecordListForm
             For row = FirstPage To fgHist.Rows.Count - 1
 
                 e.Graphics.DrawString(CStr(fgHist(row, 0)), LineFont, Brushes.Black, LeftPos, BottonPos)
+                Nome = String.Empty
 
                 For x = CStr(fgHist(row, 1)).Length To 1 Step -1
 
@@ -503,6 +512,12 @@ Partial Public NotInheritable Class RecordListForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If LineFont IsNot Nothing Then LineFont.Dispose()
+            If LineFontItalic IsNot Nothing Then LineFontItalic.Dispose()
+            If BoldFontPrintTitle IsNot Nothing Then BoldFontPrintTitle.Dispose()
+            If LineBoldFontUlineLargest IsNot Nothing Then LineBoldFontUlineLargest.Dispose()
+            If LineBoldFont IsNot Nothing Then LineBoldFont.Dispose()
+            If LineBoldFontUlineLarger IsNot Nothing Then LineBoldFontUlineLarger.Dispose()
         End Try
 
     End Sub
