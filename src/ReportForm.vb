@@ -42,11 +42,12 @@ Public Class ReportForm
 
             End If
 
-            DataAccess.Connection.CloseConnection()
-
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If dataReader IsNot Nothing Then dataReader.Close()
+            DataAccess.Connection.CloseConnection()
         End Try
 
     End Sub
@@ -92,8 +93,8 @@ Public Class ReportForm
 
         Dim dateBegin As Date
         Dim dateEnd As Date
-        dateBegin = CDate("01/01/" & ReportDataBridge.DataSourceName & String.Empty)
-        dateEnd = CDate("12/31/" & ReportDataBridge.DataSourceName & String.Empty)
+        dateBegin = Date.Parse("01/01/" & ReportDataBridge.DataSourceName & String.Empty, System.Globalization.CultureInfo.InvariantCulture)
+        dateEnd = Date.Parse("12/31/" & ReportDataBridge.DataSourceName & String.Empty, System.Globalization.CultureInfo.InvariantCulture)
         Me.FromDateEdit.Text = CStr(dateBegin)
         Me.ToDateEdit.Text = CStr(dateEnd)
 
@@ -168,8 +169,8 @@ Public Class ReportForm
                     End If
 
                 Else
-                    dateBegin = CDate("01/01/0001")
-                    dateEnd = CDate("12/31/2050")
+                    dateBegin = New Date(1, 1, 1)
+                    dateEnd = New Date(2050, 12, 31)
                 End If
 
                 'El nickname debe estar seleccionado
@@ -429,6 +430,10 @@ Public Class ReportForm
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If dataReader1 IsNot Nothing Then dataReader1.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
+            If connection IsNot Nothing Then connection.Close()
         End Try
 
     End Sub
@@ -563,6 +568,7 @@ Public Class ReportForm
         Dim stringSize As SizeF ' Tamaño de la cadena.
         Dim textHeight As Integer ' Alto del texto.
         Dim txtCell2 As String = String.Empty
+        Dim pageFonts As New System.Collections.Generic.List(Of Font)
 
         Try
 
@@ -577,6 +583,7 @@ Public Class ReportForm
             Dim ReportUndertitleFont As New Font("Microsoft Sans Serif", 12, FontStyle.Underline Or FontStyle.Bold)
             Dim headerFont As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))) - 2, FontStyle.Bold Or FontStyle.Underline)
 
+            pageFonts.AddRange(New Font() {datafont, numberfont, dateFont, ReportTitleFont, ReportUndertitleFont, headerFont})
             stringSize = e.Graphics.MeasureString(StringResources.GetString(587021245), datafont) ' Obtener el alto del texto.
             textHeight = CInt(stringSize.Height)
 
@@ -678,6 +685,9 @@ Public Class ReportForm
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            For Each pageFont As Font In pageFonts
+                pageFont.Dispose()
+            Next
             Me.Cursor = Cursors.Default
         End Try
 
@@ -691,7 +701,7 @@ Public Class ReportForm
             With Me.SaveFileDialog
                 .Filter = "Archivos XLS (*.xls)|*.xls|Archivos CSV (*.csv)|*.csv"
                 .FilterIndex = 1
-                .ShowDialog()
+                If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                 stExportFileName = .FileName
             End With
 
