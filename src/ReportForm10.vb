@@ -66,6 +66,10 @@ Public Class ReportForm10
                 ' Keeps only the fixed header row (row 0), so the row numbers used below always
                 ' start from the same point.
                 .Rows.Count = 1
+                psaida = 0
+                usaida = -1
+                pentrada = 0
+                uentrada = -1
 
                 cstyleheader = .Styles.Add("StyleBrancoHead")
                 cstyleheader.BackColor = Color.Khaki
@@ -390,7 +394,9 @@ Public Class ReportForm10
             With SaveFileDialogInstance
                 .Filter = "Excel|*.xls"
                 .FilterIndex = 1
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then
+                    Exit Sub
+                End If
                 file = .FileName
 
                 ' An empty name means no file was chosen, so nothing is written.
@@ -666,11 +672,15 @@ Public Class ReportForm10
 
         Dim rng As C1.Win.C1FlexGrid.CellRange
         With ResultGrid
-            rng = .GetCellRange(psaida, 0, usaida, 0)
-            .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            If usaida >= psaida Then
+                rng = .GetCellRange(psaida, 0, usaida, 0)
+                .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            End If
 
-            rng = .GetCellRange(pentrada, 0, uentrada, 0)
-            .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            If uentrada >= pentrada Then
+                rng = .GetCellRange(pentrada, 0, uentrada, 0)
+                .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            End If
         End With
 
     End Sub
@@ -681,11 +691,15 @@ Public Class ReportForm10
     Private Sub SortAmountButton_Click(sender As Object, e As EventArgs) Handles SortAmountButton.Click
         Dim rng As C1.Win.C1FlexGrid.CellRange
         With ResultGrid
-            rng = .GetCellRange(psaida, 2, usaida, 2)
-            .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            If usaida >= psaida Then
+                rng = .GetCellRange(psaida, 2, usaida, 2)
+                .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            End If
 
-            rng = .GetCellRange(pentrada, 2, uentrada, 2)
-            .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            If uentrada >= pentrada Then
+                rng = .GetCellRange(pentrada, 2, uentrada, 2)
+                .Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, rng)
+            End If
         End With
     End Sub
 
