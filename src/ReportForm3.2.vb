@@ -65,6 +65,8 @@ Partial Public NotInheritable Class ReportForm3
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        Finally
+            If comando.Connection IsNot Nothing Then comando.Connection.Close()
         End Try
     End Sub
 
