@@ -171,11 +171,15 @@ Public NotInheritable Class ReportForm6
 
             End If
 
-            ' Runs only when no exception is raised; the catch shows the message instead.
-            DataAccess.Connection.CloseConnection()
-
         Catch erro_system As Exception
             MessageBox.Show(erro_system.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+            ' Runs on error too, after the catch shows the message.
+            If drConta IsNot Nothing Then
+                drConta.Close()
+            End If
+            DataAccess.Connection.CloseConnection()
 
         End Try
     End Sub
