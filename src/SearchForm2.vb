@@ -17,7 +17,7 @@ Public NotInheritable Class SearchForm2
             ' Walk bottom-up so removals never shift unchecked rows; row 0 is never touched.
             For i As Integer = grid.Rows.Count - 1 To 1 Step -1
                 ' Case-sensitive test on column 2.
-                If CStr(grid(i, 2)).IndexOf(SearchTextBox.Text) < 0 Then
+                If Convert.ToString(grid(i, 2)).IndexOf(SearchTextBox.Text) < 0 Then
                     grid.Rows.Remove(i)
                 End If
             Next
