@@ -50,7 +50,7 @@ Public NotInheritable Class SplashForm
             End If
         Else
             If File.Exists(LocalExecutavel & "\PContaCasa.mdf") Then
-                If File.GetAttributes(ReportDataBridge.ExportFolder & "PContaCasa.mdf") <> File.GetAttributes(LocalExecutavel & "\PContaCasa.mdf") Then
+                If File.GetLastWriteTime(LocalExecutavel & "\PContaCasa.mdf") > File.GetLastWriteTime(ReportDataBridge.ExportFolder & "PContaCasa.mdf") Then
                     File.Delete(ReportDataBridge.ExportFolder & "PContaCasa.mdf")
                     File.Copy(LocalExecutavel & "\PContaCasa.mdf", ReportDataBridge.ExportFolder & "PContaCasa.mdf")
                 End If
@@ -66,7 +66,7 @@ Public NotInheritable Class SplashForm
             End If
         Else
             If File.Exists(LocalExecutavel & "\PContaCasa_log.ldf") Then
-                If File.GetAttributes(ReportDataBridge.ExportFolder & "PContaCasa_log.ldf") <> File.GetAttributes(LocalExecutavel & "\PContaCasa_log.ldf") Then
+                If File.GetLastWriteTime(LocalExecutavel & "\PContaCasa_log.ldf") > File.GetLastWriteTime(ReportDataBridge.ExportFolder & "PContaCasa_log.ldf") Then
                     File.Delete(ReportDataBridge.ExportFolder & "PContaCasa_log.ldf")
                     File.Copy(LocalExecutavel & "\PContaCasa_log.ldf", ReportDataBridge.ExportFolder & "PContaCasa_log.ldf")
                 End If
@@ -82,7 +82,7 @@ Public NotInheritable Class SplashForm
             End If
         Else
             If File.Exists(LocalExecutavel & "\bancodedados.bin") Then
-                If File.GetAttributes(ReportDataBridge.ExportFolder & "bancodedados.bin") <> File.GetAttributes(LocalExecutavel & "\bancodedados.bin") Then
+                If File.GetLastWriteTime(LocalExecutavel & "\bancodedados.bin") > File.GetLastWriteTime(ReportDataBridge.ExportFolder & "bancodedados.bin") Then
                     File.Delete(ReportDataBridge.ExportFolder & "bancodedados.bin")
                     File.Copy(LocalExecutavel & "\bancodedados.bin", ReportDataBridge.ExportFolder & "bancodedados.bin")
                 End If
@@ -98,7 +98,7 @@ Public NotInheritable Class SplashForm
             End If
         Else
             If File.Exists(LocalExecutavel & "\configuracao.bin") Then
-                If File.GetAttributes(ReportDataBridge.ExportFolder & "configuracao.bin") <> File.GetAttributes(LocalExecutavel & "\configuracao.bin") Then
+                If File.GetLastWriteTime(LocalExecutavel & "\configuracao.bin") > File.GetLastWriteTime(ReportDataBridge.ExportFolder & "configuracao.bin") Then
                     File.Delete(ReportDataBridge.ExportFolder & "configuracao.bin")
                     File.Copy(LocalExecutavel & "\configuracao.bin", ReportDataBridge.ExportFolder & "configuracao.bin")
                 End If
