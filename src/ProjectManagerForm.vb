@@ -308,12 +308,12 @@ Public Class ProjectManagerForm
     End Sub
 
     ''' <summary>
-    ''' Top-row digits, keypad digits and Backspace pass. Any other key sets noKey so that KeyPress
+    ''' Unshifted top-row digits, keypad digits and Backspace pass. Any other key sets noKey so that KeyPress
     ''' discards its character.
     ''' </summary>
     Private Sub CodeTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CodeTextBox.KeyDown
         noKey = False
-        If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+        If e.Shift OrElse e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
             If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                 ' Permitir borrar caracteres
                 If e.KeyCode <> Keys.Back Then
