@@ -277,7 +277,7 @@ Public NotInheritable Class ItemListForm
                 PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
-                PrintPreviewDialog.Show()
+                PrintPreviewDialog.ShowDialog()
             End If
         Catch ex As Exception
             MessageBox.Show("Impossibile stampare riepilogo." & Chr(13) & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -393,7 +393,7 @@ Public NotInheritable Class LedgerReportForm
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
-                PrintPreviewDialog.Show()
+                PrintPreviewDialog.ShowDialog()
 
             End If
         Catch exErro As Exception

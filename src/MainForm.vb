@@ -83,7 +83,7 @@ Public NotInheritable Class MainForm
 				PreviewDialog.Height = ObjectProviders.GetFormsInstance.MainForm2.Height
 				PreviewDialog.Left = 0
 				PreviewDialog.Top = 0
-				PreviewDialog.Show()
+				PreviewDialog.ShowDialog()
 			End If
 		Catch ex As Exception
 			MessageBox.Show("ERRO: " & ex.Message & String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

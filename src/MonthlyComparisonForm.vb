@@ -645,7 +645,7 @@ Public Class MonthlyComparisonForm
                 Me.PreviewDialog.Height = My.Forms.MainForm2.Height
                 Me.PreviewDialog.Left = 0
                 Me.PreviewDialog.Top = 0
-                Me.PreviewDialog.Show()
+                Me.PreviewDialog.ShowDialog()
             End If
 
         Catch ee As Exception

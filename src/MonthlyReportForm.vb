@@ -296,7 +296,7 @@ Public Class MonthlyReportForm
                     PreviewForm.Height = MainForm2.Height
                     PreviewForm.Left = 0
                     PreviewForm.Top = 0
-                    PreviewForm.Show()
+                    PreviewForm.ShowDialog()
                 End If
             End With
         Catch ex As Exception

@@ -359,7 +359,7 @@ Partial Public NotInheritable Class RecordListForm
                 Me.PrintPreviewDialog.Height = MainForm2.Height
                 Me.PrintPreviewDialog.Left = 0
                 Me.PrintPreviewDialog.Top = 0
-                Me.PrintPreviewDialog.Show()
+                Me.PrintPreviewDialog.ShowDialog()
             End If
         Catch ex As Exception
             MessageBox.Show(gc_err_AlterarGeral & ex.Message & gc_final_Msg, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -510,7 +510,7 @@ Public Class ReportForm
                 PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
-                PrintPreviewDialog.Show()
+                PrintPreviewDialog.ShowDialog()
             End If
 
         Catch ex As Exception

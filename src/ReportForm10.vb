@@ -442,7 +442,7 @@ Public Class ReportForm10
                     PrintPreviewDialogInstance.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                     PrintPreviewDialogInstance.Left = 0
                     PrintPreviewDialogInstance.Top = 0
-                    PrintPreviewDialogInstance.Show()
+                    PrintPreviewDialogInstance.ShowDialog()
                 End If
             End With
 

@@ -743,7 +743,7 @@ Public Class ReportForm2
                     PreviewDialog.Left = 0
                     PreviewDialog.Top = 0
 
-                    PreviewDialog.Show()
+                    PreviewDialog.ShowDialog()
 
                 End If
             End With

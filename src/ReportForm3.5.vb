@@ -362,8 +362,8 @@ Partial Public NotInheritable Class ReportForm3
                 PrintPreviewDialog1.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
                 PrintPreviewDialog1.Left = 0
                 PrintPreviewDialog1.Top = 0
-                ' The preview is modeless and is sized to the main form at the screen origin.
-                PrintPreviewDialog1.Show()
+                ' The preview is sized to the main form at the screen origin.
+                PrintPreviewDialog1.ShowDialog()
 
             End If
 

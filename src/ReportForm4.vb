@@ -283,7 +283,7 @@ Public NotInheritable Class ReportForm4
                 Me.PrintPreview.Height = My.Forms.MainForm2.Height
                 Me.PrintPreview.Left = 0
                 Me.PrintPreview.Top = 0
-                Me.PrintPreview.Show()
+                Me.PrintPreview.ShowDialog()
             End If
 
         Catch ex As Exception

@@ -339,7 +339,7 @@ Public Class ReportForm5
 
                 PrintPreview.Left = 0
                 PrintPreview.Top = 0
-                PrintPreview.Show()
+                PrintPreview.ShowDialog()
 
             End If
         Catch ex As Exception

@@ -397,7 +397,7 @@ Public NotInheritable Class ReportForm7
                 PrintPreviewDialog1.Left = 0
                 PrintPreviewDialog1.Top = 0
 
-                PrintPreviewDialog1.Show()
+                PrintPreviewDialog1.ShowDialog()
 
             End If
         Catch ex As Exception

@@ -745,9 +745,9 @@ Public Class ReportForm8
                 PreviewDialog.Height = My.Forms.MainForm2.Height
                 PreviewDialog.Left = 0
                 PreviewDialog.Top = 0
-                ' Show is modeless, so this handler returns while the preview is still open. The
-                ' preview renders pages by running ReportDocument_PrintPage.
-                PreviewDialog.Show()
+                ' ShowDialog returns when the preview is closed. The preview renders pages by
+                ' running ReportDocument_PrintPage.
+                PreviewDialog.ShowDialog()
             End If
         Catch ex As Exception
             MessageBox.Show("Erro ao executar comando de impressão: " & ex.Message & vbNewLine, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

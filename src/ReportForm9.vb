@@ -309,7 +309,7 @@ Public Class ReportForm9
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
-                PrintPreviewDialog.Show()
+                PrintPreviewDialog.ShowDialog()
 
             End If
         Catch ex As Exception

@@ -385,8 +385,7 @@ Partial Public NotInheritable Class SalesReportForm
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
-                ' Show is modeless, so this form stays usable while the preview is open.
-                PrintPreviewDialog.Show()
+                PrintPreviewDialog.ShowDialog()
 
             End If
         Catch ex As Exception
