@@ -346,8 +346,7 @@ Public NotInheritable Class LedgerReportForm
             With SaveDialog
                 .Filter = "Spreadsheets only (*.xls)|*.xls|Text files only (*.txt)| *.*"
                 .FilterIndex = 1
-                ' The dialog result is not checked. Only an empty file name stops the export.
-                .ShowDialog()
+                If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
                 strTexto = .FileName
 

@@ -564,7 +564,7 @@ Public Class MonthlyComparisonForm
             With ExportFileDialog
                 .Filter = "Pasta Trabalho_1" + Chr(124) + "*.xlsx" + Chr(124) + " Pasta Trabalho 2003_2" + Chr(124) + "*.xls"
                 .FilterIndex = 1
-                .ShowDialog()
+                If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
                 Ficheiro = .FileName
 
                 ' An empty name means no file was chosen, so nothing is saved.

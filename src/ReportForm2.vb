@@ -501,8 +501,7 @@ Public Class ReportForm2
 
             sf.Filter = "Planilha do Excel (*.xls)|*.xls|Vírgula separada por (*.csv)|*.csv"
             sf.FilterIndex = 1
-            ' The dialog result is not checked. Export goes ahead whenever FileName is not empty.
-            sf.ShowDialog()
+            If sf.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             File = sf.FileName
 
             If File = String.Empty Then Exit Sub

@@ -173,7 +173,7 @@ Public NotInheritable Class ReportForm4
             Dim sfd As SaveFileDialog = SaveDialog
             sfd.Filter = StringResources.GetString(587020440)
             sfd.FilterIndex = 1
-            sfd.ShowDialog()
+            If sfd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
             Dim selectedFileName As String = sfd.FileName
             If selectedFileName = String.Empty Then Exit Sub

@@ -295,7 +295,7 @@ Public Class ReportForm5
             Dim dlg As System.Windows.Forms.SaveFileDialog = Me.SaveFileDialog
             dlg.Filter = "Microsoft Excel Files|*.xls|All Files|*.*"
             dlg.FilterIndex = 1
-            dlg.ShowDialog()
+            If dlg.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             s = dlg.FileName
             If s = String.Empty Then Exit Sub ' nothing selected
             ' The first filter saves in Excel format and the second as custom text.

@@ -337,9 +337,9 @@ Public NotInheritable Class ReportForm7
             With SaveFileDialog1
                 .Filter = "XML's de MS Excel (*.XLSX)|*.XLSX"
                 .FilterIndex = 1
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 sNombreArchivo = .FileName
-                ' The dialog result is not checked; an empty FileName ends without saving.
+                ' An empty FileName ends without saving.
                 If sNombreArchivo = String.Empty Then
                     Exit Sub
                 End If

@@ -262,7 +262,7 @@ Public Class ReportForm9
             With SaveFileDialog
                 .Filter = StringResources.GetString(587020440)
                 .FilterIndex = 1
-                .ShowDialog()
+                If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return
 
                 saveFileName = .FileName
                 If saveFileName = String.Empty Then Return

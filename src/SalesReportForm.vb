@@ -337,7 +337,7 @@ Partial Public NotInheritable Class SalesReportForm
             With Me.SaveDialog
                 .Filter = StringResources.GetString(587020440)
                 .FilterIndex = 1
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 sFileName = .FileName
                 ' An empty name means no file was chosen, so nothing is saved.
                 If sFileName = String.Empty Then
