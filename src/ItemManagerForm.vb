@@ -421,9 +421,9 @@ Public NotInheritable Class ItemManagerForm
     ''' Prints column 0 of every gcuentas row under an INGRESOS heading, one sheet per call.
     ''' </summary>
     Private Sub Imp_grilla_pre_presupuesto_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim PrintFont_empresa, PrintFont_pc, PrintFont_pie_pagina, PrintFont_titulo_nota, PrintFont_titulo, PrintFont As Font
         Try
             Cursor = Cursors.WaitCursor
-            Dim PrintFont_empresa, PrintFont_pc, PrintFont_pie_pagina, PrintFont_titulo_nota, PrintFont_titulo, PrintFont As Font
             Dim textSize As SizeF
             Dim yu As Integer
             Dim yt As Integer
@@ -500,6 +500,12 @@ Public NotInheritable Class ItemManagerForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default
+            If PrintFont_empresa IsNot Nothing Then PrintFont_empresa.Dispose()
+            If PrintFont_pc IsNot Nothing Then PrintFont_pc.Dispose()
+            If PrintFont_pie_pagina IsNot Nothing Then PrintFont_pie_pagina.Dispose()
+            If PrintFont_titulo_nota IsNot Nothing Then PrintFont_titulo_nota.Dispose()
+            If PrintFont_titulo IsNot Nothing Then PrintFont_titulo.Dispose()
+            If PrintFont IsNot Nothing Then PrintFont.Dispose()
         End Try
     End Sub
     Private Sub Imprimir_pre_presupuestog(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbotonGrabar.Click
@@ -523,9 +529,9 @@ Public NotInheritable Class ItemManagerForm
     ''' M_Print and cs page state with the category list printout.
     ''' </summary>
     Private Sub Imp_grilla_pre_presupuestog_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
+        Dim PrintFont_empresa, PrintFont_pie_pagina, PrintFont_pc, PrintFont_titulo_nota, PrintFont_gastos, PrintFont_titulo As Font
         Try
             Cursor = Cursors.WaitCursor
-            Dim PrintFont_empresa, PrintFont_pie_pagina, PrintFont_pc, PrintFont_titulo_nota, PrintFont_gastos, PrintFont_titulo As Font
             Dim textSize As SizeF
             Dim yu, yt, ys, yz, yw, yv, conta As Integer
             Dim pc, pcg As C1.Win.C1FlexGrid.C1FlexGrid
@@ -599,6 +605,12 @@ Public NotInheritable Class ItemManagerForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.[Default]
+            If PrintFont_empresa IsNot Nothing Then PrintFont_empresa.Dispose()
+            If PrintFont_pie_pagina IsNot Nothing Then PrintFont_pie_pagina.Dispose()
+            If PrintFont_pc IsNot Nothing Then PrintFont_pc.Dispose()
+            If PrintFont_titulo_nota IsNot Nothing Then PrintFont_titulo_nota.Dispose()
+            If PrintFont_gastos IsNot Nothing Then PrintFont_gastos.Dispose()
+            If PrintFont_titulo IsNot Nothing Then PrintFont_titulo.Dispose()
         End Try
     End Sub
 

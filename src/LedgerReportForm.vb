@@ -560,6 +560,12 @@ Public NotInheritable Class LedgerReportForm
             MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If FontEstilo IsNot Nothing Then FontEstilo.Dispose()
+            If FontBold IsNot Nothing Then FontBold.Dispose()
+            If font2 IsNot Nothing Then font2.Dispose()
+            If FontTitulo IsNot Nothing Then FontTitulo.Dispose()
+            If FontSubTitulo IsNot Nothing Then FontSubTitulo.Dispose()
+            If FontUnderline IsNot Nothing Then FontUnderline.Dispose()
         End Try
     End Sub
 

@@ -199,6 +199,12 @@ Public NotInheritable Class MainForm
 			MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		Finally
 			Cursor = Cursors.Default
+			If fonteNormal IsNot Nothing Then fonteNormal.Dispose()
+			If fonteItalic IsNot Nothing Then fonteItalic.Dispose()
+			If fonteTitulo1 IsNot Nothing Then fonteTitulo1.Dispose()
+			If fonteTitulo2 IsNot Nothing Then fonteTitulo2.Dispose()
+			If fonteResult IsNot Nothing Then fonteResult.Dispose()
+			If zLin IsNot Nothing Then zLin.Dispose()
 		End Try
 	End Sub
 	Private Sub ViewButton_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles ViewButton.Click

@@ -689,17 +689,21 @@ Public Class MonthlyComparisonForm
         Dim ff As Integer
         Dim SpDesig As String
         SpDesig = ""
+        Dim Myfont12bi As Font = Nothing
+        Dim Myfont12 As Font = Nothing
+        Dim Myfont12veri As Font = Nothing
+        Dim Myfont1bi As Font = Nothing
 
         Try
             Me.Cursor = Cursors.WaitCursor
             Myfont = New Font(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="font", Default:="Verdana"), CSng(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="size", Default:="10")), FontStyle.Regular)
             Myfont1 = New Font(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="font", Default:="Verdana"), CSng(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="size", Default:="10")), FontStyle.Bold)
             myfont3 = New Font("Verdana", 8, FontStyle.Italic)
-            Dim Myfont12bi As New Font("Verdana", 14, FontStyle.Regular)
-            Dim Myfont12 As New Font("Verdana", 12, FontStyle.Bold Or FontStyle.Underline)
-            Dim Myfont12veri As New Font("Verdana", 12, FontStyle.Regular)
+            Myfont12bi = New Font("Verdana", 14, FontStyle.Regular)
+            Myfont12 = New Font("Verdana", 12, FontStyle.Bold Or FontStyle.Underline)
+            Myfont12veri = New Font("Verdana", 12, FontStyle.Regular)
 
-            Dim Myfont1bi As New Font(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="font", Default:="Verdana"), CSng(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="size", Default:="10")), FontStyle.Bold Or FontStyle.Underline)
+            Myfont1bi = New Font(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="font", Default:="Verdana"), CSng(GetSetting(AppName:="pnw_contaCasa", Section:="Printing", Key:="size", Default:="10")), FontStyle.Bold Or FontStyle.Underline)
 
             Wmm = e.Graphics.MeasureString("as", Myfont)
             lineHeight = CInt(Wmm.Height)
@@ -821,6 +825,13 @@ Public Class MonthlyComparisonForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If Myfont IsNot Nothing Then Myfont.Dispose()
+            If Myfont1 IsNot Nothing Then Myfont1.Dispose()
+            If myfont3 IsNot Nothing Then myfont3.Dispose()
+            If Myfont12bi IsNot Nothing Then Myfont12bi.Dispose()
+            If Myfont12 IsNot Nothing Then Myfont12.Dispose()
+            If Myfont12veri IsNot Nothing Then Myfont12veri.Dispose()
+            If Myfont1bi IsNot Nothing Then Myfont1bi.Dispose()
         End Try
 
     End Sub

@@ -338,6 +338,8 @@ Public Class MonthlyReportForm
         Dim col_position_13 As Integer, posicao_total As Integer, largura As Integer
         Dim lblFonte As Font, vspace As Integer, obersavacoes As Font, limite_baixo As Integer
         Dim linha2 As Integer, font_data As Font
+        Dim lblFtLagoaC As Font = Nothing
+        Dim lblFtBase5 As Font = Nothing
 
         Try
             Cursor = Cursors.WaitCursor
@@ -345,8 +347,8 @@ Public Class MonthlyReportForm
             ' stored size minus 2.
             lblFonte_Mono = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Tahoma"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)) - 2, FontStyle.Regular)
             lblFonte = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Tahoma"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)) - 2, FontStyle.Bold)
-            font_data = New Font("Tahoma", 8, FontStyle.Italic) : Dim lblFtLagoaC As New Font("Tahoma", 14, FontStyle.Regular)
-            Dim lblFtBase5 As New Font("Tahoma", 12, FontStyle.Bold Or FontStyle.Underline)
+            font_data = New Font("Tahoma", 8, FontStyle.Italic) : lblFtLagoaC = New Font("Tahoma", 14, FontStyle.Regular)
+            lblFtBase5 = New Font("Tahoma", 12, FontStyle.Bold Or FontStyle.Underline)
             obersavacoes = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Tahoma"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)) - 2, FontStyle.Bold Or FontStyle.Underline)
             ' vspace is the height of one body text line and sets the step between printed rows.
             size = e.Graphics.MeasureString("A", lblFonte_Mono) : vspace = CInt(size.Height) : posicao_total = CInt(CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeMargemTopo, "0.39")) * 3.94)
@@ -435,6 +437,12 @@ Public Class MonthlyReportForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If lblFonte_Mono IsNot Nothing Then lblFonte_Mono.Dispose()
+            If lblFonte IsNot Nothing Then lblFonte.Dispose()
+            If font_data IsNot Nothing Then font_data.Dispose()
+            If lblFtLagoaC IsNot Nothing Then lblFtLagoaC.Dispose()
+            If lblFtBase5 IsNot Nothing Then lblFtBase5.Dispose()
+            If obersavacoes IsNot Nothing Then obersavacoes.Dispose()
         End Try
     End Sub
 

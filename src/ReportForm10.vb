@@ -485,21 +485,27 @@ Public Class ReportForm10
         Dim linha As Integer
         Dim usc As Integer
         Dim iremtransferir As String = String.Empty
+        Dim MyFont As Font = Nothing
+        Dim MyFontBold As Font = Nothing
+        Dim MyFontItalic As Font = Nothing
+        Dim MyFontBoldHead As Font = Nothing
+        Dim MyFontBold2 As Font = Nothing
+        Dim MyFontBodyColor As Font = Nothing
 
         Try
             Cursor = Cursors.WaitCursor
 
-            Dim MyFont As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Segoe UI"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
+            MyFont = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Segoe UI"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
 
-            Dim MyFontBold As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Segoe UI"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold)
+            MyFontBold = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Segoe UI"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold)
 
-            Dim MyFontItalic As New Font("Segoe UI", 8, FontStyle.Italic)
+            MyFontItalic = New Font("Segoe UI", 8, FontStyle.Italic)
 
-            Dim MyFontBoldHead As New Font("Segoe UI", 14, FontStyle.Regular)
+            MyFontBoldHead = New Font("Segoe UI", 14, FontStyle.Regular)
 
-            Dim MyFontBold2 As New Font("Segoe UI", 12, FontStyle.Bold Or FontStyle.Underline)
+            MyFontBold2 = New Font("Segoe UI", 12, FontStyle.Bold Or FontStyle.Underline)
 
-            Dim MyFontBodyColor As New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Segoe UI"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
+            MyFontBodyColor = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Segoe UI"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
 
             Dim altura_da_linha As SizeF = e.Graphics.MeasureString("A", MyFont)
             Dim alturalinha As Integer = CInt(altura_da_linha.Height)
@@ -618,6 +624,12 @@ Public Class ReportForm10
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default
+            If MyFont IsNot Nothing Then MyFont.Dispose()
+            If MyFontBold IsNot Nothing Then MyFontBold.Dispose()
+            If MyFontItalic IsNot Nothing Then MyFontItalic.Dispose()
+            If MyFontBoldHead IsNot Nothing Then MyFontBoldHead.Dispose()
+            If MyFontBold2 IsNot Nothing Then MyFontBold2.Dispose()
+            If MyFontBodyColor IsNot Nothing Then MyFontBodyColor.Dispose()
 
         End Try
 

@@ -707,6 +707,11 @@ Public Class ReportForm2
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            If fontHeader IsNot Nothing Then fontHeader.Dispose()
+            If fonttitle IsNot Nothing Then fonttitle.Dispose()
+            If fontrodape IsNot Nothing Then fontrodape.Dispose()
+            If fontDetail IsNot Nothing Then fontDetail.Dispose()
+            If fontTotalHeader IsNot Nothing Then fontTotalHeader.Dispose()
         End Try
 
     End Sub

@@ -10,15 +10,22 @@ Partial Public Class ReportForm3
     'Impressao do relatorio pivot, 2 datagrids do mesmo formato, mesmo numero de colunas
     '/////////////////////////////////////////////////////////////////////////////////
     Private Sub RenderPrintPage(ByVal e As Object, ByVal s As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim TextFont As Font = Nothing
+        Dim HeaderFont As Font = Nothing
+        Dim hintFont As Font = Nothing
+        Dim HeadFont As Font = Nothing
+        Dim IDFont As Font = Nothing
+        Dim RowFont As Font = Nothing
+        Dim ColFont As Font = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim TextFont As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
-            Dim HeaderFont As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold)
-            Dim hintFont As Font = New Font(StringResources.GetString(587011172), 8, FontStyle.Italic)
-            Dim HeadFont As Font = New Font(StringResources.GetString(587011172), 14, FontStyle.Regular)
-            Dim IDFont As Font = New Font(StringResources.GetString(587011172), 12, FontStyle.Bold Or FontStyle.Underline)
-            Dim RowFont As Font = New Font(StringResources.GetString(587011172), 12, FontStyle.Regular)
-            Dim ColFont As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
+            TextFont = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
+            HeaderFont = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold)
+            hintFont = New Font(StringResources.GetString(587011172), 8, FontStyle.Italic)
+            HeadFont = New Font(StringResources.GetString(587011172), 14, FontStyle.Regular)
+            IDFont = New Font(StringResources.GetString(587011172), 12, FontStyle.Bold Or FontStyle.Underline)
+            RowFont = New Font(StringResources.GetString(587011172), 12, FontStyle.Regular)
+            ColFont = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
 
             ' k, the height of one text line, is the step between rows.
             Dim ys As SizeF = s.Graphics.MeasureString(StringResources.GetString(587021245), TextFont)
@@ -135,6 +142,13 @@ Partial Public Class ReportForm3
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If TextFont IsNot Nothing Then TextFont.Dispose()
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
+            If hintFont IsNot Nothing Then hintFont.Dispose()
+            If HeadFont IsNot Nothing Then HeadFont.Dispose()
+            If IDFont IsNot Nothing Then IDFont.Dispose()
+            If RowFont IsNot Nothing Then RowFont.Dispose()
+            If ColFont IsNot Nothing Then ColFont.Dispose()
         End Try
     End Sub
     '/////////////////////////////////////////////////////////////////////////////////

@@ -423,6 +423,10 @@ Public NotInheritable Class ReportForm4
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If fonte IsNot Nothing Then fonte.Dispose()
+            If tamanho_fontetitulo_rodape IsNot Nothing Then tamanho_fontetitulo_rodape.Dispose()
+            If tamanho_fonteTituloPrincipal IsNot Nothing Then tamanho_fonteTituloPrincipal.Dispose()
+            If tamanho_fontetitulo IsNot Nothing Then tamanho_fontetitulo.Dispose()
         End Try
 
     End Sub

@@ -376,6 +376,12 @@ Public Class ReportForm5
     ''' </summary>
     Private Sub PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
     Handles PrintDocument.PrintPage
+        Dim fontNormal As System.Drawing.Font = Nothing
+        Dim fontAssinatura As System.Drawing.Font = Nothing
+        Dim fontTitilo As System.Drawing.Font = Nothing
+        Dim fontSubTitilo As System.Drawing.Font = Nothing
+        Dim fontSubTit As System.Drawing.Font = Nothing
+        Dim fontNormalBold As System.Drawing.Font = Nothing
         Try
 
             Me.Cursor = Windows.Forms.Cursors.WaitCursor
@@ -390,15 +396,15 @@ Public Class ReportForm5
             Dim lineHeigth As Integer
 
 
-            Dim fontNormal As New System.Drawing.Font(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "LetraNormal", "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "Tamanho", "10")), FontStyle.Regular)
-            Dim fontAssinatura As New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Italic)
+            fontNormal = New System.Drawing.Font(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "LetraNormal", "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "Tamanho", "10")), FontStyle.Regular)
+            fontAssinatura = New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Italic)
 
-            Dim fontTitilo As New System.Drawing.Font("Microsoft Sans Serif", 14, FontStyle.Regular)
-            Dim fontSubTitilo As New System.Drawing.Font("Microsoft Sans Serif", 12, FontStyle.Underline Or FontStyle.Bold)
-            Dim fontSubTit As New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Regular)
+            fontTitilo = New System.Drawing.Font("Microsoft Sans Serif", 14, FontStyle.Regular)
+            fontSubTitilo = New System.Drawing.Font("Microsoft Sans Serif", 12, FontStyle.Underline Or FontStyle.Bold)
+            fontSubTit = New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Regular)
 
 
-            Dim fontNormalBold As New System.Drawing.Font(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "LetraNormal", "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "Tamanho", "10")), FontStyle.Bold Or FontStyle.Underline)
+            fontNormalBold = New System.Drawing.Font(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "LetraNormal", "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), "PrimeirosPassos", "Tamanho", "10")), FontStyle.Bold Or FontStyle.Underline)
 
             SizeFloat = e.Graphics.MeasureString(StringResources.GetString(587021245), fontNormal)
             lineHeigth = SizeFloat.Height
@@ -492,6 +498,12 @@ Public Class ReportForm5
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Windows.Forms.Cursors.Default
+            If fontNormal IsNot Nothing Then fontNormal.Dispose()
+            If fontAssinatura IsNot Nothing Then fontAssinatura.Dispose()
+            If fontTitilo IsNot Nothing Then fontTitilo.Dispose()
+            If fontSubTitilo IsNot Nothing Then fontSubTitilo.Dispose()
+            If fontSubTit IsNot Nothing Then fontSubTit.Dispose()
+            If fontNormalBold IsNot Nothing Then fontNormalBold.Dispose()
         End Try
     End Sub
 

@@ -476,16 +476,22 @@ Public NotInheritable Class ReportForm7
         Dim iAlto, iAlturaFinal As Integer, iAnchoDCHA As Integer
         Dim iAnchoTabulacion As Double
         Dim iIntervalos As Integer
+        Dim impreFuente As Font = Nothing
+        Dim impreFuenteNP As Font = Nothing
+        Dim impreFuenteCab As Font = Nothing
+        Dim impreFuenteMonth As Font = Nothing
+        Dim impreFuenteResumen As Font = Nothing
+        Dim impreFuenteMontos As Font = Nothing
 
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            Dim impreFuente As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
-            Dim impreFuenteNP As Font = New Font("Microsoft Sans Serif", 8, FontStyle.Italic)
-            Dim impreFuenteCab As Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
-            Dim impreFuenteMonth As Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold Or FontStyle.Underline)
-            Dim impreFuenteResumen As Font = New Font("Microsoft Sans Serif", 11, FontStyle.Regular)
-            Dim impreFuenteMontos As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
+            impreFuente = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Regular)
+            impreFuenteNP = New Font("Microsoft Sans Serif", 8, FontStyle.Italic)
+            impreFuenteCab = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
+            impreFuenteMonth = New Font("Microsoft Sans Serif", 12, FontStyle.Bold Or FontStyle.Underline)
+            impreFuenteResumen = New Font("Microsoft Sans Serif", 11, FontStyle.Regular)
+            impreFuenteMontos = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), "Microsoft Sans Serif"), CSng(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236))), FontStyle.Bold Or FontStyle.Underline)
 
             sSize = e.Graphics.MeasureString("A", impreFuente)
             iIntervalos = sSize.Height
@@ -560,6 +566,12 @@ Public NotInheritable Class ReportForm7
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            If impreFuente IsNot Nothing Then impreFuente.Dispose()
+            If impreFuenteNP IsNot Nothing Then impreFuenteNP.Dispose()
+            If impreFuenteCab IsNot Nothing Then impreFuenteCab.Dispose()
+            If impreFuenteMonth IsNot Nothing Then impreFuenteMonth.Dispose()
+            If impreFuenteResumen IsNot Nothing Then impreFuenteResumen.Dispose()
+            If impreFuenteMontos IsNot Nothing Then impreFuenteMontos.Dispose()
         End Try
 
 

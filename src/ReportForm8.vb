@@ -777,6 +777,12 @@ Public Class ReportForm8
     ''' column 4 (subtotals and totals) are drawn bold.
     ''' </summary>
     Private Sub ReportDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles ReportDocument.PrintPage
+        Dim fPadraoNegrito As Font = Nothing
+        Dim fPadraoSublinhado As Font = Nothing
+        Dim fPadraoNormal As Font = Nothing
+        Dim fCelulasArial18 As Font = Nothing
+        Dim fCelulasArial14 As Font = Nothing
+        Dim fCelulasArial8Italico As Font = Nothing
         Try
             Dim vsi As Integer
             Dim hsi As Integer
@@ -786,13 +792,6 @@ Public Class ReportForm8
             Dim linha As Integer
 
             Dim h As Integer = 0
-            Dim fPadraoNegrito As Font
-            Dim fPadraoSublinhado As Font
-            Dim fPadraoNormal As Font
-
-            Dim fCelulasArial18 As Font
-            Dim fCelulasArial14 As Font
-            Dim fCelulasArial8Italico As Font
 
             Me.Cursor = Cursors.WaitCursor
             fPadraoNormal = New Font(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasFonte, "Microsoft Sans Serif"), CSng(GetSetting(ReportDataBridge.NomeAplicacao, ReportDataBridge.NomeSubChave, ReportDataBridge.NomeCelulasTamanho, ReportDataBridge.TamCelulasTamanho)), FontStyle.Regular)
@@ -908,6 +907,12 @@ Public Class ReportForm8
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Finally
             Me.Cursor = Cursors.Default
+            If fPadraoNormal IsNot Nothing Then fPadraoNormal.Dispose()
+            If fPadraoNegrito IsNot Nothing Then fPadraoNegrito.Dispose()
+            If fCelulasArial8Italico IsNot Nothing Then fCelulasArial8Italico.Dispose()
+            If fCelulasArial18 IsNot Nothing Then fCelulasArial18.Dispose()
+            If fCelulasArial14 IsNot Nothing Then fCelulasArial14.Dispose()
+            If fPadraoSublinhado IsNot Nothing Then fPadraoSublinhado.Dispose()
         End Try
     End Sub
 

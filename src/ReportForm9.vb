@@ -519,6 +519,13 @@ Public Class ReportForm9
 
         Finally
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            If BaseFont IsNot Nothing Then BaseFont.Dispose()
+            If Fontup IsNot Nothing Then Fontup.Dispose()
+            If NumFont_Normal IsNot Nothing Then NumFont_Normal.Dispose()
+            If NumFont_B_U IsNot Nothing Then NumFont_B_U.Dispose()
+            If NumFont_N IsNot Nothing Then NumFont_N.Dispose()
+            If NumFont_BN IsNot Nothing Then NumFont_BN.Dispose()
+            If FontBold IsNot Nothing Then FontBold.Dispose()
         End Try
 
     End Sub

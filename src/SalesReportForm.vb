@@ -417,6 +417,12 @@ Partial Public NotInheritable Class SalesReportForm
     End Sub
 
     Private Sub PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument.PrintPage
+        Dim F158 As Font = Nothing
+        Dim F148 As Font = Nothing
+        Dim F118 As Font = Nothing
+        Dim F208 As Font = Nothing
+        Dim F120 As Font = Nothing
+        Dim F158B As Font = Nothing
 
         Try
 
@@ -426,12 +432,12 @@ Partial Public NotInheritable Class SalesReportForm
             ' Font name and size come from saved user settings, with defaults when none are
             ' stored. A stored size that isn't a number makes the conversion throw, and the catch
             ' shows the message.
-            Dim F158 As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CType(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), Single), FontStyle.Regular)
-            Dim F148 As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CType(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), Single), FontStyle.Bold)
-            Dim F118 As Font = New Font(StringResources.GetString(587011172), 8, FontStyle.Italic)
-            Dim F208 As Font = New Font(StringResources.GetString(587011172), 14, FontStyle.Regular)
-            Dim F120 As Font = New Font(StringResources.GetString(587011172), 12, FontStyle.Underline Or FontStyle.Bold)
-            Dim F158B As Font = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CType(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), Single), FontStyle.Underline Or FontStyle.Bold)
+            F158 = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CType(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), Single), FontStyle.Regular)
+            F148 = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CType(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), Single), FontStyle.Bold)
+            F118 = New Font(StringResources.GetString(587011172), 8, FontStyle.Italic)
+            F208 = New Font(StringResources.GetString(587011172), 14, FontStyle.Regular)
+            F120 = New Font(StringResources.GetString(587011172), 12, FontStyle.Underline Or FontStyle.Bold)
+            F158B = New Font(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021271), StringResources.GetString(587011172)), CType(GetSetting(StringResources.GetString(587006258), StringResources.GetString(587021254), StringResources.GetString(587021220), StringResources.GetString(587021236)), Single), FontStyle.Underline Or FontStyle.Bold)
 
             Dim w208 As SizeF = e.Graphics.MeasureString(StringResources.GetString(587021245), F158)
             Dim h208 As Integer = CType(w208.Height, Integer)
@@ -584,6 +590,12 @@ Partial Public NotInheritable Class SalesReportForm
         Finally
 
             Cursor = Cursors.Default
+            If F158 IsNot Nothing Then F158.Dispose()
+            If F148 IsNot Nothing Then F148.Dispose()
+            If F118 IsNot Nothing Then F118.Dispose()
+            If F208 IsNot Nothing Then F208.Dispose()
+            If F120 IsNot Nothing Then F120.Dispose()
+            If F158B IsNot Nothing Then F158B.Dispose()
 
         End Try
 
