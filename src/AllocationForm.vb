@@ -37,11 +37,12 @@ Public NotInheritable Class AllocationForm
                         .AddItem(CStr(Buscar("cuenta")) + "     " + CStr(Buscar("detalle")))
                     End While
                 End If
-                DataAccess.Connection.CloseConnection()
             End With
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 
@@ -143,12 +144,12 @@ Public NotInheritable Class AllocationForm
                 End If
             Loop
 
-            rDatos.Close()
-            cn.Close()
-
         Catch ex As Exception
             wResultado = StringResources.GetString(587009136)
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rDatos IsNot Nothing AndAlso Not rDatos.IsClosed Then rDatos.Close()
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Sub
 

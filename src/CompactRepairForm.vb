@@ -84,6 +84,11 @@ Public Class CompactRepairForm
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        Finally
+
+            ' Runs on error too, after the catch shows the message.
+            DataAccess.ActiveConnection.CloseConnection()
+
         End Try
 
         StepTwoLabel.Visible = True
@@ -144,15 +149,17 @@ Public Class CompactRepairForm
 
             End If
 
-            ' The reader must be closed before comando runs ExecuteReader again below, because an
-            ' OleDb connection allows only one open reader.
-            If Not dr.IsClosed Then
-                dr.Close()
-            End If
-
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            ' The reader must be closed before comando runs ExecuteReader again below, because an
+            ' OleDb connection allows only one open reader.
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then
+                dr.Close()
+            End If
 
         End Try
 
@@ -189,17 +196,19 @@ Public Class CompactRepairForm
 
             End If
 
-            dt.Close()
-            DataAccess.ActiveConnection.CloseConnection()
-
-            ' cnn must be closed here, before the reports file is compacted.
-            If cnn.State = ConnectionState.Open Then
-                cnn.Close()
-            End If
-
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            If dt IsNot Nothing AndAlso Not dt.IsClosed Then dt.Close()
+            DataAccess.ActiveConnection.CloseConnection()
+
+            ' cnn must be closed here, before the reports file is compacted.
+            If cnn IsNot Nothing AndAlso cnn.State = ConnectionState.Open Then
+                cnn.Close()
+            End If
 
         End Try
 

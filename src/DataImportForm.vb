@@ -41,8 +41,8 @@ Public Class DataImportForm
         Dim Codigo As Long = 0
         Dim Cancelar As Integer = 0
 
-        Dim ConexaoBD As OleDbConnection
-        Dim Registros As OleDbDataReader
+        Dim ConexaoBD As OleDbConnection = Nothing
+        Dim Registros As OleDbDataReader = Nothing
 
         Dim Comando As New OleDbCommand
         Dim Caminho As String
@@ -165,6 +165,8 @@ Public Class DataImportForm
         Finally
             ' This also runs on every Exit Sub inside the Try, so the wait cursor is always reset.
             Me.Cursor = Cursors.Default
+            If Registros IsNot Nothing AndAlso Not Registros.IsClosed Then Registros.Close()
+            If ConexaoBD IsNot Nothing Then ConexaoBD.Close()
         End Try
 
     End Sub

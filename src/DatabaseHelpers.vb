@@ -8,12 +8,12 @@ Friend Module DatabaseHelpers
     'Funçao que retorna a soma dos valores mensais no intervalo de meses especificado, o primeiro parâmetro é o filtro da consulta e o segundo é o caminho do banco
     Public Function SumMonthlyAmounts(ByVal filter As String, ByVal databasePath As String, ByVal startMonth As Integer, ByVal endMonth As Integer) As Double
 
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
         Dim monthValues As Double()
         Dim total As Double
         Dim index As Integer
         Dim command As OleDbCommand
-        Dim conn As OleDbConnection
+        Dim conn As OleDbConnection = Nothing
 
         'dim string de conexao
         Dim stringdeconexao As String = String.Empty
@@ -86,15 +86,16 @@ Friend Module DatabaseHelpers
             End If
 
 
-            'fechando 
-            reader.Close()
-            conn.Close()
-
-
 
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            'fechando 
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+            If conn IsNot Nothing Then conn.Close()
 
         End Try
 
@@ -108,12 +109,12 @@ Friend Module DatabaseHelpers
     'Funçao que retorna a soma dos totais mensais no intervalo de meses especificado, o primeiro parâmetro é o filtro da consulta e o segundo é o caminho do banco
     Public Function SumMonthlyTotals(ByVal filter As String, ByVal databasePath As String, ByVal startMonth As Integer, ByVal endMonth As Integer) As Double
 
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
         Dim monthValues As Double()
         Dim total As Double
         Dim index As Integer
         Dim command As OleDbCommand
-        Dim conn As OleDbConnection
+        Dim conn As OleDbConnection = Nothing
 
         'dim string de conexao
         Dim stringdeconexao As String = String.Empty
@@ -186,15 +187,16 @@ Friend Module DatabaseHelpers
             End If
 
 
-            'fechando 
-            reader.Close()
-            conn.Close()
-
-
 
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            'fechando 
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+            If conn IsNot Nothing Then conn.Close()
 
         End Try
 
@@ -573,6 +575,11 @@ Friend Module DatabaseHelpers
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        Finally
+
+            ' Runs on error too, after the catch shows the message.
+            DataAccess.QueryGateway.CloseConnection()
+
         End Try
 
         Return EnsureUniqueRecord
@@ -618,18 +625,19 @@ Friend Module DatabaseHelpers
             result = reader.Item(StringResources.GetString(587012208))
 
 
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+        Finally
             'fechando 
-            If Not reader.IsClosed Then
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
                 reader.Close()
             End If
             'fechando
-            If conn.State = ConnectionState.Open Then
+            If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then
 
                 conn.Close()
 
             End If
-        Catch ex As Exception
-            System.Windows.Forms.MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         End Try
 
 
@@ -676,18 +684,19 @@ Friend Module DatabaseHelpers
             result = reader.Item(StringResources.GetString(587012145))
 
 
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+        Finally
             'fechando 
-            If Not reader.IsClosed Then
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
                 reader.Close()
             End If
             'fechando
-            If conn.State = ConnectionState.Open Then
+            If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then
 
                 conn.Close()
 
             End If
-        Catch ex As Exception
-            System.Windows.Forms.MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         End Try
 
 
@@ -783,6 +792,10 @@ Friend Module DatabaseHelpers
                 'show
                 Windows.Forms.MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
                 Exit While
+
+            Finally
+
+                DataAccess.Connection.CloseConnection()
 
             End Try
 

@@ -890,6 +890,10 @@ Public NotInheritable Class ExportForm
             'neste form
             MainForm2.Cursor = Cursors.Default
             Me.StatusLabel.Visible = False
+            If objReader3 IsNot Nothing AndAlso Not objReader3.IsClosed Then objReader3.Close()
+            If objReader IsNot Nothing AndAlso Not objReader.IsClosed Then objReader.Close()
+            If mConnection2 IsNot Nothing Then mConnection2.Close()
+            If mConnection IsNot Nothing Then mConnection.Close()
 
         End Try
     End Sub

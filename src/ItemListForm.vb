@@ -17,10 +17,11 @@ Public NotInheritable Class ItemListForm
                     Me.ItemsGrid.AddItem(CInt(reader("cclIDCC")) & vbTab & CStr(reader("cclDescrizione")))
                 Loop
             End If
-            DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

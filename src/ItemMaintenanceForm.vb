@@ -30,13 +30,15 @@ Public Class ItemMaintenanceForm
                 CodeTextBox.Text = String.Empty
                 SelectedCodeLabel.Text = String.Empty
 
-                Call DataAccess.Connection.CloseConnection()
-
             End With
 
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            Call DataAccess.Connection.CloseConnection()
 
         End Try
 
@@ -69,13 +71,15 @@ Public Class ItemMaintenanceForm
                 NameTextBox.Text = String.Empty
                 SelectedItemLabel.Text = String.Empty
 
-                Call DataAccess.Connection.CloseConnection()
-
             End With
 
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            Call DataAccess.Connection.CloseConnection()
 
         End Try
     End Sub
@@ -98,13 +102,15 @@ Public Class ItemMaintenanceForm
                     Loop
                 End If
 
-                Call DataAccess.Connection.CloseConnection()
-
             End With
 
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            Call DataAccess.Connection.CloseConnection()
 
         End Try
     End Sub
@@ -227,6 +233,11 @@ Public Class ItemMaintenanceForm
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            ' Runs on error too, after the catch shows the message.
+            Call DataAccess.Connection.CloseConnection()
 
         End Try
     End Sub
@@ -423,6 +434,11 @@ Public Class ItemMaintenanceForm
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Finally
+
+            ' Runs on error too, after the catch shows the message.
+            Call DataAccess.Connection.CloseConnection()
 
         End Try
 
@@ -655,6 +671,7 @@ Public Class ItemMaintenanceForm
             ' ActiveConnection on a monthly .pcs file.
             ReportDataBridge.ReportTitle = dbAlteravel
             DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
+            Call DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

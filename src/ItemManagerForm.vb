@@ -47,13 +47,13 @@ Public NotInheritable Class ItemManagerForm
                 Loop
             End If
 
-            DataAccess.Connection.CloseConnection()
             actulizarcolumnasyFilasG1()
             txtCat.Focus()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
     ' ############################################
@@ -70,13 +70,13 @@ Public NotInheritable Class ItemManagerForm
                 Loop
             End If
 
-            DataAccess.Connection.CloseConnection()
             actulizarcolumnasyFilasG1()
             gcuentas.Focus()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
     ' ############################################
@@ -101,9 +101,10 @@ Public NotInheritable Class ItemManagerForm
                     Loop
                 End With
             End If
-            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
     ' ############################################

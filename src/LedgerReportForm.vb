@@ -174,9 +174,6 @@ Public NotInheritable Class LedgerReportForm
                 .SetCellStyle(.Rows.Count - 1, 0, styRodape)
                 .SetCellStyle(.Rows.Count - 1, 1, styRodape)
 
-                DataAccess.Connection.CloseConnection()
-                DataAccess.ActiveConnection.CloseConnection()
-
                 ' Column widths depend on the row count, so they are recalculated after all rows
                 ' are added.
                 ResizeColumns()
@@ -187,6 +184,8 @@ Public NotInheritable Class LedgerReportForm
             MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 
@@ -214,10 +213,10 @@ Public NotInheritable Class LedgerReportForm
 
             End If
 
-            DataAccess.Connection.CloseConnection()
-
         Catch exErro As Exception
             MessageBox.Show(exErro.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

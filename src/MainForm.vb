@@ -19,9 +19,10 @@ Public NotInheritable Class MainForm
 			End If
 			' With no data rows this selects the header, which the view and delete guards ignore.
 			DataGrid.Row = DataGrid.Rows.Count - 1
-			DataAccess.Connection.CloseConnection()
 		Catch ex As Exception
 			MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+		Finally
+			DataAccess.Connection.CloseConnection()
 		End Try
 	End Sub
 	Private Sub fGrade_DoubleClick(ByVal Sender As Object, ByVal e As EventArgs) Handles DataGrid.DoubleClick

@@ -388,8 +388,8 @@ Public Class MainForm2
     ''' message and stops.
     ''' </summary>
     Private Sub RepairItem_Click(sender As Object, e As EventArgs) Handles RepairItem.Click
-        Dim Leitor As OleDbDataReader
-        Dim Conexao As OleDbConnection
+        Dim Leitor As OleDbDataReader = Nothing
+        Dim Conexao As OleDbConnection = Nothing
         Dim BinaryReader As IO.BinaryReader
         Dim Comando As OleDbCommand
         Dim strProvider As String
@@ -479,6 +479,8 @@ Public Class MainForm2
             Exit Sub
         Finally
             Me.Cursor = Cursors.Default
+            If Leitor IsNot Nothing AndAlso Not Leitor.IsClosed Then Leitor.Close()
+            If Conexao IsNot Nothing Then Conexao.Close()
         End Try
     End Sub
 

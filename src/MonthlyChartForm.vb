@@ -291,14 +291,13 @@ Public Class MonthlyChartForm
                         .Sort(SortFlags.Descending, 1)
                     End If
                 End If
-
-                DataAccess.Connection.CloseConnection()
-                DataAccess.ActiveConnection.CloseConnection()
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
     End Sub
@@ -393,10 +392,11 @@ Public Class MonthlyChartForm
                 ' Sorted ascending on column 2, the key, not on the amount.
                 If .Rows.Count > 1 Then .Sort(SortFlags.Ascending, 2)
             End With
-            If Not rd.IsClosed Then rd.Close()
-            If cnx.State = ConnectionState.Open Then cnx.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If cnx IsNot Nothing AndAlso cnx.State = ConnectionState.Open Then cnx.Close()
         End Try
     End Sub
 
@@ -408,7 +408,7 @@ Public Class MonthlyChartForm
         Dim LaImpI, LaImpF As Double
         Dim dtcsG As OleDb.OleDbDataReader
         Dim cmd As OleDb.OleDbCommand
-        Dim cnx As OleDb.OleDbConnection
+        Dim cnx As OleDb.OleDbConnection = Nothing
         Dim LaImpo As Double
         Dim Leye As Integer = 0
         Dim cn1 As String
@@ -619,12 +619,14 @@ Public Class MonthlyChartForm
                             cnx.Close()
                         End If
                     Next
-                    If Not rd.IsClosed Then rd.Close()
-                    If Not dtcsG.IsClosed Then dtcsG.Close()
                 End If
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If dtcsG IsNot Nothing AndAlso Not dtcsG.IsClosed Then dtcsG.Close()
+            If cnx IsNot Nothing Then cnx.Close()
         End Try
     End Sub
 
@@ -638,7 +640,7 @@ Public Class MonthlyChartForm
         Dim rd As OleDb.OleDbDataReader
         Dim LaImpI, LaImpF As Double
         Dim cmd As OleDb.OleDbCommand
-        Dim cnx As OleDb.OleDbConnection
+        Dim cnx As OleDb.OleDbConnection = Nothing
         Dim LaImpo As Double
         Dim tSerie As String
         Dim cn1 As String
@@ -731,12 +733,12 @@ Public Class MonthlyChartForm
                         .Legends.Add(DatabaseHelpers.GetMonthName(mesN))
                     End If
                 Next
-
-                cnx.Close()
-                If Not rd.IsClosed Then rd.Close()
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If cnx IsNot Nothing Then cnx.Close()
         End Try
     End Sub
 
@@ -752,7 +754,7 @@ Public Class MonthlyChartForm
         Dim LaImpI, LaImpF As Double
         Dim cmd As OleDb.OleDbCommand
         Dim LaImpo As Double
-        Dim cnx As OleDb.OleDbConnection
+        Dim cnx As OleDb.OleDbConnection = Nothing
         Dim FI, FF As Date
         Dim tSerie As String
         Dim Fuente As Font
@@ -883,13 +885,13 @@ Public Class MonthlyChartForm
                     End If
                     dtcsG.Close()
                 Next
-
-                cnx.Close()
-                If Not rd.IsClosed Then rd.Close()
-                If Not dtcsG.IsClosed Then dtcsG.Close()
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If dtcsG IsNot Nothing AndAlso Not dtcsG.IsClosed Then dtcsG.Close()
+            If cnx IsNot Nothing Then cnx.Close()
         End Try
     End Sub
 
@@ -904,7 +906,7 @@ Public Class MonthlyChartForm
         Dim rd, dtcsG As OleDb.OleDbDataReader
         Dim LaImpI, LaImpF As Double
         Dim cmd As OleDb.OleDbCommand
-        Dim cnx As OleDb.OleDbConnection
+        Dim cnx As OleDb.OleDbConnection = Nothing
         Dim LaImpo As Double
         Dim tSerie As String
         Dim cn1 As String
@@ -1000,13 +1002,13 @@ Public Class MonthlyChartForm
 
                     dtcsG.Close()
                 Next
-
-                cnx.Close()
-                If Not rd.IsClosed Then rd.Close()
-                If Not dtcsG.IsClosed Then dtcsG.Close()
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If dtcsG IsNot Nothing AndAlso Not dtcsG.IsClosed Then dtcsG.Close()
+            If cnx IsNot Nothing Then cnx.Close()
         End Try
     End Sub
 

@@ -226,9 +226,6 @@ Public Class MonthlyComparisonForm
                 End If
 
                 .AddItem("")
-                ' Both connections are closed only after both sections have been read.
-                DataAccess.Connection.CloseConnection()
-                DataAccess.ActiveConnection.CloseConnection()
                 ResizeColumns()
                 .Focus()
             End With
@@ -239,6 +236,8 @@ Public Class MonthlyComparisonForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 
@@ -439,8 +438,6 @@ Public Class MonthlyComparisonForm
                 End If
 
                 .AddItem("")
-                DataAccess.Connection.CloseConnection()
-                DataAccess.ActiveConnection.CloseConnection()
                 ResizeColumns()
                 .Focus()
             End With
@@ -449,6 +446,8 @@ Public Class MonthlyComparisonForm
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 

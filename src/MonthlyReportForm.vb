@@ -172,13 +172,15 @@ Public Class MonthlyReportForm
             FlexGrid(FlexGrid.Rows.Count - 1, 13) = Format(total_mensal_final - total_mensal_pontual_final, "0.00") : FlexGrid.SetCellStyle(FlexGrid.Rows.Count - 1, 0, style_totais)
             ' LeftCol is set to the month number because month numbers equal the grid column
             ' indexes, so the current month's column comes into view.
-            FlexGrid.SetCellStyle(FlexGrid.Rows.Count - 1, 13, style_totais) : FlexGrid.LeftCol = Now.Month : DataAccess.Connection.CloseConnection()
-            DataAccess.ActiveConnection.CloseConnection() : FlexGrid.Focus()
+            FlexGrid.SetCellStyle(FlexGrid.Rows.Count - 1, 13, style_totais) : FlexGrid.LeftCol = Now.Month
+            FlexGrid.Focus()
         Catch ex As Exception
             ' On failure the message is shown, and the grid keeps the rows added so far.
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 

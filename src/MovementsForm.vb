@@ -19,12 +19,11 @@ Public NotInheritable Class MovementsForm
                 ReportForm4.AddRecordRows(Me.Grid, objReader)
             End With
 
-            DataAccess.ActiveConnection.CloseConnection()
-
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 

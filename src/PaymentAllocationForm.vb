@@ -21,10 +21,11 @@ Public NotInheritable Class PaymentAllocationForm
                         .AddItem(CStr(drrepF("pcaccodigo")) + ";" + CStr(drrepF("pcacdesig")))
                     End While
                 End If
-                DataAccess.Connection.CloseConnection()
             End With
         Catch exp As Exception
             MessageBox.Show(exp.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 
@@ -82,11 +83,12 @@ Public NotInheritable Class PaymentAllocationForm
                     End If
                 End If
             End While
-            drPttReader.Close()
-            cnn.Close()
         Catch ex As Exception
             msgInformation = StringResources.GetString(587009136)
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If drPttReader IsNot Nothing AndAlso Not drPttReader.IsClosed Then drPttReader.Close()
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Sub
 
@@ -226,9 +228,10 @@ Public NotInheritable Class PaymentAllocationForm
                     End While
                 End With
             End If
-            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 
@@ -286,6 +289,8 @@ Public NotInheritable Class PaymentAllocationForm
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 
@@ -317,7 +322,6 @@ Public NotInheritable Class PaymentAllocationForm
 
             CalcSumTotalLine()
             UseOnesFlexGrid.Row = 0
-            DataAccess.ActiveConnection.CloseConnection()
 
             ItemUnTagged = False
             AddingRowsActive = False
@@ -326,6 +330,8 @@ Public NotInheritable Class PaymentAllocationForm
             UseOnesFlexGrid = Nothing
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 

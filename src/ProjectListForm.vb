@@ -99,6 +99,7 @@ Public NotInheritable Class ProjectListForm
         Finally
             ' Runs on success and on error, so ConnectionPart is always empty after a reload.
             ReportDataBridge.ReportTitle = String.Empty
+            If DataAccess.Connection IsNot Nothing Then DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

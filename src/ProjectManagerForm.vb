@@ -53,7 +53,7 @@ Public Class ProjectManagerForm
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
-
+            If DataAccess.Connection IsNot Nothing Then DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

@@ -27,9 +27,10 @@ Public Class RangeFilterForm
                 NumericFromEdit.Text = StringResources.GetString(587010800)
                 NumericToEdit.Text = RDr(StringResources.GetString(587012441))
             End If
-            DataAccess.ActiveConnection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
     End Sub

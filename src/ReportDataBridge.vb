@@ -48,10 +48,10 @@ Friend Module ReportDataBridge
 
             End If
 
-            DataAccess.Connection.CloseConnection()
-
         Catch ex As Exception
             MessageBox.Show(ex.Message, MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
 
     End Sub

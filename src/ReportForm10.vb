@@ -221,10 +221,6 @@ Public Class ReportForm10
 
                 End If
 
-                ' Both connections are closed after every load, whether or not either block ran.
-                DataAccess.Connection.CloseConnection()
-                DataAccess.ActiveConnection.CloseConnection()
-
                 ResizeGridColumns()
                 .Focus()
             End With
@@ -233,6 +229,9 @@ Public Class ReportForm10
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default
+            ' Both connections are closed after every load, whether or not either block ran.
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
 

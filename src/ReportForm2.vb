@@ -194,8 +194,6 @@ Public Class ReportForm2
 
             g.Redraw = reRender
 
-            DataAccess.ActiveConnection.CloseConnection()
-
             ResizeColumns()
 
             g.Focus()
@@ -207,6 +205,7 @@ Public Class ReportForm2
         Finally
             DataGrid.Redraw = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
     End Sub
@@ -378,10 +377,11 @@ Public Class ReportForm2
                 Loop
                 Combomes = Nothing
             End If
-            DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

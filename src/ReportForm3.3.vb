@@ -194,11 +194,12 @@ Partial Public NotInheritable Class ReportForm3
                     End Select
                 End While
             End If
-            DataAccess.Connection.CloseConnection()
             ' Sizes C1FlexGrid1 and C1FlexGrid3, not the two lists.
             FitLookupGridColumns()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 
@@ -228,9 +229,10 @@ Partial Public NotInheritable Class ReportForm3
                     End Select
                 End While
             End If
-            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
     End Sub
 

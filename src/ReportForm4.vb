@@ -43,7 +43,6 @@ Public NotInheritable Class ReportForm4
 
             End With
 
-            DataAccess.ActiveConnection.CloseConnection()
             Call ResizeGridColumns()
 
         Catch ex As Exception
@@ -51,6 +50,7 @@ Public NotInheritable Class ReportForm4
         Finally
             Me.Grid.Redraw = True
             Me.Cursor = Cursors.Default
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
     End Sub

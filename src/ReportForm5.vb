@@ -188,10 +188,6 @@ Public Class ReportForm5
             fl.SetCellStyle(fl.Rows.Count - 1, 1, totalLinha)
 
 
-            'LIBERTAR RECURSO
-            DataAccess.Connection.CloseConnection()
-            DataAccess.ActiveConnection.CloseConnection()
-
             ' Runs after the rows are added because the width of column 0 depends on the row
             ' count.
             ResizeGridColumns()
@@ -202,6 +198,9 @@ Public Class ReportForm5
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Windows.Forms.Cursors.Default
+            'LIBERTAR RECURSO
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 

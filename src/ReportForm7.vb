@@ -33,7 +33,7 @@ Public NotInheritable Class ReportForm7
 
                     ' Both date bounds are inclusive and written as yyyy-MM-dd inside #
                     ' delimiters. The outer reader on Connection is still open, so this query runs
-                    ' on ActiveConnection; both connections are closed after the loop.
+                    ' on ActiveConnection; both connections are closed in the Finally.
                     dataReader2 = DataAccess.ActiveConnection.QueryReader("SELECT cantidad, movimientos.concepto, tipo FROM movimientos  WHERE movimientos.concepto=" & CStr(dataReader("idConceptos")) & " AND movimientos.fecha>=#" & Format(StartDate.Value, "yyyy-MM-dd") & "# AND movimientos.fecha<=#" & Format(EndDate.Value, "yyyy-MM-dd") & "#;")
 
                     ' A concept with no movements in the range gets no row; one whose movements
@@ -72,8 +72,6 @@ Public NotInheritable Class ReportForm7
                     Grid.Row = 0
                 End If
             End If
-            DataAccess.Connection.CloseConnection()
-            DataAccess.ActiveConnection.CloseConnection()
 
             ' Column widths depend on the row count, so they are recalculated after the rows are
             ' added.
@@ -85,6 +83,8 @@ Public NotInheritable Class ReportForm7
 
         Finally
             Me.Cursor = Cursors.Default
+            DataAccess.Connection.CloseConnection()
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
     End Sub
@@ -207,10 +207,11 @@ Public NotInheritable Class ReportForm7
                     End While
                 End With
             End If
-            DataAccess.Connection.CloseConnection()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
 
     End Sub

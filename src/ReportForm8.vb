@@ -438,10 +438,6 @@ Public Class ReportForm8
             End If
 
 
-            ' The data reader needs the connection open, so the connection is closed only after
-            ' the read loop. If an exception is raised earlier, this line is skipped.
-            DataAccess.ActiveConnection.CloseConnection()
-
             'Definir indexação Estatica
             For rowsCount = 1 To FlexRelatorio.Rows.Count - 1
                 'Verificar index de linhas relacionado a contas
@@ -610,6 +606,8 @@ Public Class ReportForm8
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Finally
             Me.Cursor = Cursors.Default
+            ' Runs on error too, after the catch shows the message.
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
     End Sub
 

@@ -128,7 +128,6 @@ Public Class ReportForm9
             F.SetCellStyle(F.Rows.Count - 1, 4, Style1)
             F.Row = F.Rows.Count - 1
             F.Col = 5
-            DataAccess.ActiveConnection.CloseConnection()
 
 
             Call ResizeColumns()
@@ -146,6 +145,7 @@ Public Class ReportForm9
             'ダイナミックカーソル解除
             Me.ResultGrid.Redraw = True
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            DataAccess.ActiveConnection.CloseConnection()
         End Try
 
     End Sub

@@ -118,9 +118,10 @@ Partial Public NotInheritable Class SalesReportForm
 
             End If
 
-            DataAccess.Connection.CloseConnection()
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            DataAccess.Connection.CloseConnection()
         End Try
 
     End Sub
@@ -645,7 +646,7 @@ Partial Public NotInheritable Class SalesReportForm
         Dim cmd As OleDbCommand = New OleDbCommand
         Dim dtr As OleDbDataReader = Nothing
         Dim dtr2 As OleDbDataReader = Nothing
-        Dim oConn As OleDbConnection
+        Dim oConn As OleDbConnection = Nothing
 
         Dim dtmI As Date
         Dim dtmF As Date
@@ -848,16 +849,16 @@ Partial Public NotInheritable Class SalesReportForm
                         .Item(13, Col) = Format(Stot(Col), StringResources.GetString(587020421))
                         oConn.Close()
                     Next
-
-                    ' Only the code branch reaches here. It closes whichever readers the loops
-                    ' left open.
-                    If dtr IsNot Nothing AndAlso Not dtr.IsClosed Then dtr.Close()
-                    If dtr2 IsNot Nothing AndAlso Not dtr2.IsClosed Then dtr2.Close()
                 End If
             End With
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            ' Runs on error too, after the catch shows the message.
+            If dtr IsNot Nothing AndAlso Not dtr.IsClosed Then dtr.Close()
+            If dtr2 IsNot Nothing AndAlso Not dtr2.IsClosed Then dtr2.Close()
+            If oConn IsNot Nothing Then oConn.Close()
         End Try
 
     End Sub
