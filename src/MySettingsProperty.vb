@@ -1,9 +1,13 @@
+Namespace My
+
 <HideModuleName()>
 <DebuggerNonUserCode()>
-Friend Module SettingsAccessor
+Friend Module MySettingsProperty
 
-    Friend Function GetSettings() As My.MySettings
+    Friend Function Settings() As My.MySettings
         Return My.MySettings.Default
     End Function
 
 End Module
+
+End Namespace
