@@ -218,12 +218,12 @@ Public NotInheritable Class AllocationForm
             If reg <> String.Empty Then
                 ' The last saved date is restored only when its year matches the year text held by
                 ' the main window's year combo. Otherwise the date stays empty.
-                If CDate(GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)).Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then
+                If CDate(GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)).Year.ToString = My.Forms.MainForm2.YearComboBox.Text Then
                     DateEdit.Text = GetSetting(StringResources.GetString(587009148), "Ingresos Contables", "Fecha", String.Empty)
                 End If
             Else
                 ' Today is offered only when the current year matches that same text.
-                If Now.Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then
+                If Now.Year.ToString = My.Forms.MainForm2.YearComboBox.Text Then
                     DateEdit.Text = Format(Now, StringResources.GetString(587010999))
                 End If
             End If
@@ -636,7 +636,7 @@ Public NotInheritable Class AllocationForm
                 AmountEdit.Focus()
             End If
         ElseIf e.KeyCode = Keys.Add Then
-            ObjectProviders.GetFormsInstance().ItemListForm.Show()
+            My.Forms.ItemListForm.Show()
             ' This keeps the plus sign out of the combo text.
             e.SuppressKeyPress = True
         End If
@@ -648,14 +648,14 @@ Public NotInheritable Class AllocationForm
         If e.KeyCode = Keys.Enter Then
             SaveButton.Focus()
         ElseIf e.KeyCode = Keys.Add Then
-            ObjectProviders.GetFormsInstance().CalculatorForm.Show()
+            My.Forms.CalculatorForm.Show()
             ' The amount is handed over only when present, since CDbl on empty text throws.
             If AmountEdit.Text <> String.Empty Then
-                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Text = CStr(CDbl(AmountEdit.Text))
-                ObjectProviders.GetFormsInstance().CalculatorForm._operands(0) = CDbl(AmountEdit.Text)
-                ObjectProviders.GetFormsInstance().CalculatorForm._copyTarget = "+"
+                My.Forms.CalculatorForm.DisplayLabel.Text = CStr(CDbl(AmountEdit.Text))
+                My.Forms.CalculatorForm._operands(0) = CDbl(AmountEdit.Text)
+                My.Forms.CalculatorForm._copyTarget = "+"
 
-                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Focus()
+                My.Forms.CalculatorForm.DisplayLabel.Focus()
             End If
         End If
     End Sub
@@ -870,23 +870,23 @@ Public NotInheritable Class AllocationForm
                 End If
 
                 IsPosted = False
-                ObjectProviders.GetFormsInstance().DueDateDialog._baseDate = CDate(DateEdit.Text)
+                My.Forms.DueDateDialog._baseDate = CDate(DateEdit.Text)
                 ' Toggling off and then on gives a change to checked whatever the prior state was.
-                ObjectProviders.GetFormsInstance().DueDateDialog.OneMonthRadio.Checked = False
-                ObjectProviders.GetFormsInstance().DueDateDialog.OneMonthRadio.Checked = True
+                My.Forms.DueDateDialog.OneMonthRadio.Checked = False
+                My.Forms.DueDateDialog.OneMonthRadio.Checked = True
                 ' The default end date is one month later. AddMonths clamps to month end, so 31/01
                 ' becomes 28/02 or 29/02.
-                ObjectProviders.GetFormsInstance().DueDateDialog.DateLabel.Text = CStr(CDate(DateEdit.Text).AddMonths(1))
-                ObjectProviders.GetFormsInstance().DueDateDialog.ShowDialog()
+                My.Forms.DueDateDialog.DateLabel.Text = CStr(CDate(DateEdit.Text).AddMonths(1))
+                My.Forms.DueDateDialog.ShowDialog()
 
                 ' A cancel here also leaves the grid already grouped.
-                If ObjectProviders.GetFormsInstance().DueDateDialog.DialogResult = Windows.Forms.DialogResult.Cancel Then
+                If My.Forms.DueDateDialog.DialogResult = Windows.Forms.DialogResult.Cancel Then
                     Exit Sub
                 End If
 
-                wFechaC = CDate(ObjectProviders.GetFormsInstance().DueDateDialog.DateLabel.Text)
+                wFechaC = CDate(My.Forms.DueDateDialog.DateLabel.Text)
                 ' This holds the checked state of that control after the dialog closes.
-                wRenglonConCC = CBool(IIf(ObjectProviders.GetFormsInstance().DueDateDialog.LastDayCheckBox.Checked, True, False))
+                wRenglonConCC = CBool(IIf(My.Forms.DueDateDialog.LastDayCheckBox.Checked, True, False))
 
                 wMasivo = DatabaseHelpers.GenerateUniqueIdFromTable()
                 '=======================

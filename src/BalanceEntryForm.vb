@@ -61,12 +61,12 @@ Public Class BalanceEntryForm
 
             scadenza = GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)
             If scadenza <> String.Empty Then
-                If CDate(GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)).Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then
+                If CDate(GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)).Year.ToString = My.Forms.MainForm2.YearComboBox.Text Then
                     DateBox.Text = GetSetting(StringResources.GetString(587009148), StringResources.GetString(587009536), "Verificare IVA Acquisti", String.Empty)
                 End If
 
             Else
-                If Now.Year.ToString = ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text Then DateBox.Text = Format(Now, "dd/MM/yyyy")
+                If Now.Year.ToString = My.Forms.MainForm2.YearComboBox.Text Then DateBox.Text = Format(Now, "dd/MM/yyyy")
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -114,29 +114,29 @@ Public NotInheritable Class DueDateDialog
 
         ' If no choice is checked, the caller's ReceiptNumber is left unchanged.
         If OneDayRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 1
+            My.Forms.AllocationForm.ReceiptNumber = 1
         ElseIf OneWeekRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 7
+            My.Forms.AllocationForm.ReceiptNumber = 7
         ElseIf TwoWeekRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 14
+            My.Forms.AllocationForm.ReceiptNumber = 14
         ElseIf OneMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 30
+            My.Forms.AllocationForm.ReceiptNumber = 30
         ElseIf TwoMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 60
+            My.Forms.AllocationForm.ReceiptNumber = 60
         ElseIf ThreeMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 90
+            My.Forms.AllocationForm.ReceiptNumber = 90
         ElseIf SixMonthRadio.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 180
+            My.Forms.AllocationForm.ReceiptNumber = 180
         ElseIf OneYearRadio.Checked Then
             ' Months count as 30 days, so the year choice stores 12 × 30 = 360, not 365.
-            ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber = 360
+            My.Forms.AllocationForm.ReceiptNumber = 360
         End If
 
         ' Checked alone is not enough. The month handlers disable the box without clearing it, so
         ' a disabled but checked box must not set the flag. This only ever sets True; otherwise
         ' the bucket keeps whatever value it already held.
         If LastDayCheckBox.Enabled And LastDayCheckBox.Checked Then
-            ObjectProviders.GetFormsInstance().AllocationForm.IsPosted = True
+            My.Forms.AllocationForm.IsPosted = True
         End If
     End Sub
 

@@ -18,8 +18,8 @@ Partial Public NotInheritable Class EntryForm
     Private Sub EntryForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim Ncont As Integer
         '  Preenche Lista Contas
-        For Ncont = 1 To ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Count - 1
-            ItemCombo.Items.Add(CStr(ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items(Ncont)))
+        For Ncont = 1 To My.Forms.MainForm2.YearComboBox.Items.Count - 1
+            ItemCombo.Items.Add(CStr(My.Forms.MainForm2.YearComboBox.Items(Ncont)))
         Next
     End Sub
 
@@ -73,7 +73,7 @@ Partial Public NotInheritable Class EntryForm
                     Exit Sub
                 End If
                 ' Answering No leaves the dialog open and writes nothing.
-                If MessageBox.Show(StringResources.GetString(587020080) + ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text + StringResources.GetString(587020049) + ItemCombo.Text + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show(StringResources.GetString(587020080) + My.Forms.MainForm2.YearComboBox.Text + StringResources.GetString(587020049) + ItemCombo.Text + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' The target file path is built from the export folder, user name and account
                     ' name, the same pattern used for a new account at 167 and 171.
                     sCamposSQL = ReportDataBridge.ExportFolder + StringResources.GetString(587020229) + ReportDataBridge.UserName + StringResources.GetString(587020237) + ItemCombo.Text + StringResources.GetString(587020251)
@@ -187,7 +187,7 @@ Partial Public NotInheritable Class EntryForm
                     ' The refresh runs before the main list is switched to the target account, so
                     ' that account is shown with the reloaded table.
                     DataAccess.ActiveConnection.CloseConnection()
-                    ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text = ItemCombo.Text
+                    My.Forms.MainForm2.YearComboBox.Text = ItemCombo.Text
                     Me.Close()
                 End If
             Else
@@ -203,8 +203,8 @@ Partial Public NotInheritable Class EntryForm
                     Exit Sub
                 End If
                 'teste se conta já existe
-                For xx = 1 To ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Count - 1
-                    If CStr(ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items(xx)) = NewCodeBox.Text Then
+                For xx = 1 To My.Forms.MainForm2.YearComboBox.Items.Count - 1
+                    If CStr(My.Forms.MainForm2.YearComboBox.Items(xx)) = NewCodeBox.Text Then
                         MessageBox.Show(StringResources.GetString(587018964), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         NewCodeBox.Focus()
                         Exit Sub
@@ -218,8 +218,8 @@ Partial Public NotInheritable Class EntryForm
                 ' list entry are made before the confirmation, so answering No still leaves both
                 ' in place.
                 IO.File.Copy(ficheiroLocal, ficheiroAMudar)
-                ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Add(NewCodeBox.Text)   'adiciona conta á lista da tabela
-                If MessageBox.Show(StringResources.GetString(587020080) + ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text + StringResources.GetString(587020049) + NewCodeBox.Text + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                My.Forms.MainForm2.YearComboBox.Items.Add(NewCodeBox.Text)   'adiciona conta á lista da tabela
+                If MessageBox.Show(StringResources.GetString(587020080) + My.Forms.MainForm2.YearComboBox.Text + StringResources.GetString(587020049) + NewCodeBox.Text + StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     sCamposSQL = ReportDataBridge.ExportFolder + StringResources.GetString(587020229) + ReportDataBridge.UserName + StringResources.GetString(587020237) + NewCodeBox.Text + StringResources.GetString(587020251)
                     sConnection = StringResources.GetString(587013842) & sCamposSQL & StringResources.GetString(587013998)
                     dbConexao = New OleDbConnection(sConnection)
@@ -277,7 +277,7 @@ Partial Public NotInheritable Class EntryForm
                     Dim nLinhas4 As Short = cmaux.ExecuteNonQuery()
                     dbConexao.Close()
                     DataAccess.ActiveConnection.CloseConnection()
-                    ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text = NewCodeBox.Text
+                    My.Forms.MainForm2.YearComboBox.Text = NewCodeBox.Text
                     Me.Close()
                 End If
             End If

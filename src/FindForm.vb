@@ -25,7 +25,7 @@ Public NotInheritable Class FindForm
         Try
 
             nextRow = 1
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ReportForm2.DataGrid
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ReportForm2.DataGrid
             If (Me.ColumnComboBox.SelectedIndex = 6) Then
 
                 For row = nextRow To grid.Rows.Count - 1
@@ -95,7 +95,7 @@ ok:
 
         Try
 
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ReportForm2.DataGrid
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ReportForm2.DataGrid
             If (Me.ColumnComboBox.SelectedIndex = 6) Then
 
                 For row = nextRow To grid.Rows.Count - 1

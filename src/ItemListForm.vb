@@ -113,9 +113,9 @@ Public NotInheritable Class ItemListForm
             ' backup branch runs.
             Select Case True
                 Case ReportDataBridge.IsBackupEnabled
-                    ObjectProviders.GetFormsInstance().AllocationForm.LoadCategories()
+                    My.Forms.AllocationForm.LoadCategories()
                 Case ReportDataBridge.IsArchiveEnabled
-                    ObjectProviders.GetFormsInstance().PaymentAllocationForm.comboRepFillF()
+                    My.Forms.PaymentAllocationForm.comboRepFillF()
             End Select
 
             grid = Nothing
@@ -147,9 +147,9 @@ Public NotInheritable Class ItemListForm
                         grid.RemoveItem(grid.Row)
                         Select Case True
                             Case ReportDataBridge.IsBackupEnabled
-                                ObjectProviders.GetFormsInstance().AllocationForm.LoadCategories()
+                                My.Forms.AllocationForm.LoadCategories()
                             Case ReportDataBridge.IsArchiveEnabled
-                                ObjectProviders.GetFormsInstance().PaymentAllocationForm.comboRepFillF()
+                                My.Forms.PaymentAllocationForm.comboRepFillF()
                         End Select
                     Else
                         MessageBox.Show("E' impossibile cancellare il capitolo.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -237,9 +237,9 @@ Public NotInheritable Class ItemListForm
 
                 Select Case True
                     Case ReportDataBridge.IsBackupEnabled
-                        ObjectProviders.GetFormsInstance().AllocationForm.LoadCategories()
+                        My.Forms.AllocationForm.LoadCategories()
                     Case ReportDataBridge.IsArchiveEnabled
-                        ObjectProviders.GetFormsInstance().PaymentAllocationForm.comboRepFillF()
+                        My.Forms.PaymentAllocationForm.comboRepFillF()
                 End Select
 
             Else
@@ -254,7 +254,7 @@ Public NotInheritable Class ItemListForm
     End Sub
 
     Private Sub ShowPrintSettings(ByVal sender As Object, ByVal e As EventArgs) Handles SettingsMenuItem.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     ' gestione stampa e anteprima di stampa flex
@@ -274,8 +274,8 @@ Public NotInheritable Class ItemListForm
             If PrintDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
                 PrintDocument.PrinterSettings = PrintDialog.PrinterSettings
                 PrintPreviewDialog.Document = PrintDocument
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                PrintPreviewDialog.Width = My.Forms.MainForm2.Width
+                PrintPreviewDialog.Height = My.Forms.MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
                 PrintPreviewDialog.ShowDialog()

@@ -426,7 +426,7 @@ Public Class ItemMaintenanceForm
                     NameTextBox.Focus()
                     ' Reloads the other form's list only while it is shown, so it reflects the
                     ' change.
-                    If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
+                    If ReportDataBridge.IsGridVisible Then Call My.Forms.ReportForm4.LoadGrid()
                 End If
 
             End With
@@ -489,7 +489,7 @@ Public Class ItemMaintenanceForm
                             NameTextBox.Text = String.Empty
                             SelectedItemLabel.Text = String.Empty
                             NameTextBox.Focus()
-                            If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
+                            If ReportDataBridge.IsGridVisible Then Call My.Forms.ReportForm4.LoadGrid()
                         End If
                     End If
 
@@ -655,7 +655,7 @@ Public Class ItemMaintenanceForm
                             NameTextBox.Text = String.Empty
                             SelectedItemLabel.Text = String.Empty
                             NameTextBox.Focus()
-                            If ReportDataBridge.IsGridVisible Then Call ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
+                            If ReportDataBridge.IsGridVisible Then Call My.Forms.ReportForm4.LoadGrid()
 
                         End If
                     End If

@@ -173,22 +173,22 @@ Public NotInheritable Class ItemPickerForm
         Else
             ' Level is stored before the source is checked, so it is already set even when the
             ' dialog stays open over a missing choice.
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.PeriodCount = Me.LevelCombo.Text
+            My.Forms.MonthlyChartForm.PeriodCount = Me.LevelCombo.Text
         End If
 
         ' An empty Text means nothing is picked here. Column 1 is taken as the key and column 0 as
         ' the display name.
         If Me.TableCombo.Text <> String.Empty Then
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.SelectedFilter = Me.TableCombo.GetItemText(Me.TableCombo.SelectedIndex, 1)
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.ReportTitle = Me.TableCombo.GetItemText(Me.TableCombo.SelectedIndex, 0)
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.ReportMode = "Contas"
+            My.Forms.MonthlyChartForm.SelectedFilter = Me.TableCombo.GetItemText(Me.TableCombo.SelectedIndex, 1)
+            My.Forms.MonthlyChartForm.ReportTitle = Me.TableCombo.GetItemText(Me.TableCombo.SelectedIndex, 0)
+            My.Forms.MonthlyChartForm.ReportMode = "Contas"
             ' Setting DialogResult on a form shown with ShowDialog closes it. The other paths
             ' leave it open.
             DialogResult = Windows.Forms.DialogResult.OK
         ElseIf Me.ColumnCombo.Text <> String.Empty Then
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.SourceCategory = Me.ColumnCombo.GetItemText(Me.ColumnCombo.SelectedIndex, 1)
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.SourceName = Me.ColumnCombo.GetItemText(Me.ColumnCombo.SelectedIndex, 0)
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.ReportMode = "Categorias"
+            My.Forms.MonthlyChartForm.SourceCategory = Me.ColumnCombo.GetItemText(Me.ColumnCombo.SelectedIndex, 1)
+            My.Forms.MonthlyChartForm.SourceName = Me.ColumnCombo.GetItemText(Me.ColumnCombo.SelectedIndex, 0)
+            My.Forms.MonthlyChartForm.ReportMode = "Categorias"
             DialogResult = Windows.Forms.DialogResult.OK
         Else
             ' The message tells the user which list still needs a choice, based on the active

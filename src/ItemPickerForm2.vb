@@ -129,8 +129,8 @@ Public NotInheritable Class ItemPickerForm2
         If Me.ItemCombo.Text <> String.Empty Then
             ' Both values go onto the caller form rather than being returned, so the caller reads
             ' them after the dialog closes.
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.SelectedFilter = Me.ItemCombo.GetItemText(Me.ItemCombo.SelectedIndex, 1)
-            ObjectProviders.GetFormsInstance().MonthlyChartForm.ReportTitle = Me.ItemCombo.GetItemText(Me.ItemCombo.SelectedIndex, 0)
+            My.Forms.MonthlyChartForm.SelectedFilter = Me.ItemCombo.GetItemText(Me.ItemCombo.SelectedIndex, 1)
+            My.Forms.MonthlyChartForm.ReportTitle = Me.ItemCombo.GetItemText(Me.ItemCombo.SelectedIndex, 0)
             Me.DialogResult = DialogResult.OK
         Else
             MessageBox.Show(StringResources.GetString(587018165), ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -140,7 +140,7 @@ Public NotInheritable Class ItemPickerForm2
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         ' Only the value is cleared. SelectedItemText keeps whatever it held before, so callers
         ' should test the value.
-        ObjectProviders.GetFormsInstance().MonthlyChartForm.SelectedFilter = String.Empty
+        My.Forms.MonthlyChartForm.SelectedFilter = String.Empty
         Me.DialogResult = DialogResult.None
         Me.Close()
     End Sub

@@ -371,7 +371,7 @@ Public NotInheritable Class LedgerReportForm
         ExportButton_Click(sender, e)
     End Sub
     Private Sub OpenFormMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFormMenuItem.Click
-        ObjectProviders.GetFormsInstance().ExportForm.Show()
+        My.Forms.ExportForm.Show()
     End Sub
     Private Sub PrintPreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewMenuItem.Click
         Try
@@ -386,8 +386,8 @@ Public NotInheritable Class LedgerReportForm
                 PrintPreviewDialog.Document = PrintDocument
 
                 ' The preview covers the main form's size, anchored at the top-left corner.
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                PrintPreviewDialog.Width = My.Forms.MainForm2.Width
+                PrintPreviewDialog.Height = My.Forms.MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 
@@ -573,15 +573,15 @@ Public NotInheritable Class LedgerReportForm
             ' Only entry rows open the detail: rows with a number in column 2, below the header.
             If nLinhaStart > 0 Then
                 If CStr(ReportGrid.Item(nLinhaStart, 2)) <> String.Empty Then
-                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
-                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().MovementsForm.Text = "Visualizacao do Fluxo de Caixa investimento"
-                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
+                    My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                    My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                    My.Forms.MovementsForm.Text = "Visualizacao do Fluxo de Caixa investimento"
+                    My.Forms.MovementsForm.Show()
                     With ReportGrid
                         ' Passes the row's column 0 text and its entry number to the entries
                         ' window.
-                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(.Item(nLinhaStart, 0))
-                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(.Item(nLinhaStart, 2)))
+                        My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(nLinhaStart, 0))
+                        My.Forms.MovementsForm.LoadMovements(CStr(.Item(nLinhaStart, 2)))
                     End With
                 End If
 

@@ -67,7 +67,7 @@ Public NotInheritable Class MainForm
 	Private Sub PrintSplitButton_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles PrintSplitButton.Click
 	End Sub
 	Private Sub cmE_utili_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles OpenMenuItem.Click
-		ObjectProviders.GetFormsInstance.SettingsForm.Show()
+		My.Forms.SettingsForm.Show()
 	End Sub
 	Private Sub cmE_impr_result_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles PrintPreviewMenuItem.Click
 		Try
@@ -80,8 +80,8 @@ Public NotInheritable Class MainForm
 				' The chosen printer is copied so the preview matches it.
 				PrintDocument.PrinterSettings = PrintDialog.PrinterSettings
 				PreviewDialog.Document = PrintDocument
-				PreviewDialog.Width = ObjectProviders.GetFormsInstance.MainForm2.Width
-				PreviewDialog.Height = ObjectProviders.GetFormsInstance.MainForm2.Height
+				PreviewDialog.Width = My.Forms.MainForm2.Width
+				PreviewDialog.Height = My.Forms.MainForm2.Height
 				PreviewDialog.Left = 0
 				PreviewDialog.Top = 0
 				PreviewDialog.ShowDialog()

@@ -1086,15 +1086,15 @@ Public Class MonthlyChartForm
         ' The filter dialog runs before drawing. An empty SelectedFilter afterwards means nothing
         ' to draw, and RenderMonthlyTotal reads its first character.
         If Me.ChartSelector.SelectedIndex = 9 Then
-            ObjectProviders.GetFormsInstance().ItemPickerForm2.ShowDialog()
+            My.Forms.ItemPickerForm2.ShowDialog()
             If SelectedFilter = String.Empty Then Exit Sub
         End If
 
         ' Cancel stops here. Otherwise ReportMode decides which input RenderYearlyComparison
         ' reads, SelectedFilter or SourceCategory, and that one must be non-empty.
         If Me.ChartSelector.SelectedIndex = 10 Then
-            ObjectProviders.GetFormsInstance().ItemPickerForm.ShowDialog()
-            If ObjectProviders.GetFormsInstance().ItemPickerForm.DialogResult = DialogResult.Cancel Then Exit Sub
+            My.Forms.ItemPickerForm.ShowDialog()
+            If My.Forms.ItemPickerForm.DialogResult = DialogResult.Cancel Then Exit Sub
             If ReportMode = StringResources.GetString(587018317) Then
                 If SelectedFilter = String.Empty Then Exit Sub
             ElseIf SourceCategory = String.Empty Then

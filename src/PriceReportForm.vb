@@ -149,7 +149,7 @@ Public NotInheritable Class PriceReportForm
     End Sub
 
     Private Sub OpenMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
 
@@ -170,8 +170,8 @@ Public NotInheritable Class PriceReportForm
                     Me.PrintPreviewDialog.Document = Me.PrintDocument
                     ' The preview is sized to the main window and placed at the top-left corner.
                     ' ShowDialog blocks until the preview is closed.
-                    Me.PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                    Me.PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                    Me.PrintPreviewDialog.Width = My.Forms.MainForm2.Width
+                    Me.PrintPreviewDialog.Height = My.Forms.MainForm2.Height
                     Me.PrintPreviewDialog.Left = 0 : Me.PrintPreviewDialog.Top = 0 : Me.PrintPreviewDialog.ShowDialog()
                 End If
             End With
@@ -364,12 +364,12 @@ Public NotInheritable Class PriceReportForm
             ' Row 0 is the header, and blank and total rows have no key in column 8, so only
             ' product rows open the detail view.
             If clickedRow > 0 AndAlso Not CStr(Me.ReportGrid.Item(clickedRow, 8)) = String.Empty Then
-                With ObjectProviders.GetFormsInstance().ItemReportForm
-                    .MdiParent = ObjectProviders.GetFormsInstance().MainForm2
+                With My.Forms.ItemReportForm
+                    .MdiParent = My.Forms.MainForm2
                     .WindowState = FormWindowState.Maximized
                     .Text = "Mapa Venda Item"
-                    .Show() : ObjectProviders.GetFormsInstance().ItemReportForm.ItemSelector.SelectedText = CStr(Me.ReportGrid.Item(clickedRow, 0))
-                    ObjectProviders.GetFormsInstance().ItemReportForm.LoadItem(CStr(Me.ReportGrid.Item(clickedRow, 8)))
+                    .Show() : My.Forms.ItemReportForm.ItemSelector.SelectedText = CStr(Me.ReportGrid.Item(clickedRow, 0))
+                    My.Forms.ItemReportForm.LoadItem(CStr(Me.ReportGrid.Item(clickedRow, 8)))
                 End With
             End If
         Catch ex As Exception

@@ -164,11 +164,11 @@ Public NotInheritable Class ProjectListForm
                     ' than exactly one affected row ends the program.
                     If DataAccess.Connection.RunNonQuery("Insert into Identificacao (NomeEntidade,SiglaEntidade,Ano,DataInicio,MesRefMaxProcessado,NumPeriodosPorAno,NumFavorecidos,NumVencimentos,NumDescontos,Protecao,IP_Servidor,NumPort_Servidor,PathAplicativo,VersaoBD) values ('" & ReportDataBridge.UserName & "','" & sNomeNovoFin.Replace("'", "''") & "', " & Now.Year & ",'888', " & ReportDataBridge.VersaoBDConfig & ")", String.Empty) = 1 Then
 
-                        ObjectProviders.GetFormsInstance().MainForm2.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
+                        My.Forms.MainForm2.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
 
-                        ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Clear()
-                        ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Add(ReportDataBridge.DataSourceName)
-                        ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text = ReportDataBridge.DataSourceName
+                        My.Forms.MainForm2.YearComboBox.Items.Clear()
+                        My.Forms.MainForm2.YearComboBox.Items.Add(ReportDataBridge.DataSourceName)
+                        My.Forms.MainForm2.YearComboBox.Text = ReportDataBridge.DataSourceName
 
                         MessageBox.Show("Planilha " & sNomeNovoFin & " criada com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ltwListaPlanilhas.AddItem("Descrição:" & sNomeNovoFin & vbTab & sAno & vbTab & ReportDataBridge.ReportTitle)
@@ -240,8 +240,8 @@ Public NotInheritable Class ProjectListForm
                     ' A non-empty DescricaoPlanilha requires the access dialog. Cancel clears all
                     ' six globals so no partial selection remains.
                     If sDescricaoPlanilhaSelect <> String.Empty Then
-                        ObjectProviders.GetFormsInstance().PasswordDialog.ShowDialog()
-                        If ObjectProviders.GetFormsInstance().PasswordDialog.DialogResult = Windows.Forms.DialogResult.Cancel Then
+                        My.Forms.PasswordDialog.ShowDialog()
+                        If My.Forms.PasswordDialog.DialogResult = Windows.Forms.DialogResult.Cancel Then
                             ReportDataBridge.ReportTitle = Nothing
                             ReportDataBridge.CompanyName = Nothing
                             ReportDataBridge.ReportFooter = Nothing
@@ -254,20 +254,20 @@ Public NotInheritable Class ProjectListForm
                     DataAccess.ActiveConnection = New DatabaseHelper(ReportDataBridge.ReportTitle)
                     DataAccess.QueryGateway = New DatabaseHelper(ReportDataBridge.ReportFooter)
 
-                    ObjectProviders.GetFormsInstance().MainForm2.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
-                    ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Clear()
+                    My.Forms.MainForm2.Text = "Editor das Descrições da Séries de Datas: " & ReportDataBridge.ReportHeader
+                    My.Forms.MainForm2.YearComboBox.Items.Clear()
 
                     ' The year list holds column 2 of every row whose column 0 equals the chosen
                     ' one.
                     For Each oRow In ltwListaPlanilhas.Rows
                         If oRow.Index > 0 Then
-                            If CStr(ltwListaPlanilhas(oRow.Index, 0)) = ReportDataBridge.UserName Then ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Items.Add(CStr(ltwListaPlanilhas(oRow.Index, 2)))
+                            If CStr(ltwListaPlanilhas(oRow.Index, 0)) = ReportDataBridge.UserName Then My.Forms.MainForm2.YearComboBox.Items.Add(CStr(ltwListaPlanilhas(oRow.Index, 2)))
                         End If
                     Next
 
-                    ObjectProviders.GetFormsInstance().MainForm2.YearComboBox.Text = ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2).ToString
-                    ObjectProviders.GetFormsInstance().MainForm2.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().MainForm2.Show()
+                    My.Forms.MainForm2.YearComboBox.Text = ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 2).ToString
+                    My.Forms.MainForm2.WindowState = FormWindowState.Maximized
+                    My.Forms.MainForm2.Show()
                     ' Saved only after the editor is shown. Load reads these back to preselect the
                     ' row.
                     SaveSetting("Financeiro", sNomeUltimaPlanTrab, "IDPlanilhaAberta", CStr(ltwListaPlanilhas.Item(ltwListaPlanilhas.Row, 0)))
@@ -288,9 +288,9 @@ Public NotInheritable Class ProjectListForm
     Private Sub btnCria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCria.Click
         ' Both buttons are disabled before the modal dialog opens. The grid is reloaded after it
         ' closes so a new workbook appears.
-        ObjectProviders.GetFormsInstance().NewProjectForm.btnSair.Enabled = False
-        ObjectProviders.GetFormsInstance().NewProjectForm.btnOK.Enabled = False
-        ObjectProviders.GetFormsInstance().NewProjectForm.ShowDialog()
+        My.Forms.NewProjectForm.btnSair.Enabled = False
+        My.Forms.NewProjectForm.btnOK.Enabled = False
+        My.Forms.NewProjectForm.ShowDialog()
         CarregaGridExcel()
     End Sub
 

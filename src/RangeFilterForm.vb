@@ -107,7 +107,7 @@ Public Class RangeFilterForm
         End If
         ' Both ranges are always passed, and the flag tells the receiver which one applies. The
         ' dates use the same format as the check above.
-        ObjectProviders.GetFormsInstance().MainForm2.OpenRecordWindow(NumericRangeRadio.Checked, NumericFromEdit.Text, NumericToEdit.Text, Format(DateFromEdit.Value, StringResources.GetString(587010004)), Format(DateToEdit.Value, StringResources.GetString(587010004)))
+        My.Forms.MainForm2.OpenRecordWindow(NumericRangeRadio.Checked, NumericFromEdit.Text, NumericToEdit.Text, Format(DateFromEdit.Value, StringResources.GetString(587010004)), Format(DateToEdit.Value, StringResources.GetString(587010004)))
         Me.Close()
     End Sub
 

@@ -40,10 +40,10 @@ Friend Module ReportDataBridge
             reader = DataAccess.Connection.QueryReader("SELECT * FROM Despesas WHERE CodCC = " & costCenterCode & " ORDER BY DataDesepesa, Descricao")
 
             If reader.HasRows Then
-                ObjectProviders.GetFormsInstance().ExpensesForm.Show()
+                My.Forms.ExpensesForm.Show()
 
                 While reader.Read
-                    ObjectProviders.GetFormsInstance().ExpensesForm.ExpensesGrid.AddItem(DatabaseHelpers.GetStringFromQuery(CStr(reader("DataDesepesa"))) & vbTab & CStr(reader("Descricao")) & vbTab & CStr(IIf(CStr(reader("AvCusto")) = "True", "X", "")) & vbTab & CStr(IIf(CStr(reader("AvCusto")) = "False", "X", "")) & vbTab & CStr(reader("DataDesepesa")))
+                    My.Forms.ExpensesForm.ExpensesGrid.AddItem(DatabaseHelpers.GetStringFromQuery(CStr(reader("DataDesepesa"))) & vbTab & CStr(reader("Descricao")) & vbTab & CStr(IIf(CStr(reader("AvCusto")) = "True", "X", "")) & vbTab & CStr(IIf(CStr(reader("AvCusto")) = "False", "X", "")) & vbTab & CStr(reader("DataDesepesa")))
                 End While
 
             End If

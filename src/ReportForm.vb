@@ -477,7 +477,7 @@ Public Class ReportForm
 #Region "Menu ContextMenu"
 
     Private Sub ShowFormMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowFormMenuItem.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
 
     End Sub
 
@@ -506,8 +506,8 @@ Public Class ReportForm
                 PrintDocument.DefaultPageSettings.Landscape = True
 
                 PrintPreviewDialog.Document = PrintDocument
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                PrintPreviewDialog.Width = My.Forms.MainForm2.Width
+                PrintPreviewDialog.Height = My.Forms.MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
                 PrintPreviewDialog.ShowDialog()
@@ -730,14 +730,14 @@ Public Class ReportForm
         Try
 
             If selectedRow > 0 AndAlso selectedRow < Me.Grid.Rows.Count AndAlso Not (CStr(Me.Grid.Item(selectedRow, 7)) = String.Empty) Then
-                ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
-                ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
-                ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587020583)
-                ObjectProviders.GetFormsInstance().MovementsForm.Show()
+                My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                My.Forms.MovementsForm.Text = StringResources.GetString(587020583)
+                My.Forms.MovementsForm.Show()
 
                 With Me.Grid
-                    ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(.Item(selectedRow, 0))
-                    ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(.Item(selectedRow, 7)))
+                    My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(selectedRow, 0))
+                    My.Forms.MovementsForm.LoadMovements(CStr(.Item(selectedRow, 7)))
                 End With
             End If
 

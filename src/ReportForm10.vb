@@ -417,7 +417,7 @@ Public Class ReportForm10
     End Sub
 
     Private Sub FormsMenuItem_Click(sender As Object, e As EventArgs) Handles FormsMenuItem.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     Private Sub PreviewMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewMenuItem.Click
@@ -437,8 +437,8 @@ Public Class ReportForm10
                 If .ShowDialog <> DialogResult.Cancel Then
                     ReportDocument.PrinterSettings = PrintDialogInstance.PrinterSettings
                     PrintPreviewDialogInstance.Document = ReportDocument
-                    PrintPreviewDialogInstance.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                    PrintPreviewDialogInstance.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                    PrintPreviewDialogInstance.Width = My.Forms.MainForm2.Width
+                    PrintPreviewDialogInstance.Height = My.Forms.MainForm2.Height
                     PrintPreviewDialogInstance.Left = 0
                     PrintPreviewDialogInstance.Top = 0
                     PrintPreviewDialogInstance.ShowDialog()
@@ -642,14 +642,14 @@ Public Class ReportForm10
             If linhacmenu > 0 Then
                 If CStr(ResultGrid(linhacmenu, 3)) <> String.Empty Then
 
-                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
-                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587020583)
-                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
+                    My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                    My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                    My.Forms.MovementsForm.Text = StringResources.GetString(587020583)
+                    My.Forms.MovementsForm.Show()
 
                     With ResultGrid
-                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(.Item(linhacmenu, 0))
-                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(.Item(linhacmenu, 3)))
+                        My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(.Item(linhacmenu, 0))
+                        My.Forms.MovementsForm.LoadMovements(CStr(.Item(linhacmenu, 3)))
                     End With
                 End If
 

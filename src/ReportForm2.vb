@@ -402,8 +402,8 @@ Public Class ReportForm2
     ''' </summary>
     Private Sub ReportForm2_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
-        ObjectProviders.GetFormsInstance().FindForm.Close()
-        ObjectProviders.GetFormsInstance().SearchForm2.Close()
+        My.Forms.FindForm.Close()
+        My.Forms.SearchForm2.Close()
 
     End Sub
 
@@ -742,8 +742,8 @@ Public Class ReportForm2
                     ReportDocument.PrinterSettings = .PrinterSettings
                     PreviewDialog.Document = ReportDocument
 
-                    PreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                    PreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                    PreviewDialog.Width = My.Forms.MainForm2.Width
+                    PreviewDialog.Height = My.Forms.MainForm2.Height
                     PreviewDialog.Left = 0
                     PreviewDialog.Top = 0
 
@@ -763,7 +763,7 @@ Public Class ReportForm2
 
     Private Sub FichAnalMensaisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListMenuItem.Click
 
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
 
     End Sub
 
@@ -778,10 +778,10 @@ Public Class ReportForm2
             g = DataGrid
             ' Row 0 is the header, and rows with an empty column 0 cannot be edited.
             If row_atual > 0 AndAlso CStr(g.Item(row_atual, 0)) <> String.Empty Then
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.Show()
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Value = CStr(g.Item(row_atual, 0))
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.GetOffSetRoW(CInt(ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Text))
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.TopLevel = True
+                My.Forms.PaymentAllocationForm.Show()
+                My.Forms.PaymentAllocationForm.pcaiva.Value = CStr(g.Item(row_atual, 0))
+                My.Forms.PaymentAllocationForm.GetOffSetRoW(CInt(My.Forms.PaymentAllocationForm.pcaiva.Text))
+                My.Forms.PaymentAllocationForm.TopLevel = True
             End If
             g = Nothing
 
@@ -817,10 +817,10 @@ Public Class ReportForm2
 
             If g.Row > 0 Then
 
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.Show()
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Value = CStr(g.Item(g.Row, 0))
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.GetOffSetRoW(CInt(ObjectProviders.GetFormsInstance().PaymentAllocationForm.pcaiva.Text))
-                ObjectProviders.GetFormsInstance().PaymentAllocationForm.TopLevel = True
+                My.Forms.PaymentAllocationForm.Show()
+                My.Forms.PaymentAllocationForm.pcaiva.Value = CStr(g.Item(g.Row, 0))
+                My.Forms.PaymentAllocationForm.GetOffSetRoW(CInt(My.Forms.PaymentAllocationForm.pcaiva.Text))
+                My.Forms.PaymentAllocationForm.TopLevel = True
 
             End If
             g = Nothing
@@ -888,7 +888,7 @@ Public Class ReportForm2
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchButton.Click
 
-        ObjectProviders.GetFormsInstance().FindForm.Show()
+        My.Forms.FindForm.Show()
 
     End Sub
 
@@ -1045,7 +1045,7 @@ Public Class ReportForm2
     End Sub
 
     Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportButton.Click
-        ObjectProviders.GetFormsInstance().SearchForm2.Show()
+        My.Forms.SearchForm2.Show()
     End Sub
 
 End Class

@@ -332,7 +332,7 @@ Partial Public NotInheritable Class ReportForm3
     End Sub
 
     Private Sub OnOpenSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem3.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem1.Click
@@ -358,8 +358,8 @@ Partial Public NotInheritable Class ReportForm3
                 PrintPreviewDialog1.Document = PrintDocument1
 
                 'Mostra o diálogo de visualização 
-                PrintPreviewDialog1.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                PrintPreviewDialog1.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                PrintPreviewDialog1.Width = My.Forms.MainForm2.Width
+                PrintPreviewDialog1.Height = My.Forms.MainForm2.Height
                 PrintPreviewDialog1.Left = 0
                 PrintPreviewDialog1.Top = 0
                 ' The preview is sized to the main form at the screen origin.

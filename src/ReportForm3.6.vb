@@ -231,39 +231,39 @@ Partial Public Class ReportForm3
             ' click was not on a row.
             If _selectedRow > 0 Then
                 If Label3.Text = StringResources.GetString(587012208) Then
-                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
-                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587020583)
+                    My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                    My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                    My.Forms.MovementsForm.Text = StringResources.GetString(587020583)
                     ' The window is shown before the record is loaded into it.
-                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
+                    My.Forms.MovementsForm.Show()
                     ' _currentCode, set by the last mouse-down, tells which grid _selectedRow
                     ' belongs to. Column 0 fills the search box and column 2 is passed to
                     ' LoadMovements.
                     If _currentCode = StringResources.GetString(587025596) Then
                         Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
-                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
+                        My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        My.Forms.MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     Else
                         Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
-                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
+                        My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        My.Forms.MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     End If
                 Else
-                    ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
-                    ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
-                    ObjectProviders.GetFormsInstance().MovementsForm.Text = StringResources.GetString(587016266)
-                    ObjectProviders.GetFormsInstance().MovementsForm.Show()
+                    My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                    My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                    My.Forms.MovementsForm.Text = StringResources.GetString(587016266)
+                    My.Forms.MovementsForm.Show()
                     If _currentCode = StringResources.GetString(587025596) Then
                         Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
-                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
+                        My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        My.Forms.MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     Else
                         Dim tempGrid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid3
-                        ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
-                        ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
+                        My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(tempGrid.Item(_selectedRow, 0))
+                        My.Forms.MovementsForm.LoadMovements(CStr(tempGrid.Item(_selectedRow, 2)))
                         tempGrid = Nothing
                     End If
                 End If
@@ -318,25 +318,25 @@ Partial Public Class ReportForm3
         ' Keys.Add is the keypad plus key. The calculator opens even when the field is empty, and
         ' a value is handed over only when there is text.
         If s.KeyCode = Keys.Add Then
-            ObjectProviders.GetFormsInstance().CalculatorForm.Show()
+            My.Forms.CalculatorForm.Show()
             If C1NumericEdit1.Text <> String.Empty Then
-                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Text = CStr(CDbl(C1NumericEdit1.Text))
-                ObjectProviders.GetFormsInstance().CalculatorForm._operands(0) = CDbl(C1NumericEdit1.Text)
+                My.Forms.CalculatorForm.DisplayLabel.Text = CStr(CDbl(C1NumericEdit1.Text))
+                My.Forms.CalculatorForm._operands(0) = CDbl(C1NumericEdit1.Text)
                 ' The two handlers differ only in the field they read and the _copyTarget they set.
-                ObjectProviders.GetFormsInstance().CalculatorForm._copyTarget = StringResources.GetString(587021830)
-                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Focus()
+                My.Forms.CalculatorForm._copyTarget = StringResources.GetString(587021830)
+                My.Forms.CalculatorForm.DisplayLabel.Focus()
             End If
 
         End If
     End Sub
     Private Sub ApplySecondInputValue(ByVal e As Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles C1NumericEdit2.KeyDown
         If s.KeyCode = Keys.Add Then
-            ObjectProviders.GetFormsInstance().CalculatorForm.Show()
+            My.Forms.CalculatorForm.Show()
             If C1NumericEdit2.Text <> String.Empty Then
-                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Text = CStr(CDbl(C1NumericEdit2.Text))
-                ObjectProviders.GetFormsInstance().CalculatorForm._operands(0) = CDbl(C1NumericEdit2.Text)
-                ObjectProviders.GetFormsInstance().CalculatorForm._copyTarget = StringResources.GetString(587021851)
-                ObjectProviders.GetFormsInstance().CalculatorForm.DisplayLabel.Focus()
+                My.Forms.CalculatorForm.DisplayLabel.Text = CStr(CDbl(C1NumericEdit2.Text))
+                My.Forms.CalculatorForm._operands(0) = CDbl(C1NumericEdit2.Text)
+                My.Forms.CalculatorForm._copyTarget = StringResources.GetString(587021851)
+                My.Forms.CalculatorForm.DisplayLabel.Focus()
             End If
 
         End If

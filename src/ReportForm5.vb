@@ -311,7 +311,7 @@ Public Class ReportForm5
     End Sub
 
     Private Sub OptionsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     Private Sub PrintPreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewMenuItem.Click
@@ -333,8 +333,8 @@ Public Class ReportForm5
 
 
                 ' The preview opens at the top-left corner, sized to match the main form.
-                PrintPreview.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                PrintPreview.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                PrintPreview.Width = My.Forms.MainForm2.Width
+                PrintPreview.Height = My.Forms.MainForm2.Height
 
                 PrintPreview.Left = 0
                 PrintPreview.Top = 0
@@ -512,15 +512,15 @@ Public Class ReportForm5
             If CStr(Me.Grid.Item(mi, 2)) <> String.Empty Then
                 ' The accounts form is shown before the account name and transactions are set on
                 ' it.
-                ObjectProviders.GetFormsInstance().MovementsForm.MdiParent = ObjectProviders.GetFormsInstance().MainForm2
-                ObjectProviders.GetFormsInstance().MovementsForm.WindowState = FormWindowState.Maximized
-                ObjectProviders.GetFormsInstance().MovementsForm.Text = "Contas"
-                ObjectProviders.GetFormsInstance().MovementsForm.Show()
+                My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
+                My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
+                My.Forms.MovementsForm.Text = "Contas"
+                My.Forms.MovementsForm.Show()
 
                 Dim fl As C1.Win.C1FlexGrid.C1FlexGrid = Grid
 
-                ObjectProviders.GetFormsInstance().MovementsForm.SearchTextBox.SelectedText = CStr(fl.Item(mi, 0))
-                ObjectProviders.GetFormsInstance().MovementsForm.LoadMovements(CStr(fl.Item(mi, 2)))
+                My.Forms.MovementsForm.SearchTextBox.SelectedText = CStr(fl.Item(mi, 0))
+                My.Forms.MovementsForm.LoadMovements(CStr(fl.Item(mi, 2)))
                 fl = Nothing
             End If
         End If

@@ -201,7 +201,7 @@ Public NotInheritable Class ReportForm6
 
             ' The open listing is refreshed only while its grid is visible.
             If ReportDataBridge.IsGridVisible = True Then
-                ObjectProviders.GetFormsInstance().ReportForm4.LoadGrid()
+                My.Forms.ReportForm4.LoadGrid()
 
             End If
 

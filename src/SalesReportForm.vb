@@ -360,7 +360,7 @@ Partial Public NotInheritable Class SalesReportForm
     End Sub
 
     Private Sub OpenViewerMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenViewerMenuItem.Click
-        ObjectProviders.GetFormsInstance().SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
     Private Sub PrintPreviewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewMenuItem.Click
@@ -381,8 +381,8 @@ Partial Public NotInheritable Class SalesReportForm
 
                 PrintPreviewDialog.Document = PrintDocument
 
-                PrintPreviewDialog.Width = ObjectProviders.GetFormsInstance().MainForm2.Width
-                PrintPreviewDialog.Height = ObjectProviders.GetFormsInstance().MainForm2.Height
+                PrintPreviewDialog.Width = My.Forms.MainForm2.Width
+                PrintPreviewDialog.Height = My.Forms.MainForm2.Height
                 PrintPreviewDialog.Left = 0
                 PrintPreviewDialog.Top = 0
 

@@ -32,7 +32,7 @@ Public Class SearchForm
             Try
                 ' The search starts at row 1, so row 0 is never searched.
                 Me.prima = 1
-                Dim griglia As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ContactsForm.fg
+                Dim griglia As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ContactsForm.fg
                 'se il campo da cercare è qualsiasi colonna
                 If Me.ColumnBox.SelectedIndex = 5 Then
                     ' Rows are scanned top to bottom and columns 0 to 4 left to right. Cells that
@@ -127,7 +127,7 @@ matched:        'evidenzia tutta la linea
             Try
 
 
-                Dim griglia As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ContactsForm.fg
+                Dim griglia As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ContactsForm.fg
 
 
                 'se il campo da cercare è qualsiasi colonna

@@ -12,8 +12,8 @@ Public NotInheritable Class SearchForm2
                 MessageBox.Show("O campo deve ser preenchido com o texto que você quer procurar na coluna título.", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
-            ObjectProviders.GetFormsInstance.ReportForm2.OnApplyClick(sender, e)
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance.ReportForm2.DataGrid
+            My.Forms.ReportForm2.OnApplyClick(sender, e)
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ReportForm2.DataGrid
             ' Walk bottom-up so removals never shift unchecked rows; row 0 is never touched.
             For i As Integer = grid.Rows.Count - 1 To 1 Step -1
                 ' Case-sensitive test on column 2.

@@ -255,7 +255,7 @@ Public NotInheritable Class SplashForm
 
     Private Sub TempoDeCargaTerminou(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplashTimer.Tick
         SplashTimer.Enabled = False
-        ObjectProviders.GetFormsInstance().MainForm2.Show()
+        My.Forms.MainForm2.Show()
 
         Me.Visible = False
     End Sub
@@ -275,7 +275,7 @@ Public NotInheritable Class SplashForm
                 If BoolUpdatedAvailable Then 'Se for verdadeira a existencia do update
                     'Então chama a caixa de diálogo e explica o ocorrido
                     If MessageBox.Show("Uma nova versão desse sistema está disponível, será necessário o download para utilizá-la, deseja atualizar?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                        ObjectProviders.GetFormsInstance().UpdateForm.Show()
+                        My.Forms.UpdateForm.Show()
                     End If
                 End If
             Catch ex As System.Deployment.Application.DeploymentDownloadException

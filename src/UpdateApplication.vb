@@ -20,7 +20,7 @@ Partial Friend NotInheritable Class MyApplication
 
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
     Protected Overrides Sub OnCreateMainForm()
-        Me.MainForm = Global.MainWindow
+        Me.MainForm = Global.SplashForm
     End Sub
 
     ' Uma exceção que o código não tratou é mostrada como as outras mensagens do programa, e o

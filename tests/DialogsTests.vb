@@ -4,7 +4,7 @@ Public Class DialogsTests
     ' Procurar seguinte à próxima
     <Fact>
     Public Sub FindFormGoesToTheNextMatchingCellOfReportForm2()
-        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ReportForm2.DataGrid
+        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ReportForm2.DataGrid
         grelha.Cols.Count = 7
         grelha.Rows.Count = 1
         grelha.Rows.Count = 5
@@ -29,7 +29,7 @@ Public Class DialogsTests
     ' SearchForm: a mesma procura, sobre a grelha fg dos contactos, em qualquer coluna
     <Fact>
     Public Sub SearchFormGoesToTheNextMatchingContactInAnyColumn()
-        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ContactsForm.fg
+        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ContactsForm.fg
         grelha.Cols.Count = 5
         grelha.Rows.Count = 1
         grelha.Rows.Count = 4
@@ -54,7 +54,7 @@ Public Class DialogsTests
     ' SearchForm3 (aberta pela ReportForm4): os itens da lista são as colunas 2 a 7 da grelha
     <Fact>
     Public Sub SearchForm3GoesToTheNextMatchingRecordOfReportForm4()
-        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ReportForm4.Grid
+        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ReportForm4.Grid
         grelha.Cols.Count = 9
         grelha.Rows.Count = 1
         grelha.Rows.Count = 4
@@ -78,7 +78,7 @@ Public Class DialogsTests
     ' SearchForm2 (aberta pela ReportForm2): Filtrar deixa só as linhas cujo título (coluna 2) contém o texto
     <Fact>
     Public Sub SearchForm2HidesTheRowsWhoseTitleLacksTheText()
-        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = ObjectProviders.GetFormsInstance().ReportForm2.DataGrid
+        Dim grelha As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ReportForm2.DataGrid
         grelha.Cols.Count = 7
         grelha.Rows.Count = 1
         grelha.Rows.Count = 5
@@ -109,7 +109,7 @@ Public Class DialogsTests
             Assert.Equal(CStr(New Date(2024, 2, 15)), janela.DateLabel.Text)
 
             Clicar(janela.OkButton)
-            Assert.Equal(30, ObjectProviders.GetFormsInstance().AllocationForm.ReceiptNumber)
+            Assert.Equal(30, My.Forms.AllocationForm.ReceiptNumber)
         End Using
     End Sub
 
@@ -123,7 +123,7 @@ Public Class DialogsTests
 
             Clicar(janela.OkButton)
 
-            Dim grafico As MonthlyChartForm = ObjectProviders.GetFormsInstance().MonthlyChartForm
+            Dim grafico As MonthlyChartForm = My.Forms.MonthlyChartForm
             Assert.Equal("17", grafico.SelectedFilter)
             Assert.Equal("Conta Ordenado BPI", grafico.ReportTitle)
             Assert.Equal("Contas", grafico.ReportMode)
@@ -140,7 +140,7 @@ Public Class DialogsTests
 
             Clicar(janela.OkButton)
 
-            Dim grafico As MonthlyChartForm = ObjectProviders.GetFormsInstance().MonthlyChartForm
+            Dim grafico As MonthlyChartForm = My.Forms.MonthlyChartForm
             Assert.Equal("E12", grafico.SelectedFilter)
             Assert.Equal("Electricidade", grafico.ReportTitle)
         End Using
@@ -197,7 +197,7 @@ Public Class DialogsTests
 
                 Assert.True(File.Exists(copia))
                 Assert.Equal("modelo", File.ReadAllText(copia))
-                Assert.True(ObjectProviders.GetFormsInstance().PGerencial.cmb_CasasLista.Items.Contains("4321"))
+                Assert.True(My.Forms.PGerencial.cmb_CasasLista.Items.Contains("4321"))
             End Using
         Finally
             If File.Exists(copia) Then File.Delete(copia)
@@ -219,9 +219,9 @@ Public Class DialogsTests
             ModalDialogs.CloseEach(Sub() Clicar(janela.OkButton))
         End Using
 
-        Dim lista As ReportForm4 = ObjectProviders.GetFormsInstance().ReportForm4
+        Dim lista As ReportForm4 = My.Forms.ReportForm4
         Try
-            Assert.Same(ObjectProviders.GetFormsInstance().MainForm2, lista.MdiParent)
+            Assert.Same(My.Forms.MainForm2, lista.MdiParent)
             Assert.Equal(StringResources.GetString(587036235), lista.SearchMode)
             Assert.Equal(3L, lista.RangeStart)
             Assert.Equal(8L, lista.RangeEnd)

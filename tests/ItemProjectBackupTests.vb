@@ -58,7 +58,7 @@ Public Class ItemProjectBackupTests
     ' CalculatorForm: "enviar" escreve o resultado na caixa do valor do formulário que a abriu
     <Fact>
     Public Sub CalculatorSendsTheResultToTheCallerAmountBox()
-        Dim lancamento As PaymentAllocationForm = ObjectProviders.GetFormsInstance().PaymentAllocationForm
+        Dim lancamento As PaymentAllocationForm = My.Forms.PaymentAllocationForm
         Try
             Using calc As New CalculatorForm(), liberta As New Liberta(calc)
                 calc._copyTarget = StringResources.GetString(587021857)

@@ -53,7 +53,7 @@ Friend NotInheritable Class LibertaJanelasAttribute
 
     Public Overrides Sub After(ByVal metodo As Reflection.MethodInfo)
         Dim janelas As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim formularios As Object = ObjectProviders.GetFormsInstance()
+        Dim formularios As Object = My.Forms
         For Each campo As Reflection.FieldInfo In formularios.GetType().GetFields()
             Dim janela As Form = TryCast(campo.GetValue(formularios), Form)
             If janela IsNot Nothing Then
