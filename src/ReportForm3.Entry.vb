@@ -248,7 +248,7 @@ Partial Public NotInheritable Class ReportForm3
         _selectedRow = Grid.MouseRow
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs) Handles Grid.SizeChanged
+    Private Sub Grid_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Grid.SizeChanged
         FitGridColumns()
     End Sub
 

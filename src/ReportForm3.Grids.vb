@@ -95,7 +95,7 @@ Partial Public NotInheritable Class ReportForm3
     End Sub
 
 
-    Private Sub ToggleAllRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid2.SizeChanged
+    Private Sub C1FlexGrid2_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid2.SizeChanged
         FitGridColumns()
     End Sub
     Private Sub LoadSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.DoubleClick
@@ -135,7 +135,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnPeriodModeSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.SizeChanged
+    Private Sub C1FlexGrid1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.SizeChanged
         FitLookupGridColumns()
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub RefreshToggleState(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
+    Private Sub ToolStripButton7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
 
         ClearPrimaryGrid()
 
@@ -243,7 +243,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnPlaceholderEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid2.Click
+    Private Sub C1FlexGrid2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid2.Click
 
 
     End Sub
@@ -253,7 +253,7 @@ Partial Public NotInheritable Class ReportForm3
     End Sub
 
 
-    Private Sub OnSpareEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.Click
+    Private Sub Grid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.Click
 
     End Sub
 
@@ -490,7 +490,7 @@ Partial Public NotInheritable Class ReportForm3
 
     End Sub
 
-    Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
+    Private Sub ToolStripButton11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
         ClearSecondaryGrid()
     End Sub
 

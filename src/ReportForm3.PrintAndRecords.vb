@@ -210,7 +210,7 @@ Partial Public Class ReportForm3
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub HandlePrintRequest(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem8.Click
+    Private Sub ToolStripMenuItem8_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem8.Click
         OnCreateFileClick(e, s)
     End Sub
     Private Sub HandlePreviewRequest(ByVal e As Object, ByVal s As System.EventArgs) Handles ToolStripMenuItem6.Click
@@ -272,7 +272,7 @@ Partial Public Class ReportForm3
             MessageBox.Show(StringResources.GetString(587011914) + exc.Message + String.Empty, ReportDataBridge.MessageCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub OnIdleEmptyA(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid1.Click
+    Private Sub C1FlexGrid1_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid1.Click
     End Sub
     Private Sub SelectFirstGridRow(ByVal e As System.Object, ByVal s As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid1.MouseDown
         _currentCode = StringResources.GetString(587025596)
@@ -281,7 +281,7 @@ Partial Public Class ReportForm3
         _selectedRow = C1FlexGrid1.MouseRow
 
     End Sub
-    Private Sub OnIdleEmptyB(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid3.Click
+    Private Sub C1FlexGrid3_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid3.Click
 
     End Sub
     Private Sub SelectSecondGridRow(ByVal e As Object, ByVal s As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid3.MouseDown
@@ -379,7 +379,7 @@ Partial Public Class ReportForm3
             C1NumericEdit2.Value = 0
         End If
     End Sub
-    Private Sub RefreshData(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid3.SizeChanged
+    Private Sub C1FlexGrid3_SizeChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles C1FlexGrid3.SizeChanged
         FitLookupGridColumns()
     End Sub
     Private Sub HandleDeleteRequest(ByVal e As Object, ByVal s As System.EventArgs) Handles ExportMenuItem.Click
