@@ -239,7 +239,7 @@ Public Class MainForm2
 
                         ProcessDateForm.RecordId = CLng(DtReader(StringResources.GetString(587043622)))
                         ProcessDateForm.ValueLabel.Text = CStr(DtReader(StringResources.GetString(587043671)))
-                        CType(ProcessDateForm.DateEdit, C1.Win.C1Input.C1TextBox).Value = CDate(DtReader(StringResources.GetString(587009655)))
+                        ProcessDateForm.DateEdit.Value = CDate(DtReader(StringResources.GetString(587009655)))
                         ProcessDateForm.Offset = CInt(DtReader(StringResources.GetString(587043496)))
                         ProcessDateForm.IncludeWeekends = CBool(DtReader(StringResources.GetString(587049567)))
                         ' ShowDialog blocks until the dialog is closed, and the reader stays open
