@@ -25,10 +25,9 @@ Partial Public NotInheritable Class EntryForm
 
     Private Sub ExistingCodeBox_KeyDown(sender As Object, e As KeyEventArgs) Handles ExistingCodeBox.KeyDown
         bloquearTecla = False
-        ' Keys values 48 to 57 are D0 to D9 on the top row and 96 to 105 are NumPad0 to NumPad9,
-        ' so only digits and Backspace get through.
-        If e.KeyCode < 48 OrElse e.KeyCode > 57 Then
-            If e.KeyCode < 96 OrElse e.KeyCode > 105 Then
+        ' Only the top-row digits, the keypad digits and Backspace get through.
+        If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+            If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                 If e.KeyCode <> Keys.Back Then bloquearTecla = True
             End If
         End If
