@@ -25,11 +25,11 @@ Partial Class ItemListForm
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ItemListForm))
         Me.ItemsGrid = New C1.Win.C1FlexGrid.C1FlexGrid
         Me.MainToolStrip = New System.Windows.Forms.ToolStrip
-        Me.AddButton = New System.Windows.Forms.ToolStripButton
+        Me.ExitButton = New System.Windows.Forms.ToolStripButton
         Me.FirstSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.SaveButton = New System.Windows.Forms.ToolStripButton
-        Me.EditButton = New System.Windows.Forms.ToolStripButton
         Me.DeleteButton = New System.Windows.Forms.ToolStripButton
+        Me.EditButton = New System.Windows.Forms.ToolStripButton
         Me.SecondSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.PrintSplitButton = New System.Windows.Forms.ToolStripSplitButton
         Me.SettingsMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -67,7 +67,7 @@ Partial Class ItemListForm
         '
         'capitolo_ToolBar
         '
-        Me.MainToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddButton, Me.FirstSeparator, Me.SaveButton, Me.EditButton, Me.DeleteButton, Me.SecondSeparator, Me.PrintSplitButton, Me.ThirdSeparator, Me.HelpToolButton})
+        Me.MainToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitButton, Me.FirstSeparator, Me.SaveButton, Me.DeleteButton, Me.EditButton, Me.SecondSeparator, Me.PrintSplitButton, Me.ThirdSeparator, Me.HelpToolButton})
         Me.MainToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.MainToolStrip.Name = "capitolo_ToolBar"
         Me.MainToolStrip.Size = New System.Drawing.Size(453, 31)
@@ -76,14 +76,14 @@ Partial Class ItemListForm
         '
         'capitolo_Annulla
         '
-        Me.AddButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.AddButton.Image = CType(resources.GetObject("capitolo_Annulla.Image"), System.Drawing.Image)
-        Me.AddButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.AddButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.AddButton.Name = "capitolo_Annulla"
-        Me.AddButton.Size = New System.Drawing.Size(28, 28)
-        Me.AddButton.Text = "&Esci"
-        Me.AddButton.ToolTipText = "Annulla"
+        Me.ExitButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ExitButton.Image = CType(resources.GetObject("capitolo_Annulla.Image"), System.Drawing.Image)
+        Me.ExitButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ExitButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ExitButton.Name = "capitolo_Annulla"
+        Me.ExitButton.Size = New System.Drawing.Size(28, 28)
+        Me.ExitButton.Text = "&Esci"
+        Me.ExitButton.ToolTipText = "Annulla"
         '
         'capitolo_Separatore2
         '
@@ -100,27 +100,27 @@ Partial Class ItemListForm
         Me.SaveButton.Size = New System.Drawing.Size(28, 28)
         Me.SaveButton.Text = "Salva"
         '
-        'EditButton
+        'DeleteButton
         '
-        Me.EditButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.EditButton.Image = CType(resources.GetObject(StringResources.GetString(587016656)), System.Drawing.Image)
-        Me.EditButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.EditButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.EditButton.Name = StringResources.GetString(587016622)
-        Me.EditButton.Size = New System.Drawing.Size(28, 28)
-        Me.EditButton.Text = StringResources.GetString(587016582)
-        Me.EditButton.ToolTipText = StringResources.GetString(587016605)
+        Me.DeleteButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.DeleteButton.Image = CType(resources.GetObject(StringResources.GetString(587016656)), System.Drawing.Image)
+        Me.DeleteButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.DeleteButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.DeleteButton.Name = StringResources.GetString(587016622)
+        Me.DeleteButton.Size = New System.Drawing.Size(28, 28)
+        Me.DeleteButton.Text = StringResources.GetString(587016582)
+        Me.DeleteButton.ToolTipText = StringResources.GetString(587016605)
         '
         'capitolo_Modifica
         '
-        Me.DeleteButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.DeleteButton.Image = CType(resources.GetObject("capitolo_Modifica.Image"), System.Drawing.Image)
-        Me.DeleteButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.DeleteButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.DeleteButton.Name = "capitolo_Modifica"
-        Me.DeleteButton.Size = New System.Drawing.Size(28, 28)
-        Me.DeleteButton.Text = "&Modifica"
-        Me.DeleteButton.ToolTipText = "Modifica Capitolo"
+        Me.EditButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.EditButton.Image = CType(resources.GetObject("capitolo_Modifica.Image"), System.Drawing.Image)
+        Me.EditButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.EditButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditButton.Name = "capitolo_Modifica"
+        Me.EditButton.Size = New System.Drawing.Size(28, 28)
+        Me.EditButton.Text = "&Modifica"
+        Me.EditButton.ToolTipText = "Modifica Capitolo"
         '
         'capitolo_Separatore1
         '
@@ -241,10 +241,10 @@ Partial Class ItemListForm
     End Sub
     Friend WithEvents ItemsGrid As C1.Win.C1FlexGrid.C1FlexGrid
     Friend WithEvents MainToolStrip As System.Windows.Forms.ToolStrip
-    Friend WithEvents AddButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExitButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents FirstSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents DeleteButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EditButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SecondSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ThirdSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents HelpToolButton As System.Windows.Forms.ToolStripButton

@@ -65,7 +65,7 @@ Public NotInheritable Class ItemListForm
         ResizeColumns()
     End Sub
 
-    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs) Handles AddButton.Click
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs) Handles ExitButton.Click
         Me.Close()
     End Sub
 
@@ -131,7 +131,7 @@ Public NotInheritable Class ItemListForm
         LoadItems()
     End Sub
 
-    Private Sub DeleteItem(ByVal sender As Object, ByVal e As EventArgs) Handles EditButton.Click
+    Private Sub DeleteItem(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteButton.Click
         Try
             Dim grid As C1.Win.C1FlexGrid.C1FlexGrid
             grid = Me.ItemsGrid
@@ -180,7 +180,7 @@ Public NotInheritable Class ItemListForm
         grid = Nothing
     End Sub
 
-    Private Sub UpdateItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
+    Private Sub UpdateItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditButton.Click
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid
         Dim todo As Boolean = False
         Dim i As Integer = 0
