@@ -59,7 +59,7 @@ Partial Class MonthlyComparisonForm
         Me.CustomRangeRadio = New System.Windows.Forms.RadioButton()
         Me.cbomeso = New System.Windows.Forms.ComboBox()
         Me.ToMonthBox = New System.Windows.Forms.ComboBox()
-        Me.btncancel = New System.Windows.Forms.Button()
+        Me.GenerateButton = New System.Windows.Forms.Button()
         CType(Me.C1FlexGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GridContextMenu.SuspendLayout()
         Me.ToolBar.SuspendLayout()
@@ -340,23 +340,23 @@ Partial Class MonthlyComparisonForm
         Me.ToMonthBox.Size = New System.Drawing.Size(121, 23)
         Me.ToMonthBox.TabIndex = 45
         '
-        'btncancel
+        'GenerateButton
         '
-        Me.btncancel.BackColor = System.Drawing.SystemColors.Control
-        Me.btncancel.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btncancel.Location = New System.Drawing.Point(544, 61)
-        Me.btncancel.Name = "btncancel"
-        Me.btncancel.Size = New System.Drawing.Size(75, 25)
-        Me.btncancel.TabIndex = 46
-        Me.btncancel.Text = "Gerar"
-        Me.btncancel.UseVisualStyleBackColor = False
+        Me.GenerateButton.BackColor = System.Drawing.SystemColors.Control
+        Me.GenerateButton.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GenerateButton.Location = New System.Drawing.Point(544, 61)
+        Me.GenerateButton.Name = "btncancel"
+        Me.GenerateButton.Size = New System.Drawing.Size(75, 25)
+        Me.GenerateButton.TabIndex = 46
+        Me.GenerateButton.Text = "Gerar"
+        Me.GenerateButton.UseVisualStyleBackColor = False
         '
         'MonthlyComparisonForm
         '
         Me.LayoutSizer.SetAutoResize(Me, True)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.ClientSize = New System.Drawing.Size(1084, 662)
-        Me.Controls.Add(Me.btncancel)
+        Me.Controls.Add(Me.GenerateButton)
         Me.Controls.Add(Me.ToMonthBox)
         Me.Controls.Add(Me.cbomeso)
         Me.Controls.Add(Me.CustomRangeRadio)
@@ -414,6 +414,6 @@ Partial Class MonthlyComparisonForm
     Friend WithEvents CustomRangeRadio As System.Windows.Forms.RadioButton
     Friend WithEvents cbomeso As System.Windows.Forms.ComboBox
     Friend WithEvents ToMonthBox As System.Windows.Forms.ComboBox
-    Friend WithEvents btncancel As System.Windows.Forms.Button
+    Friend WithEvents GenerateButton As System.Windows.Forms.Button
     Friend WithEvents PreviewDialog As System.Windows.Forms.PrintPreviewDialog
 End Class

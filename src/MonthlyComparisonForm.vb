@@ -527,7 +527,7 @@ Public Class MonthlyComparisonForm
         End If
     End Sub
 
-    Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
+    Private Sub GenerateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GenerateButton.Click
 
         ' Any ReportMode other than this exact string runs the group report. OpenButton, the
         ' context menu and the print header test the same string.

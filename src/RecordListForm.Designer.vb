@@ -31,7 +31,7 @@ Partial Class RecordListForm
         Me.ToolBar = New System.Windows.Forms.ToolStrip()
         Me.CloseButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolBarSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.DeleteButton = New System.Windows.Forms.ToolStripButton()
+        Me.AddButton = New System.Windows.Forms.ToolStripButton()
         Me.ViewButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolBarSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.PrintSplitButton = New System.Windows.Forms.ToolStripSplitButton()
@@ -87,7 +87,7 @@ Partial Class RecordListForm
         '
         'ToolBar
         '
-        Me.ToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CloseButton, Me.ToolBarSeparator1, Me.DeleteButton, Me.ViewButton, Me.ToolBarSeparator2, Me.PrintSplitButton, Me.ToolBarSeparator3, Me.HelpButton})
+        Me.ToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CloseButton, Me.ToolBarSeparator1, Me.AddButton, Me.ViewButton, Me.ToolBarSeparator2, Me.PrintSplitButton, Me.ToolBarSeparator3, Me.HelpButton})
         Me.ToolBar.Location = New System.Drawing.Point(0, 0)
         Me.ToolBar.Name = "ToolStrip1"
         Me.ToolBar.Size = New System.Drawing.Size(619, 31)
@@ -110,16 +110,16 @@ Partial Class RecordListForm
         Me.ToolBarSeparator1.Name = "ToolStripSeparator1"
         Me.ToolBarSeparator1.Size = New System.Drawing.Size(6, 31)
         '
-        'DeleteButton
+        'AddButton
         '
-        Me.DeleteButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.DeleteButton.Image = CType(resources.GetObject("AdicionarToolStripButton.Image"), System.Drawing.Image)
-        Me.DeleteButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.DeleteButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.DeleteButton.Name = "AdicionarToolStripButton"
-        Me.DeleteButton.Size = New System.Drawing.Size(28, 28)
-        Me.DeleteButton.Text = "Acrescentar"
-        Me.DeleteButton.ToolTipText = "Adicionar/Marcar Leitura"
+        Me.AddButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.AddButton.Image = CType(resources.GetObject("AdicionarToolStripButton.Image"), System.Drawing.Image)
+        Me.AddButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.AddButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.AddButton.Name = "AdicionarToolStripButton"
+        Me.AddButton.Size = New System.Drawing.Size(28, 28)
+        Me.AddButton.Text = "Acrescentar"
+        Me.AddButton.ToolTipText = "Adicionar/Marcar Leitura"
         '
         'ViewButton
         '
@@ -233,7 +233,7 @@ Partial Class RecordListForm
     Friend WithEvents ToolBar As System.Windows.Forms.ToolStrip
     Friend WithEvents CloseButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolBarSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DeleteButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AddButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ViewButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolBarSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PrintSplitButton As System.Windows.Forms.ToolStripSplitButton

@@ -337,7 +337,7 @@ Partial Public NotInheritable Class RecordListForm
 
     End Sub
 
-    Private Sub AdicionarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click, OpenMenuItem.Click
+    Private Sub AdicionarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddButton.Click, OpenMenuItem.Click
 
         F_CedintesAddEdit.Show()
 
