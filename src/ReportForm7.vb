@@ -66,7 +66,7 @@ Public NotInheritable Class ReportForm7
                 ' total line is added even though the concept rows are listed.
                 If dTotal <> 0 Then
                     ' The spacer and the total line have no tab, so their column 2 stays empty and
-                    ' tsbNuevo_Click ignores these rows.
+                    ' OpenButton_Click ignores these rows.
                     Grid.AddItem(String.Empty)
                     Grid.AddItem("TOTAL A FIN DE MES: " & Format(dTotal, "#,##0.00 €"))
                     Grid.Row = 0
@@ -269,7 +269,7 @@ Public NotInheritable Class ReportForm7
     End Sub
 
     Private Sub c1BalanceConceptos_MouseDown(sender As Object, e As MouseEventArgs) Handles Grid.MouseDown
-        ' This remembers the clicked row for tsbNuevo_Click.
+        ' This remembers the clicked row for OpenButton_Click.
         iPaginaActual = Grid.MouseRow
     End Sub
 
@@ -303,7 +303,7 @@ Public NotInheritable Class ReportForm7
     ''' Copies the selected cells. Clipboard.SetText throws on an empty string, and the Catch
     ''' reports it.
     ''' </summary>
-    Private Sub SeleccionarTodoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyButton.Click
+    Private Sub CopyButton_Click(sender As Object, e As EventArgs) Handles CopyButton.Click
 
         Dim TextoACopiar As String
         With Grid
@@ -329,7 +329,7 @@ Public NotInheritable Class ReportForm7
     End Sub
 
     Private Sub CopiarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyMenuItem.Click
-        SeleccionarTodoToolStripMenuItem_Click(sender, e)
+        CopyButton_Click(sender, e)
     End Sub
     Private Sub mnuGrabarComo_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         Dim sNombreArchivo As String
@@ -359,7 +359,7 @@ Public NotInheritable Class ReportForm7
 
     End Sub
 
-    Private Sub PDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveMenuItem.Click
+    Private Sub SaveMenuItem_Click(sender As Object, e As EventArgs) Handles SaveMenuItem.Click
         mnuGrabarComo_Click(sender, e)
     End Sub
 
@@ -368,8 +368,8 @@ Public NotInheritable Class ReportForm7
     End Sub
 
 
-    Private Sub tsbImprimir_Click(sender As Object, e As EventArgs) Handles OpenReportMenuItem.Click
-        tsbNuevo_Click(sender, e)
+    Private Sub OpenReportMenuItem_Click(sender As Object, e As EventArgs) Handles OpenReportMenuItem.Click
+        OpenButton_Click(sender, e)
     End Sub
 
     Private Sub tsbImpresion_Click(sender As Object, e As EventArgs) Handles PrintPreviewMenuItem.Click
@@ -433,7 +433,7 @@ Public NotInheritable Class ReportForm7
 
     End Sub
 
-    Private Sub LimpiarSeleccionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintMenuItem.Click
+    Private Sub PrintMenuItem_Click(sender As Object, e As EventArgs) Handles PrintMenuItem.Click
         PrintButtonMenuItem_Click(sender, e)
     End Sub
 
@@ -578,7 +578,7 @@ Public NotInheritable Class ReportForm7
 
     End Sub
 
-    Private Sub tsbNuevo_Click(sender As Object, e As EventArgs) Handles OpenButton.Click
+    Private Sub OpenButton_Click(sender As Object, e As EventArgs) Handles OpenButton.Click
         ' MouseRow is -1 off the rows and 0 on the header, so only data rows with an id in column
         ' 2 open the editor. This also excludes the blank and total lines.
         If iPaginaActual > 0 AndAlso CStr(Grid.Item(iPaginaActual, 2)) <> String.Empty Then

@@ -34,17 +34,17 @@ Partial Class ReportForm8
         Me.PreviewMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExportSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.OpenButton = New System.Windows.Forms.ToolStripButton()
+        Me.EditButton = New System.Windows.Forms.ToolStripButton()
         Me.SecondSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.HelpButton = New System.Windows.Forms.ToolStripButton()
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.DataGrid = New C1.Win.C1FlexGrid.C1FlexGrid()
         Me.GridContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.CopyMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ExportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DirectPrintMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ContextSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EditMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveDialog = New System.Windows.Forms.SaveFileDialog()
@@ -60,7 +60,7 @@ Partial Class ReportForm8
         '
         'ToolBar
         '
-        Me.ToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitButton, Me.FirstSeparator, Me.CopyButton, Me.SaveButton, Me.ExportButton, Me.ExportSeparator, Me.OpenButton, Me.SecondSeparator, Me.HelpButton})
+        Me.ToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitButton, Me.FirstSeparator, Me.CopyButton, Me.SaveButton, Me.ExportButton, Me.ExportSeparator, Me.EditButton, Me.SecondSeparator, Me.HelpButton})
         Me.ToolBar.Location = New System.Drawing.Point(0, 0)
         Me.ToolBar.Name = "ToolStrip1"
         Me.ToolBar.Size = New System.Drawing.Size(1087, 25)
@@ -136,15 +136,15 @@ Partial Class ReportForm8
         Me.ExportSeparator.Name = "ToolStripSeparator2"
         Me.ExportSeparator.Size = New System.Drawing.Size(6, 25)
         '
-        'OpenButton
+        'EditButton
         '
-        Me.OpenButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.OpenButton.Image = CType(resources.GetObject("btnEditar.Image"), System.Drawing.Image)
-        Me.OpenButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.OpenButton.Name = "btnEditar"
-        Me.OpenButton.Size = New System.Drawing.Size(23, 22)
-        Me.OpenButton.Text = "&l"
-        Me.OpenButton.ToolTipText = "Editar Lançamento"
+        Me.EditButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.EditButton.Image = CType(resources.GetObject("btnEditar.Image"), System.Drawing.Image)
+        Me.EditButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.EditButton.Name = "btnEditar"
+        Me.EditButton.Size = New System.Drawing.Size(23, 22)
+        Me.EditButton.Text = "&l"
+        Me.EditButton.ToolTipText = "Editar Lançamento"
         '
         'SecondSeparator
         '
@@ -197,7 +197,7 @@ Partial Class ReportForm8
         '
         'GridContextMenu
         '
-        Me.GridContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyMenuItem, Me.ExportMenuItem, Me.DirectPrintMenuItem, Me.ContextSeparator, Me.OpenMenuItem, Me.ExitSeparator, Me.ExitMenuItem})
+        Me.GridContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyMenuItem, Me.SaveMenuItem, Me.DirectPrintMenuItem, Me.ContextSeparator, Me.EditMenuItem, Me.ExitSeparator, Me.ExitMenuItem})
         Me.GridContextMenu.Name = "ContextMenuStrip1"
         Me.GridContextMenu.Size = New System.Drawing.Size(234, 126)
         '
@@ -207,11 +207,11 @@ Partial Class ReportForm8
         Me.CopyMenuItem.Size = New System.Drawing.Size(233, 22)
         Me.CopyMenuItem.Text = "Copiar Células Selecionadas"
         '
-        'ExportMenuItem
+        'SaveMenuItem
         '
-        Me.ExportMenuItem.Name = "mnuSalvar"
-        Me.ExportMenuItem.Size = New System.Drawing.Size(233, 22)
-        Me.ExportMenuItem.Text = "Salvar Grade Como..."
+        Me.SaveMenuItem.Name = "mnuSalvar"
+        Me.SaveMenuItem.Size = New System.Drawing.Size(233, 22)
+        Me.SaveMenuItem.Text = "Salvar Grade Como..."
         '
         'DirectPrintMenuItem
         '
@@ -224,11 +224,11 @@ Partial Class ReportForm8
         Me.ContextSeparator.Name = "ToolStripSeparator4"
         Me.ContextSeparator.Size = New System.Drawing.Size(230, 6)
         '
-        'OpenMenuItem
+        'EditMenuItem
         '
-        Me.OpenMenuItem.Name = "mnuEditar"
-        Me.OpenMenuItem.Size = New System.Drawing.Size(233, 22)
-        Me.OpenMenuItem.Text = "Editar Lançamento"
+        Me.EditMenuItem.Name = "mnuEditar"
+        Me.EditMenuItem.Size = New System.Drawing.Size(233, 22)
+        Me.EditMenuItem.Text = "Editar Lançamento"
         '
         'ExitSeparator
         '
@@ -296,7 +296,7 @@ Partial Class ReportForm8
     Friend WithEvents PreviewMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExportSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents OpenButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EditButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SecondSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents HelpButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
@@ -308,10 +308,10 @@ Partial Class ReportForm8
     Friend WithEvents SaveButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents GridContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents CopyMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DirectPrintMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Sizer As C1.Win.C1Sizer.C1SizerLight

@@ -101,7 +101,7 @@ Public Class ReportForm8
                             If rowFinal <> -1 And tipoAnterior <> 1 Then
                                 ' Subtotal row layout: label, sum of Valor, sum of ValorConta,
                                 ' their difference. Column 4 stays empty, and the print routine
-                                ' and OpenButton_Click both rely on that empty column to recognise
+                                ' and EditButton_Click both rely on that empty column to recognise
                                 ' a non-account row.
                                 FlexRelatorio.AddItem("Total Receitas: " & vbTab & receita & vbTab & despesa & vbTab & Format(receita - despesa, "0.00"))
                                 FlexRelatorio.AddItem(String.Empty)
@@ -645,7 +645,7 @@ Public Class ReportForm8
     End Sub
 
     Private Sub DataGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid.DoubleClick
-        OpenButton_Click(sender, e)
+        EditButton_Click(sender, e)
     End Sub
 
     ''' <summary>
@@ -914,7 +914,7 @@ Public Class ReportForm8
         End Try
     End Sub
 
-    Private Sub OpenButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click
+    Private Sub EditButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditButton.Click
         ' Row 0 is the header, and MouseRow gives -1 outside the rows, so only data rows pass. In
         ' VB a Nothing cell equals "", so subtotal, spacer and grand total rows, which have no
         ' code in column 4, open nothing.
@@ -936,7 +936,7 @@ Public Class ReportForm8
         CopyButton_Click(sender, e)
     End Sub
 
-    Private Sub ExportMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click
+    Private Sub SaveMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         SaveButton_Click(sender, e)
     End Sub
 
@@ -944,8 +944,8 @@ Public Class ReportForm8
         PrintMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub OpenMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
-        OpenButton_Click(sender, e)
+    Private Sub EditMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditMenuItem.Click
+        EditButton_Click(sender, e)
     End Sub
 
     Private Sub Sair_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
