@@ -48,8 +48,9 @@ Public NotInheritable Class AllocationForm
 
     ''' <summary>
     ''' Returns the first row whose column 5 code starts with "2" and whose next five digits are 3
-    ''' to 7, or 0 if none matches. Every row from 1 on needs a numeric code of at least six
-    ''' characters, or Substring/CLng throws. This test differs from the 500003–500007 range used in
+    ''' to 7, or 0 if none matches. Rows with an empty code, such as repeats blanked by grouping,
+    ''' are skipped; any other code needs to be numeric and at least six characters, or
+    ''' Substring/CLng throws. This test differs from the 500003–500007 range used in
     ''' PostButton_Click.
     ''' </summary>
     Public Function FindMatchingRow() As Integer
@@ -57,7 +58,8 @@ Public NotInheritable Class AllocationForm
         Dim wFila As Integer
         With ItemGrid
             For wFila = 1 To .Rows.Count - 1
-                If CStr(.Item(wFila, 5)).Substring(0, 1) = "2" AndAlso _
+                If CStr(.Item(wFila, 5)) <> String.Empty AndAlso _
+                    CStr(.Item(wFila, 5)).Substring(0, 1) = "2" AndAlso _
                     (CLng(CStr(.Item(wFila, 5)).Substring(1, 5)) > 2 And _
                     CLng(CStr(.Item(wFila, 5)).Substring(1, 5)) < 8) Then
 

@@ -14,6 +14,10 @@ Public Class AllocationChartTests
             End With
 
             Assert.Equal(3, f.FindMatchingRow())
+
+            ' uma conta repetida fica sem código depois de agrupada
+            f.ItemGrid.Item(2, 5) = String.Empty
+            Assert.Equal(3, f.FindMatchingRow())
         End Using
     End Sub
 
