@@ -145,6 +145,10 @@ Public NotInheritable Class BackupForm2
                                     Exit Sub
                                 End If
 
+                            Else
+                                ' Declining both the overwrite and the rename keeps the existing
+                                ' folder as it is.
+                                Exit Sub
                             End If
                         End If
                     Else
