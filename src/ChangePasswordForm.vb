@@ -27,7 +27,7 @@ Public NotInheritable Class ChangePasswordForm
             End If
 
             If MessageBox.Show("Você tem certeza que deseja alterar a senha do usuário " & ReportDataBridge.ReportHeader & " para o valor especificado ?", ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                If DataAccess.Connection.RunNonQuery("UPDATE Login SET Senha = '" & NewPasswordTextBox.Text.Replace("'", "''") & "' WHERE nlg=", String.Empty) = 1 Then
+                If DataAccess.Connection.RunNonQuery("UPDATE Login SET Senha = '" & NewPasswordTextBox.Text.Replace("'", "''") & "' WHERE nlg='" & Replace(ReportDataBridge.ReportHeader, "'", "''") & "'", String.Empty) = 1 Then
                     MessageBox.Show("A senha do usuário foi alterada com sucesso !", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Close()
                 Else
