@@ -45,6 +45,8 @@ Public Class ItemMaintenanceForm
     End Sub
     ''' <summary>
     ''' Fills DataGrid with the accounts linked to month mes through Conta_Movimentos_Meses.
+    ''' Each row holds the account code, its description and the month's description, the
+    ''' columns the select names idconta, desc and descr.
     ''' </summary>
     Public Sub LoadDetailRows(ByVal mes As Integer)
         Dim rs2 As OleDbDataReader
@@ -59,7 +61,7 @@ Public Class ItemMaintenanceForm
                 & "on Conta_Meses.Codigo = cm.Conta_Meses_id where cm.Conta_Meses_ID=" & mes & "")
                 If rs2.HasRows Then
                     Do While rs2.Read
-                        .AddItem(CStr(rs2.Item("Codigo")) & vbTab & CStr(rs2.Item("IDConta")) & vbTab & CStr(rs2.Item("descr")))
+                        .AddItem(CStr(rs2.Item("idconta")) & vbTab & CStr(rs2.Item("desc")) & vbTab & CStr(rs2.Item("descr")))
                     Loop
                 End If
 
