@@ -316,9 +316,10 @@ Public NotInheritable Class ItemManagerForm
                 ' Nothing changes until the user answers Yes. Answering No leaves the grid and the
                 ' database as they were.
                 If (MessageBox.Show("Seguro de eliminar la categoria " & CStr(cp(cp.Row, 0)) & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-                    ' The grid row is removed only when this call returns a non-zero value. A zero
-                    ' shows the failure message and keeps the row.
-                    idRegistro = DataAccess.Connection.RunNonQuery("select count(*) from Documento where idCentroCosto = " & CStr(CLng(cp(cp.Row, 1))) & "", String.Empty)
+                    ' The category is kept but marked inactive, so CargarCategorias no longer lists
+                    ' it. The grid row is removed only when this call returns a non-zero value. A
+                    ' zero shows the failure message and keeps the row.
+                    idRegistro = DataAccess.Connection.RunNonQuery("UPDATE Categorias SET activo = False WHERE id = " & CStr(CLng(cp(cp.Row, 1))) & "", String.Empty)
                     If (idRegistro = 0) Then
                         MessageBox.Show("No se pudo eliminar la Categoria", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
