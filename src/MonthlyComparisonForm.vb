@@ -115,9 +115,10 @@ Public Class MonthlyComparisonForm
                             dblReal = dblCredito - dblDebito
                             dblTotRealActivo += dblReal
                             ' The test is on the formatted currency text. An amount that rounds to
-                            ' zero cents under the current culture counts as zero, and the account
-                            ' is left out, though its amounts are already in the section totals.
-                            If Format(dblReal, "c") <> "0,00 €" Then
+                            ' zero cents under the current culture counts as zero. The sums come
+                            ' back as one row even with no movements, so an account with a budget
+                            ' is listed here too, with real at 0.
+                            If Format(dblReal, "c") <> "0,00 €" Or Format(dblOrcamento, "c") <> "0,00 €" Then
                                 ' The tab-separated text fills these columns: 0 name, 1 budget, 2
                                 ' real, 3 real minus budget, 4 account Id. Column 4 is how the
                                 ' open and print code tell account rows from titles and totals.
@@ -190,7 +191,7 @@ Public Class MonthlyComparisonForm
                             ' the difference is 50 and the cell is salmon.
                             dblReal = dblDebito - dblCredito
                             dblTotRealPassivo += dblReal
-                            If Format(dblReal, "c") <> "0,00 €" Then
+                            If Format(dblReal, "c") <> "0,00 €" Or Format(dblOrcamento, "c") <> "0,00 €" Then
                                 C1FlexGrid1.AddItem(CStr(rdLista("Designacao")) & vbTab & Format(dblOrcamento, "c") & vbTab & Format(dblReal, "c") & vbTab & Format(dblReal - dblOrcamento, "c") & vbTab & CStr(rdLista("Id")))
                                 If dblReal <= dblOrcamento Then
                                     .SetCellStyle(.Rows.Count - 1, 3, stPositivo)
