@@ -133,7 +133,7 @@ Public Class ReportForm2
             ' The month id goes through CLng, so only a number reaches the SQL text. The end date
             ' is written as yyyy-MM-dd inside # delimiters, the Access date literal form. Rows
             ' come ordered by date, then row id.
-            GridRdr = DataAccess.ActiveConnection.QueryReader("SELECT doci.mvalpag as mvalpag,doci.mvalrec as mvalrec,doci.mcoment as mcoment,doci.mdata as mdata ,doci.mrowID as mrowID, docp.pc_rowid as pc_rowid ,docp.pc_tipo as pc_tipo " & _
+            GridRdr = DataAccess.ActiveConnection.QueryReader("SELECT doci.mvalpag as mvalpag,doci.mvalrec as mvalrec,doci.mcoment as mcoment,doci.mdata as mdata ,doci.mrowID as mrowID, docp.pc_rowid as pc_rowid ,docp.pc_tipo as pc_tipo, doci.manalise as manalise " & _
                                   "FROM DOCI as doci LEFT OUTER JOIN DOCP as docp on doci.mrowid = docp.di_rowid " & _
                                   "where docp.pc_tipo = 'C'  and  doci.mmodo = " & CStr(CLng(nmes)) & _
                                   " and doci.mdata <= #" & Format(EndDateEdit.Value, "yyyy-MM-dd") & _
@@ -149,12 +149,13 @@ Public Class ReportForm2
                         TotalAnterior = TotalAnterior + CDbl(GridRdr("mvalpag")) - CDbl(GridRdr("mvalrec"))
                     Else
                         ' The double tab leaves column 5 empty. The balance loop below fills it.
+                        ' Column 6 is the check that AfterEdit stores in DOCI.manalise.
                         g.AddItem(CStr(CInt(GridRdr("mrowID"))) & vbTab & _
                                   CStr(CDate(GridRdr("mdata"))) & vbTab & _
                                   CStr(GridRdr("mcoment")) & vbTab & _
                                   CStr(CDbl(GridRdr("mvalpag"))) & vbTab & _
                                   CStr(CDbl(GridRdr("mvalrec"))) & vbTab & vbTab & _
-                                  CStr(CBool(GridRdr("pc_tipo"))))
+                                  CStr(CBool(GridRdr("manalise"))))
 
                         Total_Des = Total_Des + CDbl(GridRdr("mvalpag"))
                         Total_Rec = Total_Rec + CDbl(GridRdr("mvalrec"))
