@@ -525,7 +525,9 @@ Partial Public NotInheritable Class SalesReportForm
                     ' of 19 the step is 28.5, which rounds to even and gives 28.
                     Y = Y + 1.5 * h208
                     ipg = ipg + 1
-                    Dim I As Integer = 1
+                    ' iPAGE is the grid row this page starts at: 1 on the first page, then the
+                    ' row after the last one the previous page drew.
+                    Dim I As Integer = iPAGE
                     Do While I <= 13
                         e.Graphics.DrawString(.Item(I, 0), F148, Brushes.Black, Left1, Y)
 
@@ -563,6 +565,7 @@ Partial Public NotInheritable Class SalesReportForm
 
                             e.Graphics.DrawString(StringResources.GetString(587020429) & ipg, F118, Brushes.Black, Width2 - e.Graphics.MeasureString(StringResources.GetString(587020429) & ipg, F118).Width, Curheight2 + 25)
 
+                            iPAGE = I + 1
                             e.HasMorePages = True
                             Exit Sub
                         End If

@@ -135,6 +135,36 @@ Public Class ReportFormsTests
         End Using
     End Sub
 
+    ' SalesReportForm: com letra grande as linhas não cabem numa página; a página seguinte continua
+    ' na linha seguinte e a impressão acaba
+    <Fact>
+    Public Sub SalesPrintGoesOnFromTheNextRowAndEnds()
+        Dim programa As String = StringResources.GetString(587006258), seccao As String = StringResources.GetString(587021254)
+        SaveSetting(programa, seccao, StringResources.GetString(587021220), "28")
+        SaveSetting(programa, seccao, StringResources.GetString(587021192), "10")
+        SaveSetting(programa, seccao, StringResources.GetString(587020385), "10")
+        Try
+            Using f As New SalesReportForm(), liberta As New Liberta(f), folha As New Bitmap(1169, 827), g As Graphics = Graphics.FromImage(folha)
+                f.ReportGrid.Rows.Count = 14
+                ' como os menus de imprimir e pré-visualizar, começa na linha 1
+                GetType(SalesReportForm).GetField("iPAGE", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, 1)
+                Dim imprimePagina As Reflection.MethodInfo = GetType(SalesReportForm).GetMethod("PrintDocument_PrintPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Dim pagina As Printing.PrintPageEventArgs
+                Dim paginas As Integer = 0
+                Do
+                    pagina = New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 1169, 827), New Rectangle(0, 0, 1169, 827), Nothing)
+                    imprimePagina.Invoke(f, {f.PrintDocument, pagina})
+                    paginas += 1
+                Loop While pagina.HasMorePages AndAlso paginas < 20
+
+                Assert.False(pagina.HasMorePages)
+                Assert.InRange(paginas, 2, 13)
+            End Using
+        Finally
+            DeleteSetting(programa, seccao)
+        End Try
+    End Sub
+
     ' SalesReportForm: escolher a lista de contas liga a lista e desliga o grupo de contas, e ao contrário
     <Fact>
     Public Sub YearComparisonListOrGroupChoiceSwitchesTheCombos()
