@@ -144,12 +144,13 @@ Partial Public NotInheritable Class UpdateForm
                 'Parte 2
                 Try
 
-                    ' Both values are DateTime, so IsNothing is false and only the date comparison
-                    ' decides.
-                    If Not IsNothing(dtVersionCreacionLocal) And Not IsNothing(dtFechaUltimaMotor) Then
+                    ' Only a "V" reply sets the server date; with any other reply it stays
+                    ' Nothing (MinValue), nothing is updated and the reply's message stays shown.
+                    ' The local date is a DateTime, so IsNothing is always false for it.
+                    If Not IsNothing(dtVersionCreacionLocal) And dtFechaUltimaMotor <> Nothing Then
 
-                        ' Equal dates also update. With no "V" reply and no local updater, both
-                        ' dates are MinValue and the update runs.
+                        ' Equal dates also update. With no local updater the local date is
+                        ' MinValue, so the update runs.
                         If dtFechaUltimaMotor >= dtVersionCreacionLocal Then
 
                             Me.lblUpdateStatus.Visible = True
