@@ -6,10 +6,10 @@ Partial Public NotInheritable Class ReportForm3
     ''' with its own total of "Valor". Errors are shown in a message box, not rethrown.
     ''' </summary>
     Sub LoadPrimaryReport(ByVal e As String)
-        Dim con As OleDb.OleDbConnection
+        Dim con As OleDb.OleDbConnection = Nothing
         Dim cmd As New OleDb.OleDbCommand
         Dim cn As String = String.Empty
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Dim rmnome As Integer = 0
         Dim npos As Integer = 0
         Dim stotentrada As Double = 0
@@ -74,6 +74,9 @@ Partial Public NotInheritable Class ReportForm3
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
     End Sub
 
@@ -82,10 +85,10 @@ Partial Public NotInheritable Class ReportForm3
     ''' branches build the same line and differ only in the target grid and total.
     ''' </summary>
     Sub LoadSecondaryReport(ByVal e As String)
-        Dim con As OleDb.OleDbConnection
+        Dim con As OleDb.OleDbConnection = Nothing
         Dim cmd As New OleDb.OleDbCommand
         Dim cn As String = String.Empty
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Dim rmnome As Integer = 0
         Dim npos As Integer = 0
         Dim stotentrada As Double = 0
@@ -142,6 +145,9 @@ Partial Public NotInheritable Class ReportForm3
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
     End Sub
 
