@@ -724,8 +724,8 @@ Public NotInheritable Class PaymentAllocationForm
                                         StringResources.GetString(587009935) + CStr(LineNumber) +
                                         StringResources.GetString(587008996) + Format(pcrdate.Value, StringResources.GetString(587010004)) +
                                         StringResources.GetString(587009006) + CStr(UseOnesFlexGrid(i, 4)) +
-                                        StringResources.GetString(587009017) + CStr(UseOnesFlexGrid(i, 1)) +
-                                        StringResources.GetString(587009017) + pcnotas.Text +
+                                        StringResources.GetString(587009017) + Replace(CStr(UseOnesFlexGrid(i, 1)), "'", "''") +
+                                        StringResources.GetString(587009017) + Replace(pcnotas.Text, "'", "''") +
                                         StringResources.GetString(587009973) +
                                         Replace(CStr(UseOnesFlexGrid(i, 5)), StringResources.GetString(587009983), StringResources.GetString(587009927)) +
                                         StringResources.GetString(587009935) +
@@ -760,8 +760,8 @@ Public NotInheritable Class PaymentAllocationForm
                                             StringResources.GetString(587009935) + CStr(LineNumber) +
                                             StringResources.GetString(587008996) + Format(pcrdate.Value, StringResources.GetString(587010004)) +
                                             StringResources.GetString(587009006) + CStr(UseOnesFlexGrid(i, 4)) +
-                                            StringResources.GetString(587009017) + CStr(UseOnesFlexGrid(i, 1)) +
-                                            StringResources.GetString(587009017) + pcnotas.Text +
+                                            StringResources.GetString(587009017) + Replace(CStr(UseOnesFlexGrid(i, 1)), "'", "''") +
+                                            StringResources.GetString(587009017) + Replace(pcnotas.Text, "'", "''") +
                                             StringResources.GetString(587008120) +
                                             Replace(CStr(TotalRestoValor), StringResources.GetString(587009983), StringResources.GetString(587009927)) +
                                             StringResources.GetString(587009944), String.Empty)
@@ -771,8 +771,8 @@ Public NotInheritable Class PaymentAllocationForm
                                             StringResources.GetString(587009935) + CStr(LineNumber) +
                                             StringResources.GetString(587008996) + Format(pcrdate.Value, StringResources.GetString(587010004)) +
                                             StringResources.GetString(587009006) + CStr(UseOnesFlexGrid(i, 4)) +
-                                            StringResources.GetString(587009017) + CStr(UseOnesFlexGrid(i, 1)) +
-                                            StringResources.GetString(587009017) + pcnotas.Text +
+                                            StringResources.GetString(587009017) + Replace(CStr(UseOnesFlexGrid(i, 1)), "'", "''") +
+                                            StringResources.GetString(587009017) + Replace(pcnotas.Text, "'", "''") +
                                             StringResources.GetString(587009973) +
                                             Replace(CStr(UseOnesFlexGrid(i, 5)), StringResources.GetString(587009983), StringResources.GetString(587009927)) +
                                             StringResources.GetString(587009935) +
@@ -787,8 +787,8 @@ Public NotInheritable Class PaymentAllocationForm
                                     StringResources.GetString(587009983) + pcaiva.Text +
                                     StringResources.GetString(587009935) + CStr(LineNumber) +
                                     StringResources.GetString(587008996) + Format(pcrdate.Value, StringResources.GetString(587010004)) +
-                                    StringResources.GetString(587008069) + CStr(UseOnesFlexGrid(AllocRow, 1)) +
-                                    StringResources.GetString(587009017) + pcnotas.Text +
+                                    StringResources.GetString(587008069) + Replace(CStr(UseOnesFlexGrid(AllocRow, 1)), "'", "''") +
+                                    StringResources.GetString(587009017) + Replace(pcnotas.Text, "'", "''") +
                                     StringResources.GetString(587008120) +
                                     Replace(CStr(RowCredit - TotalRestoValor), StringResources.GetString(587009983), StringResources.GetString(587009927)) +
                                     StringResources.GetString(587009944), String.Empty)
@@ -798,8 +798,8 @@ Public NotInheritable Class PaymentAllocationForm
                                     StringResources.GetString(587009983) + pcaiva.Text +
                                     StringResources.GetString(587009935) + CStr(LineNumber) +
                                     StringResources.GetString(587008996) + Format(pcrdate.Value, StringResources.GetString(587010004)) +
-                                    StringResources.GetString(587008032) + CStr(UseOnesFlexGrid(AllocRow, 1)) +
-                                    StringResources.GetString(587009017) + pcnotas.Text +
+                                    StringResources.GetString(587008032) + Replace(CStr(UseOnesFlexGrid(AllocRow, 1)), "'", "''") +
+                                    StringResources.GetString(587009017) + Replace(pcnotas.Text, "'", "''") +
                                     StringResources.GetString(587009973) +
                                     Replace(CStr(TotalRestoValor - RowCredit), StringResources.GetString(587009983), StringResources.GetString(587009927)) +
                                     StringResources.GetString(587008059), String.Empty)
@@ -814,8 +814,8 @@ Public NotInheritable Class PaymentAllocationForm
                                     StringResources.GetString(587009935) + CStr(LineNumber) +
                                     StringResources.GetString(587008996) + Format(pcrdate.Value, StringResources.GetString(587010004)) +
                                     StringResources.GetString(587009006) + CStr(UseOnesFlexGrid(i, 4)) +
-                                    StringResources.GetString(587009017) + CStr(UseOnesFlexGrid(i, 1)) +
-                                    StringResources.GetString(587009017) + pcnotas.Text +
+                                    StringResources.GetString(587009017) + Replace(CStr(UseOnesFlexGrid(i, 1)), "'", "''") +
+                                    StringResources.GetString(587009017) + Replace(pcnotas.Text, "'", "''") +
                                     StringResources.GetString(587009973) +
                                     Replace(CStr(UseOnesFlexGrid(i, 5)), StringResources.GetString(587009983), StringResources.GetString(587009927)) +
                                     StringResources.GetString(587009935) +
