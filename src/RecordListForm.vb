@@ -209,9 +209,9 @@ Partial Public NotInheritable Class RecordListForm
             End Select
 
             If Not (Date.DaysInMonth(CDate(vfgHist(e.Row, 0)).Year, CDate(vfgHist(e.Row, 0)).Month) = CDate(vfgHist(e.Row, 0)).Day) Or CStr(vfgHist(e.Row, 2)) = olc_Prazo1 Or CStr(vfgHist(e.Row, 2)) = olc_Prazo7 Or CStr(vfgHist(e.Row, 2)) = olc_Prazo14 Then
-                vL_Count_Err = DataAccess.Connection.RunNonQuery(gc_sql_editarCedintePend & Format(CDate(vfgHist(e.Row, 0)), olc_DateLong) & StringResources.GetString(587043809) & CStr(vfgHist(e.Row, 1)) & gc_sql_editarCedintePend_NPeriodo & CStr(IntPeriodo) & StringResources.GetString(587043788) & CStr(CLng(vfgHist(e.Row, 3))) & gc_sql_editarCedintePend4, String.Empty)
+                vL_Count_Err = DataAccess.Connection.RunNonQuery(gc_sql_editarCedintePend & Format(CDate(vfgHist(e.Row, 0)), olc_DateLong) & StringResources.GetString(587043809) & Replace(CStr(vfgHist(e.Row, 1)), "'", "''") & gc_sql_editarCedintePend_NPeriodo & CStr(IntPeriodo) & StringResources.GetString(587043788) & CStr(CLng(vfgHist(e.Row, 3))) & gc_sql_editarCedintePend4, String.Empty)
             Else
-                vL_Count_Err = DataAccess.Connection.RunNonQuery(gc_sql_editarCedintePend & Format(CDate(vfgHist(e.Row, 0)), olc_DateLong) & StringResources.GetString(587043809) & CStr(vfgHist(e.Row, 1)) & gc_sql_editarCedintePend_NPeriodo & CStr(IntPeriodo) & StringResources.GetString(587043756) & CStr(CLng(vfgHist(e.Row, 3))) & gc_sql_editarCedintePend4, String.Empty)
+                vL_Count_Err = DataAccess.Connection.RunNonQuery(gc_sql_editarCedintePend & Format(CDate(vfgHist(e.Row, 0)), olc_DateLong) & StringResources.GetString(587043809) & Replace(CStr(vfgHist(e.Row, 1)), "'", "''") & gc_sql_editarCedintePend_NPeriodo & CStr(IntPeriodo) & StringResources.GetString(587043756) & CStr(CLng(vfgHist(e.Row, 3))) & gc_sql_editarCedintePend4, String.Empty)
             End If
 
             If vL_Count_Err = 0 Then
