@@ -261,14 +261,16 @@ Public NotInheritable Class DatabaseHelper
     ''' Executa um determinado comando SQL
     ''' </summary>
     ''' <param name="SQL">Comando SQL de SELECT</param>
+    ''' <param name="aValue">Valor do único ? do SQL, quando o tem</param>
     ''' <returns>OleDbDataReader</returns>
-    Public Function QueryReader(ByVal SQL As String) As System.Data.OleDb.OleDbDataReader
+    Public Function QueryReader(ByVal SQL As String, Optional ByVal aValue As Object = Nothing) As System.Data.OleDb.OleDbDataReader
         Dim Comando As OleDbCommand = CreateCommand()
         Dim Leitor As OleDbDataReader = Nothing
 
         Try
             ' Popula o comando a ser executado com o comando SQL a utilizar
             Comando.CommandText = SQL
+            If aValue IsNot Nothing Then Comando.Parameters.AddWithValue("Valor", aValue)
 
             ' The connection must stay open while the reader is read; the caller closes the reader
             ' and then calls CloseConnection. Nothing is returned if the command fails.

@@ -37,7 +37,7 @@ Friend Module ReportDataBridge
         Dim reader As OleDbDataReader = Nothing
 
         Try
-            reader = DataAccess.Connection.QueryReader("SELECT * FROM Despesas WHERE CodCC = " & costCenterCode & " ORDER BY DataDesepesa, Descricao")
+            reader = DataAccess.Connection.QueryReader("SELECT * FROM Despesas WHERE CodCC = ? ORDER BY DataDesepesa, Descricao", CLng(costCenterCode))
 
             If reader.HasRows Then
                 My.Forms.ExpensesForm.Show()
