@@ -50,8 +50,7 @@ Public NotInheritable Class AllocationForm
     ''' Returns the first row whose column 5 code starts with "2" and whose next five digits are 3
     ''' to 7, or 0 if none matches. Rows with an empty code, such as repeats blanked by grouping,
     ''' are skipped; any other code needs to be numeric and at least six characters, or
-    ''' Substring/CLng throws. This test differs from the 500003–500007 range used in
-    ''' PostButton_Click.
+    ''' Substring/CLng throws. PostButton_Click blocks the same range, 200003–200007.
     ''' </summary>
     Public Function FindMatchingRow() As Integer
         FindMatchingRow = 0
@@ -787,8 +786,8 @@ Public NotInheritable Class AllocationForm
 
     ''' <summary>
     ''' Posts the grouped rows as a bulk entry through the DueDateDialog. Any code whose first six
-    ''' digits fall in 500003–500007 blocks it, and those codes must be numeric and at least six
-    ''' characters long.
+    ''' digits fall in 200003–200007, the cash and bank range of FindMatchingRow, blocks it, and
+    ''' those codes must be numeric and at least six characters long.
     ''' </summary>
     Private Sub PostButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PostButton.Click
         Dim wFila As Integer = 0
@@ -810,8 +809,8 @@ Public NotInheritable Class AllocationForm
             With wGrilla
                 For wFila = 1 To .Rows.Count - 1
                     If CStr(.Item(wFila, 5)) <> String.Empty AndAlso _
-                       (CLng(CStr(.Item(wFila, 5)).Substring(0, 6)) >= 500003 And _
-                        CLng(CStr(.Item(wFila, 5)).Substring(0, 6)) <= 500007) Then
+                       (CLng(CStr(.Item(wFila, 5)).Substring(0, 6)) >= 200003 And _
+                        CLng(CStr(.Item(wFila, 5)).Substring(0, 6)) <= 200007) Then
                         MessageBox.Show("No se puede copiar, Contiene renglones de Caja | Banco.", ReportDataBridge.MessageCaption, _
                                         MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub

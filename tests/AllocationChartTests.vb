@@ -18,6 +18,9 @@ Public Class AllocationChartTests
             ' uma conta repetida fica sem código depois de agrupada
             f.ItemGrid.Item(2, 5) = String.Empty
             Assert.Equal(3, f.FindMatchingRow())
+
+            ' o ingresso em massa recusa essa linha de caixa: só o aviso, sem a pergunta nem o texto
+            Assert.Equal(1, ModalDialogs.CloseEach(Sub() Clicar(f.PostButton)))
         End Using
     End Sub
 
