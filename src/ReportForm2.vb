@@ -837,8 +837,9 @@ Public Class ReportForm2
         Dim g As C1.Win.C1FlexGrid.C1FlexGrid
 
         g = DataGrid
-        ' The same row rules as Edit apply. The id in column 0 must convert to a number.
-        If row_atual > 0 And Not (CStr(g.Item(row_atual, 0)) = String.Empty) Then
+        ' The same row rules as Edit apply, on a row the grid still has. The id in column 0 must
+        ' convert to a number.
+        If row_atual > 0 AndAlso row_atual < g.Rows.Count AndAlso Not (CStr(g.Item(row_atual, 0)) = String.Empty) Then
 
             Dim i_linha As Integer
             i_linha = CInt((g.Item(row_atual, 0)))

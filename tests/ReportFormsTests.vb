@@ -32,6 +32,21 @@ Public Class ReportFormsTests
         End Using
     End Sub
 
+    ' ReportForm2: Eliminar depois de um clique abaixo das linhas não faz nada
+    <Fact>
+    Public Sub CardAnalysisDeleteAfterAClickBelowTheRowsDoesNothing()
+        Using f As New ReportForm2(), liberta As New Liberta(f)
+            With f.DataGrid
+                .Cols.Count = 7
+                .Rows.Count = 2
+                .Item(1, 0) = "5"
+                GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.DataGrid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, .Height - 2, 0)})
+            End With
+
+            Assert.Equal(0, ModalDialogs.CloseEach(Sub() f.DeleteButton.PerformClick()))
+        End Using
+    End Sub
+
     ' ReportForm4: a coluna do texto do lançamento fica com a largura que as outras deixam
     <Fact>
     Public Sub RecordsListTextColumnTakesTheRest()
