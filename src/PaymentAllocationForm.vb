@@ -871,7 +871,7 @@ Public NotInheritable Class PaymentAllocationForm
     Private Sub btnFlexRowDelete(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRecord_.Click
         Try
             If MessageBox.Show(StringResources.GetString(587070711), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                FlexEdit.RemoveItem()
+                FlexEdit.RemoveItem(FlexEdit.Row)
                 AddingRowsActive = True
                 CalcSumTotalLine()
             End If

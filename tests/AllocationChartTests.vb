@@ -38,6 +38,11 @@ Public Class AllocationChartTests
             f.CalcSumTotalLine()
 
             Assert.Equal(Format(109.5, "0.00"), f.pcaubclas.Text)
+
+            ' eliminar a linha escolhida tira-a do saldo
+            f.FlexEdit.Row = 1
+            ModalDialogs.CloseEach(Sub() f.btnAddRecord_.PerformClick(), DialogResult.Yes)
+            Assert.Equal(Format(-40.5, "0.00"), f.pcaubclas.Text)
         End Using
     End Sub
 

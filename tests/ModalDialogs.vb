@@ -4,16 +4,19 @@
 <Assembly: LibertaJanelas>
 
 ' Fecha cada janela modal (as caixas de mensagem do programa) que se abrir enquanto a ação corre,
-' para que nenhum teste fique à espera de um clique.
+' para que nenhum teste fique à espera de um clique; com uma resposta, fecha-a com essa resposta.
 Friend Module ModalDialogs
 
-    Friend Function CloseEach(ByVal action As Action) As Integer
+    Friend Function CloseEach(ByVal action As Action, Optional ByVal resposta As DialogResult = DialogResult.None) As Integer
         Dim fechadas As Integer = 0
         Using relogio As New Timer()
             relogio.Interval = 50
             AddHandler relogio.Tick, Sub()
                                          For Each janela As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If janela.Modal Then
+                                             If janela.Modal AndAlso resposta <> DialogResult.None Then
+                                                 janela.DialogResult = resposta
+                                                 fechadas += 1
+                                             ElseIf janela.Modal Then
                                                  janela.Close()
                                                  fechadas += 1
                                              End If
