@@ -99,11 +99,12 @@ Public Class DataImportForm
                         ' Codigo holds the last code seen, and Contador only grows on a new code.
                         ' For example, codes 5, 5, 9 give counters 1 and 2. Only adjacent repeats
                         ' are collapsed. Because Codigo starts at 0, a first row with code 0 is
-                        ' not counted.
+                        ' not counted. The new code is first stored negated, so it never meets
+                        ' an old code still waiting its turn; the signs are turned after the loop.
                         If CInt(Registros.Item("Codigo")) <> Codigo Then
                             Codigo = CInt(Registros.Item("Codigo"))
                             Contador = Contador + 1
-                            Cancelar = DataAccess.ActiveConnection.RunNonQuery("UPDATE Conta SET Codigo=" & Contador & " WHERE Codigo = " & CLng(Registros.Item("Codigo")) & "", "")
+                            Cancelar = DataAccess.ActiveConnection.RunNonQuery("UPDATE Conta SET Codigo=" & -Contador & " WHERE Codigo = " & CLng(Registros.Item("Codigo")) & "", "")
                             ' A zero row count is reported, but the loop goes on with the next
                             ' account.
                             If Cancelar = 0 Then
@@ -111,6 +112,7 @@ Public Class DataImportForm
                             End If
                         End If
                     Loop
+                    DataAccess.ActiveConnection.RunNonQuery("UPDATE Conta SET Codigo = -Codigo WHERE Codigo < 0", "")
                     If Not Registros.IsClosed Then Registros.Close()
                     If ConexaoBD.State = ConnectionState.Open Then ConexaoBD.Close()
                     ' The records list is reloaded only while it is open.
