@@ -212,7 +212,6 @@ Public Class ItemMaintenanceForm
                 Call DataAccess.Connection.CloseConnection()
 
                 Dim v As Long = DataAccess.Connection.RunNonQuery("insert into Conta_Meses (codigo, desc) Values (" _
-                                                                   & SelectorCombo.SelectedIndex + 1 & "," _
                                                                    & id + 1 & ",'" _
                                                                    & CodeTextBox.Text.Replace("'", "''") & "')", String.Empty)
                 If v = 0 Then
