@@ -410,7 +410,7 @@ Public Class ItemMaintenanceForm
 
                 Call DataAccess.Connection.CloseConnection()
 
-                Dim v As Long = DataAccess.Connection.RunNonQuery("insert into Conta_Efeito_Meses (codigo, conta_meses_id, desc, idconta) Values (" _
+                Dim v As Long = DataAccess.Connection.RunNonQuery("insert into Conta_Efeito_Meses (conta_meses_id, idconta, codigo, desc) Values (" _
                                                                    & SelectorCombo.SelectedIndex + 1 & "," _
                                                                    & CInt(ItemCombo.GetItemText(ItemCombo.SelectedIndex, 1).Substring(1, 5)) & "," _
                                                                    & id + 1 & ",'" _
