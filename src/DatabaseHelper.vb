@@ -64,7 +64,7 @@ Public NotInheritable Class DatabaseHelper
     ''' <param name="SQL">Comando SQL de INSERT, UPDATE, DELETE</param>
     ''' <returns>Número de registos afectados</returns>
     ''' <remarks>Pode ser utilizado para CREATE, DROP e ALTER</remarks>
-    Public Function RunNonQuery(ByVal SQL As String, ByVal aMemo As String) As Integer
+    Public Function RunNonQuery(ByVal SQL As String, ByVal aMemo As String, Optional ByVal aValue As Object = Nothing) As Integer
         ' Stays 0 when SQL is empty or the command throws, so 0 cannot tell "nothing affected"
         ' from "not run".
         Dim result As Integer = 0
@@ -80,10 +80,12 @@ Public NotInheritable Class DatabaseHelper
                 dbCommand.CommandText = SQL
                 ' OLE DB binds parameters by position, not name: with a non-empty aMemo the SQL
                 ' must hold exactly one ? placeholder, and with an empty one it must hold none.
+                ' aValue, when given, fills one more ? after aMemo's.
                 If aMemo <> String.Empty Then
                     PMemo.Value = aMemo
                     dbCommand.Parameters.Add(PMemo)
                 End If
+                If aValue IsNot Nothing Then dbCommand.Parameters.AddWithValue("Valor", aValue)
                 ' Executa o comando e atribui a uma variável o número de registos que foram
                 ' afectados por este comando
                 result = dbCommand.ExecuteNonQuery()

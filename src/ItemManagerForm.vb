@@ -359,7 +359,7 @@ Public NotInheritable Class ItemManagerForm
                 cquincenal = gPresupuesto
                 If (cquincenal.Row > 0) Then
                     If (MessageBox.Show("Seguro de eliminar el presupuesto " & CStr(cquincenal(cquincenal.Row, 0)) & StringResources.GetString(587058350) & CStr(gcuentas(gcuentas.Row, 0)) & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-                        idRegistro = DataAccess.Connection.RunNonQuery("select count(*) from Documento where idCentroCosto = " & CStr(cSucursal) & StringResources.GetString(587058546) & Replace(CStr(cquincenal(cquincenal.Row, 1)), "'", "''") & StringResources.GetString(587013677), String.Empty)
+                        idRegistro = DataAccess.Connection.RunNonQuery("DELETE FROM Presupuestos WHERE IdPlanDeCuenta = " & CStr(cSucursal) & " AND IdCategoria = ?", String.Empty, CStr(cquincenal(cquincenal.Row, 0)))
                         If (idRegistro = 0) Then
                             MessageBox.Show("No se pudo eliminar el presupuesto", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
@@ -375,7 +375,7 @@ Public NotInheritable Class ItemManagerForm
                 cquincenalG = gPresupuestoG
                 If (cquincenalG.Row > 0) Then
                     If (MessageBox.Show("Seguro de eliminar el presupuesto " & CStr(cquincenalG(cquincenalG.Row, 0)) & StringResources.GetString(587058350) & CStr(gcuentas(gcuentas.Row, 0)) & StringResources.GetString(587020285), ReportDataBridge.MessageCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-                        idRegistro = DataAccess.Connection.RunNonQuery("select count(*) from Documento where idCentroCosto = " & CStr(cSucursal) & StringResources.GetString(587058546) & Replace(CStr(cquincenalG(cquincenalG.Row, 1)), "'", "''") & StringResources.GetString(587013677), String.Empty)
+                        idRegistro = DataAccess.Connection.RunNonQuery("DELETE FROM Presupuestos WHERE IdPlanDeCuenta = " & CStr(cSucursal) & " AND IdCategoria = ?", String.Empty, CStr(cquincenalG(cquincenalG.Row, 0)))
                         If (idRegistro = 0) Then
                             MessageBox.Show("No se pudo eliminar el presupuesto", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
