@@ -411,6 +411,8 @@ Public NotInheritable Class ExportForm
                 Do
                     FileGet(FLAGARTIGOS, RAvaliacao, Reg)
                     Avaliacao = CType(RAvaliacao, ReportDataBridge.ValuationRecord)
+                    ' A record with no matching row links its details to no parent, not to the last one.
+                    CHaveSaldo = 0
                     AnoFicheiro = CStr(Avaliacao.ValuationDate.Year)
                     PathDataFile2 = ReportDataBridge.ExportFolder & "\" & DesignDrive & StringResources.GetString(587020237) & AnoFicheiro & StringResources.GetString(587020251)
                     mConnString2 = StringResources.GetString(587013842) & PathDataFile2 & StringResources.GetString(587013998)
