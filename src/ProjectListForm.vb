@@ -171,7 +171,7 @@ Public NotInheritable Class ProjectListForm
                         My.Forms.MainForm2.YearComboBox.Text = ReportDataBridge.DataSourceName
 
                         MessageBox.Show("Planilha " & sNomeNovoFin & " criada com sucesso!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ltwListaPlanilhas.AddItem("Descrição:" & sNomeNovoFin & vbTab & sAno & vbTab & ReportDataBridge.ReportTitle)
+                        ltwListaPlanilhas.AddItem(ReportDataBridge.UserName & vbTab & sNomeNovoFin & vbTab & sAno & vbTab & ReportDataBridge.ReportTitle)
 
                     Else
                         MessageBox.Show("Falha no programa. Contacte Fornecedor do Software. O programa será encerrado!", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
