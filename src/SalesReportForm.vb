@@ -761,9 +761,8 @@ Partial Public NotInheritable Class SalesReportForm
                                     End If
                                 End If
 
-                                dtr.Close()
-
                             End If
+                            dtr.Close()
                         Next
 
                         ' This is written after all twelve months, so it equals the sum of the
@@ -825,8 +824,8 @@ Partial Public NotInheritable Class SalesReportForm
                                         If Not IsDBNull(dtr.Item(StringResources.GetString(587019535))) Then
                                             vdcdt = vdcdt + CDbl(dtr.Item(StringResources.GetString(587019535)))
                                         End If
-                                        dtr.Close()
                                     End If
+                                    dtr.Close()
 
                                 End While
 
