@@ -101,8 +101,8 @@ Public NotInheritable Class LedgerReportForm
                                     dblTotalLiquido = dblTotalLiquido + dblCreditoComp - dblCreditoSaldo
                                 End With
                             End If
-                            dtrContaPagar.Close()
                         End If
+                        dtrContaPagar.Close()
                     End While
 
                     ' Last credit entry row, before its subtotal is added.
@@ -152,8 +152,8 @@ Public NotInheritable Class LedgerReportForm
                                     dblTotalDebito = dblTotalDebito + dblCreditoSaldo - dblCreditoComp
                                 End With
                             End If
-                            dtrContaPagar.Close()
                         End If
+                        dtrContaPagar.Close()
                     End While
 
                     nLinhaGrade4 = .Rows.Count - 1
