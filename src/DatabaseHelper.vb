@@ -7,6 +7,8 @@ Imports System.Data.OleDb
 Public NotInheritable Class DatabaseHelper
     ' Acesso a Dados
     Private dbConnection As System.Data.OleDb.OleDbConnection
+    ' Transação aberta por BeginTransaction, ou Nothing
+    Private dbTransaction As OleDbTransaction
 
     ''' <summary>
     ''' Cria o objeto de comunicação com o Data Source
@@ -40,6 +42,7 @@ Public NotInheritable Class DatabaseHelper
         ' Associa à connection do Command o objecto de ligação
 
         ComandoSQL.Connection = dbConnection
+        ComandoSQL.Transaction = dbTransaction
 
         Return ComandoSQL
     End Function
@@ -56,6 +59,24 @@ Public NotInheritable Class DatabaseHelper
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Abre uma transação: os comandos seguintes ficam nela até EndTransaction
+    ''' </summary>
+    Public Sub BeginTransaction()
+        If dbConnection.State = ConnectionState.Closed Then dbConnection.Open()
+        dbTransaction = dbConnection.BeginTransaction()
+    End Sub
+
+    ''' <summary>
+    ''' Confirma ou desfaz a transação aberta, se a houver, e fecha a ligação
+    ''' </summary>
+    Public Sub EndTransaction(ByVal confirmar As Boolean)
+        If dbTransaction Is Nothing Then Exit Sub
+        If confirmar Then dbTransaction.Commit() Else dbTransaction.Rollback()
+        dbTransaction = Nothing
+        CloseConnection()
     End Sub
 
     ''' <summary>
@@ -91,8 +112,9 @@ Public NotInheritable Class DatabaseHelper
                 result = dbCommand.ExecuteNonQuery()
 
                 ' Reached only on success; after an exception the connection is left open and the
-                ' next CreateCommand reuses it as is.
-                CloseConnection()
+                ' next CreateCommand reuses it as is. Inside a transaction it stays open until
+                ' EndTransaction.
+                If dbTransaction Is Nothing Then CloseConnection()
 
             Catch Ex As Exception
                 MessageBox.Show("Deve escrever algo!" + Ex.Message + String.Empty, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -113,8 +113,9 @@ Public NotInheritable Class EntryEditForm
                 Exit Sub
             End If
 
-            ' The description is written first. If an item insert fails later, the description and
-            ' the earlier items stay stored, and the form stays open with the error shown.
+            ' The description and the items are written in one transaction. If an item throws
+            ' later, none of them stays stored, and the form stays open with the error shown.
+            DataAccess.Connection.BeginTransaction()
             DataAccess.Connection.RunNonQuery(StringResources.GetString(587069605) & Replace(DescriptionBox.Text, "'", "''") & StringResources.GetString(587069591) & _selectedId & String.Empty, String.Empty)
 
             With ItemGrid
@@ -126,10 +127,12 @@ Public NotInheritable Class EntryEditForm
 
                 Next
             End With
+            DataAccess.Connection.EndTransaction(True)
 
             Close()
 
         Catch ex As Exception
+            DataAccess.Connection.EndTransaction(False)
             MessageBox.Show(ex.Message, ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
