@@ -13,11 +13,8 @@ Friend Module ModalDialogs
             relogio.Interval = 50
             AddHandler relogio.Tick, Sub()
                                          For Each janela As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If janela.Modal AndAlso resposta <> DialogResult.None Then
-                                                 janela.DialogResult = resposta
-                                                 fechadas += 1
-                                             ElseIf janela.Modal Then
-                                                 janela.Close()
+                                             If janela.Modal Then
+                                                 If resposta <> DialogResult.None Then janela.DialogResult = resposta Else janela.Close()
                                                  fechadas += 1
                                              End If
                                          Next
