@@ -66,7 +66,7 @@ Public Class ReportForm5
 
             'ESTE PRIMEIRO BLOCO EH PARA AS RECEITAS
 
-            Dim qRead As OleDbDataReader = DataAccess.Connection.QueryReader(" select ID_CONTA,CONTA from conta  c  Order by  Conta.ID_CONTA ")
+            Dim qRead As OleDbDataReader = DataAccess.Connection.QueryReader(" select ID_CONTA,CONTA from conta  c  Order by  c.ID_CONTA ")
             If qRead.HasRows Then
 
                 While qRead.Read
