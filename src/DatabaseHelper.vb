@@ -162,7 +162,7 @@ Public NotInheritable Class DatabaseHelper
         Return result
     End Function
 
-    Public Function QueryLong(ByVal SQL As String) As Long
+    Public Function QueryLong(ByVal SQL As String, Optional ByVal aValue As Object = Nothing) As Long
         ' -1 comes back for no rows, NULL or any failure, which a caller cannot tell from a stored
         ' -1.
         Dim result As Long = -1
@@ -171,6 +171,7 @@ Public NotInheritable Class DatabaseHelper
         Try
             ' Popula o comando a ser executado com o comando SQL a utilizar
             dbCommand.CommandText = SQL
+            If aValue IsNot Nothing Then dbCommand.Parameters.AddWithValue("Valor", aValue)
 
             Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
 

@@ -170,7 +170,7 @@ Public NotInheritable Class ItemManagerForm
             If (aux = 0) Then
                 MessageBox.Show("No se pudo ingresar la Categoria", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
-                Dim cId As Long = DataAccess.Connection.QueryLong("select max(id) from Categorias where activo=true" & Replace(txtCat.Text, "'", "''") & StringResources.GetString(587013677))
+                Dim cId As Long = DataAccess.Connection.QueryLong("select max(id) from Categorias where activo=true and Nombre = ?", txtCat.Text)
                 ' QueryLong gives -1 when no id comes back, so the grid only gets rows that came
                 ' back with a key.
                 If (cId > 0) Then
