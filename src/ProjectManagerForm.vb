@@ -132,6 +132,13 @@ Public Class ProjectManagerForm
                     End If
                 Next
 
+                ' The existing-project base copies from the chosen source project, so one must be chosen.
+                If ExistingRadio.Checked AndAlso SourceCombo.SelectedIndex < 0 Then
+                    MessageBox.Show("Escolha o projecto de origem", ReportDataBridge.MessageCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    SourceCombo.Focus()
+                    Exit Sub
+                End If
+
                 ' The folder is created before any copy. If a later File.Copy throws, for example
                 ' because the destination file exists, the folder and the files already copied
                 ' stay in place.

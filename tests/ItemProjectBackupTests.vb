@@ -142,4 +142,22 @@ Public Class ItemProjectBackupTests
         End Using
     End Sub
 
+    ' ProjectManagerForm: criar a partir de um projecto existente sem escolher a origem não deixa
+    ' a pasta do novo projecto criada
+    <Fact>
+    Public Sub ProjectFromAnExistingOneNeedsTheSourceBeforeTheFolder()
+        ReportDataBridge.ExportFolder = Path.Combine(Path.GetTempPath(), "PContaCasa")
+        Dim pasta As String = ReportDataBridge.ExportFolder & StringResources.GetString(587040067) & "ABC"
+        If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
+        Using f As New ProjectManagerForm(), liberta As New Liberta(f)
+            f.CreateRadio.Checked = True
+            f.CodeTextBox.Text = "ABC"
+            f.NameTextBox.Text = "Casa Nova"
+            f.ExistingRadio.Checked = True
+
+            Assert.Equal(1, ModalDialogs.CloseEach(Sub() Clicar(f.OkButton)))
+            Assert.False(Directory.Exists(pasta))
+        End Using
+    End Sub
+
 End Class
