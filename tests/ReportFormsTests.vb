@@ -32,7 +32,13 @@ Public Class ReportFormsTests
         End Using
     End Sub
 
-    ' ReportForm2: Eliminar depois de um clique abaixo das linhas não faz nada
+    ' Carrega no botão do rato sobre a grelha à altura y, como o utilizador
+    Private Shared Sub Premir(ByVal grelha As Control, ByVal y As Integer)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grelha, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)})
+    End Sub
+
+    ' ReportForm2: Eliminar depois de um clique abaixo das linhas, ou na linha do saldo anterior,
+    ' não faz nada
     <Fact>
     Public Sub CardAnalysisDeleteAfterAClickBelowTheRowsDoesNothing()
         Using f As New ReportForm2(), liberta As New Liberta(f)
@@ -40,7 +46,16 @@ Public Class ReportFormsTests
                 .Cols.Count = 7
                 .Rows.Count = 2
                 .Item(1, 0) = "5"
-                GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.DataGrid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, .Height - 2, 0)})
+                Premir(f.DataGrid, .Height - 2)
+            End With
+
+            Assert.Equal(0, ModalDialogs.CloseEach(Sub() f.DeleteButton.PerformClick()))
+
+            ' a linha "Saldo Anterior" não tem número de movimento
+            With f.DataGrid
+                .Item(1, 0) = "Saldo Anterior"
+                .Rows(0).Height = 30
+                Premir(f.DataGrid, 35)
             End With
 
             Assert.Equal(0, ModalDialogs.CloseEach(Sub() f.DeleteButton.PerformClick()))
