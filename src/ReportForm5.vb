@@ -507,8 +507,9 @@ Public Class ReportForm5
     End Sub
 
     Private Sub DetailButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailButton.Click
-        ' Skips the header row and any mouse position outside the rows.
-        If mi > 0 Then
+        ' Skips the header row, any mouse position outside the rows, and a row that a reload
+        ' with fewer rows took away.
+        If mi > 0 AndAlso mi < Grid.Rows.Count Then
             If CStr(Me.Grid.Item(mi, 2)) <> String.Empty Then
                 ' The accounts form is shown before the account name and transactions are set on
                 ' it.

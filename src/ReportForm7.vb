@@ -580,8 +580,9 @@ Public NotInheritable Class ReportForm7
 
     Private Sub OpenButton_Click(sender As Object, e As EventArgs) Handles OpenButton.Click
         ' MouseRow is -1 off the rows and 0 on the header, so only data rows with an id in column
-        ' 2 open the editor. This also excludes the blank and total lines.
-        If iPaginaActual > 0 AndAlso CStr(Grid.Item(iPaginaActual, 2)) <> String.Empty Then
+        ' 2 open the editor. This also excludes the blank and total lines, and a row that a
+        ' reload with fewer rows took away.
+        If iPaginaActual > 0 AndAlso iPaginaActual < Grid.Rows.Count AndAlso CStr(Grid.Item(iPaginaActual, 2)) <> String.Empty Then
             'Obtenemos el código en menú principal del ítem cuyo contenido se desea editar
 
             MovementsForm.MdiParent = MainForm2

@@ -917,8 +917,8 @@ Public Class ReportForm8
     Private Sub EditButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditButton.Click
         ' Row 0 is the header, and MouseRow gives -1 outside the rows, so only data rows pass. In
         ' VB a Nothing cell equals "", so subtotal, spacer and grand total rows, which have no
-        ' code in column 4, open nothing.
-        If indexLinha > 0 AndAlso CStr(DataGrid.Item(indexLinha, 4)) <> "" Then
+        ' code in column 4, open nothing. Nor does a row that a reload with fewer rows took away.
+        If indexLinha > 0 AndAlso indexLinha < DataGrid.Rows.Count AndAlso CStr(DataGrid.Item(indexLinha, 4)) <> "" Then
             My.Forms.MovementsForm.MdiParent = My.Forms.MainForm2
             My.Forms.MovementsForm.WindowState = FormWindowState.Maximized
             My.Forms.MovementsForm.Text = "Extrato da Conta"

@@ -62,6 +62,24 @@ Public Class ReportFormsTests
         End Using
     End Sub
 
+    ' ReportForm5, ReportForm7 e ReportForm8: abrir a linha clicada depois de recarregar com menos
+    ' linhas não faz nada
+    <Fact>
+    Public Sub OpenAfterAReloadWithFewerRowsDoesNothing()
+        Using f5 As New ReportForm5(), l5 As New Liberta(f5), f7 As New ReportForm7(), l7 As New Liberta(f7), f8 As New ReportForm8(), l8 As New Liberta(f8)
+            For Each caso As Tuple(Of C1.Win.C1FlexGrid.C1FlexGrid, ToolStripButton) In {Tuple.Create(f5.Grid, f5.DetailButton), Tuple.Create(f7.Grid, f7.OpenButton), Tuple.Create(f8.DataGrid, f8.EditButton)}
+                With caso.Item1
+                    .Cols.Count = 5
+                    .Rows.Count = 200
+                    Premir(caso.Item1, .Height \ 2)
+                    .Rows.Count = 2
+                End With
+
+                Assert.Equal(0, ModalDialogs.CloseEach(Sub() caso.Item2.PerformClick()))
+            Next
+        End Using
+    End Sub
+
     ' ReportForm4: a coluna do texto do lançamento fica com a largura que as outras deixam
     <Fact>
     Public Sub RecordsListTextColumnTakesTheRest()
