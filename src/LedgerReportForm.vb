@@ -321,10 +321,11 @@ Public NotInheritable Class LedgerReportForm
             Try
                 ' Normalises the selection so Row/Col is the top-left corner. Clip then returns
                 ' the text of the whole selected range.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
 
                 ' Copy to Clipboard
                 S = .Clip

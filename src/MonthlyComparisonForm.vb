@@ -545,10 +545,11 @@ Public Class MonthlyComparisonForm
             Try
                 ' Re-applies the current selection as the cursor range so that Clip returns the
                 ' selected block as text.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 strClip = .Clip
                 Clipboard.SetText(strClip)
             Catch ex As Exception

@@ -230,10 +230,11 @@ Public Class MonthlyReportForm
                 ' Clip reads the range between Row/Col and RowSel/ColSel, so these are set to the
                 ' current selection first. Clipboard.SetText throws on an empty string, and the
                 ' Catch reports that.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 'obter conteudo da selecção
                 conteudo = .Clip
                 'copiar conteudo para área de transferência

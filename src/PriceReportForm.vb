@@ -317,10 +317,11 @@ Public NotInheritable Class PriceReportForm
         With Me.ReportGrid
             Try
                 'Set grid properties
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 'Get clip text
                 s = .Clip
                 'Send it to clipboard

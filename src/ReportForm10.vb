@@ -372,10 +372,11 @@ Public Class ReportForm10
             Try
                 ' Copies the whole current selection, not just one cell. Clip returns the text of
                 ' the range from Row/Col to RowSel/ColSel.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 groupClip = .Clip
                 Clipboard.SetText(groupClip)
             Catch ex As Exception

@@ -474,10 +474,11 @@ Public Class ReportForm2
         Try
             ' Rebuilds the current range from the selection so Clip returns exactly the selected
             ' cells, tab-separated.
-            g.Row = g.Selection.r1
-            g.Col = g.Selection.c1
-            g.RowSel = g.Selection.r2
-            g.ColSel = g.Selection.c2
+            Dim bloco As C1.Win.C1FlexGrid.CellRange = g.Selection
+            g.Row = bloco.r1
+            g.Col = bloco.c1
+            g.RowSel = bloco.r2
+            g.ColSel = bloco.c2
 
             s = g.Clip
 

@@ -133,10 +133,11 @@ Public NotInheritable Class ReportForm4
 
         With Me.Grid
             Try
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 texto_copia = .Clip
                 Clipboard.SetText(texto_copia)
             Catch ex As Exception

@@ -276,10 +276,11 @@ Public Class ReportForm5
         Try
             ' Resets the cursor and extent from the selection so Clip returns the whole selected
             ' range.
-            fl.Row = fl.Selection.r1
-            fl.Col = fl.Selection.c1
-            fl.RowSel = fl.Selection.r2
-            fl.ColSel = fl.Selection.c2
+            Dim bloco As C1.Win.C1FlexGrid.CellRange = fl.Selection
+            fl.Row = bloco.r1
+            fl.Col = bloco.c1
+            fl.RowSel = bloco.r2
+            fl.ColSel = bloco.c2
             s = fl.Clip
             Clipboard.SetText(s)
         Catch ex As Exception

@@ -310,10 +310,11 @@ Public NotInheritable Class ReportForm7
             Try
                 ' The current selection is reapplied so .Clip returns its cells as tab-separated
                 ' text.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
 
                 'Guardamos el texto a copiar del control FlexGrid
                 TextoACopiar = .Clip

@@ -673,10 +673,11 @@ Public Class ReportForm8
         Dim sSeleccion As String
         Try
             With FlexRelatorio
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 sSeleccion = .Clip
             End With
             System.Windows.Forms.Clipboard.SetText(sSeleccion)

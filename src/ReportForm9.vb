@@ -232,10 +232,12 @@ Public Class ReportForm9
             Try
 
                 ' Makes the current selection one range, so Clip returns the whole block as text.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                ' The range is read first, because setting Row or Col collapses the selection.
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
                 SelectAddstring = .Clip
 
                 ' Clipboard.SetText throws on an empty string; the Catch shows that as a message.

@@ -315,10 +315,11 @@ Partial Public NotInheritable Class SalesReportForm
 
                 ' Reapplying the selection through Row, Col, RowSel and ColSel makes Clip return
                 ' every selected cell, not just the cursor cell.
-                .Row = .Selection.r1
-                .Col = .Selection.c1
-                .RowSel = .Selection.r2
-                .ColSel = .Selection.c2
+                Dim bloco As C1.Win.C1FlexGrid.CellRange = .Selection
+                .Row = bloco.r1
+                .Col = bloco.c1
+                .RowSel = bloco.r2
+                .ColSel = bloco.c2
 
                 Stext = .Clip
                 System.Windows.Forms.Clipboard.SetText(Stext)

@@ -80,6 +80,22 @@ Public Class ReportFormsTests
         End Using
     End Sub
 
+    ' ReportForm9: Copiar leva todas as células selecionadas, não só a primeira
+    <Fact>
+    Public Sub ReportCopyKeepsTheWholeSelection()
+        Using f As New ReportForm9(), liberta As New Liberta(f)
+            With f.ResultGrid
+                .Cols.Count = 5
+                .Rows.Count = 4
+                .Row = 1 : .Col = 1 : .RowSel = 3 : .ColSel = 2
+
+                ModalDialogs.CloseEach(Sub() f.CopyButton.PerformClick())
+
+                Assert.Equal(3, .Selection.r2)
+            End With
+        End Using
+    End Sub
+
     ' ReportForm4: a coluna do texto do lançamento fica com a largura que as outras deixam
     <Fact>
     Public Sub RecordsListTextColumnTakesTheRest()
