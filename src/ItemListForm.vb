@@ -393,6 +393,7 @@ Public NotInheritable Class ItemListForm
                     e.Graphics.DrawString(CStr(.Item(i, 0)), fontRighe, Brushes.Black, partenzaX - 25 - (e.Graphics.MeasureString(CStr(.Item(i, 0)), fontRighe)).Width, partenzaY)
 
                     'verifico quanti caratteri entrano nello spazio a disposizione
+                    stampata = String.Empty
                     For q As Integer = CStr(.Item(i, 1)).Length To 1 Step -1
                         ' Prefix lengths are tried from the full text downward. The longest one
                         ' narrower than the space from partenzaX to larghezza, less one, is drawn,

@@ -77,6 +77,8 @@ Partial Public Class ReportForm3
             For i = _currentPage To tempRows.Rows.Count - 1
                 ' Shortens the name one character at a time from its full length until it fits
                 ' left of RightTableCorner, keeping a gap of one unit before the amount column.
+                ' An empty name, or one with no prefix that fits, prints nothing.
+                temp = String.Empty
                 For j = CStr(tempRows.Item(i, 0)).Length To 1 Step -1
                     If CInt(s.Graphics.MeasureString(CStr(tempRows.Item(i, 0)).Substring(0, j), TextFont).Width / 3.94) < CInt((RightTableCorner - xPos) / 3.94) - 1 Then
                         temp = CStr(tempRows.Item(i, 0)).Substring(0, j)
@@ -110,6 +112,7 @@ Partial Public Class ReportForm3
             s.Graphics.DrawString(StringResources.GetString(587023394), HeaderFont, Brushes.Black, xPos, iPos)
             iPos = iPos + k
             For i = _secondRow To tempCols.Rows.Count - 1
+                temp = String.Empty
                 For j = CStr(tempCols.Item(i, 0)).Length To 1 Step -1
                     If CInt(s.Graphics.MeasureString(CStr(tempCols.Item(i, 0)).Substring(0, j), TextFont).Width / 3.94) < CInt((RightTableCorner - xPos) / 3.94) - 1 Then
                         temp = CStr(tempCols.Item(i, 0)).Substring(0, j)

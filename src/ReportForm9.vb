@@ -460,7 +460,8 @@ Public Class ReportForm9
 
                         ' Finds the longest prefix whose width in millimetres stays more than 1
                         ' below the column's width, so long text is cut instead of running into
-                        ' the next column.
+                        ' the next column. An empty text, or one with no prefix that fits, prints nothing.
+                        szText = String.Empty
                         For ii = CStr(.Item(i, 2)).Length To 1 Step -1
                             If CInt(e.Graphics.MeasureString(CStr(.Item(i, 2)).Substring(0, ii), BaseFont).Width / 3.94) < CInt((内容Column - 状態Column) / 3.94) - 1 Then
                                 szText = CStr(.Item(i, 2)).Substring(0, ii)
@@ -469,6 +470,7 @@ Public Class ReportForm9
                         Next
                         e.Graphics.DrawString(szText, BaseFont, System.Drawing.Brushes.Black, 状態Column, shiten_Kana1Col)
 
+                        szText = String.Empty
                         For ii = CStr(.Item(i, 3)).Length To 1 Step -1
                             If CInt(e.Graphics.MeasureString(CStr(.Item(i, 3)).Substring(0, ii), BaseFont).Width / 3.94) < CInt((配送日ColumnB - 内容Column) / 3.94) - 1 Then
                                 szText = CStr(.Item(i, 3)).Substring(0, ii)
