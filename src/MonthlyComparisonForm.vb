@@ -754,9 +754,10 @@ Public Class MonthlyComparisonForm
             ii = t + CInt(withc / 100 * 18)
             ff = ii + CInt(withc / 100 * 18)
 
-            e.Graphics.DrawString("Debito", Myfont1bi, Brushes.Black, ii - e.Graphics.MeasureString("Debito", Myfont1bi).Width, i)
-            e.Graphics.DrawString("Credito", Myfont1bi, Brushes.Black, ff - e.Graphics.MeasureString("Credito", Myfont1bi).Width, i)
-            e.Graphics.DrawString("Saldo", Myfont1bi, Brushes.Black, wid - e.Graphics.MeasureString("Saldo", Myfont1bi).Width, i)
+            ' The headings name what the grid columns hold: budget, real and their difference.
+            e.Graphics.DrawString("Orcamento", Myfont1bi, Brushes.Black, ii - e.Graphics.MeasureString("Orcamento", Myfont1bi).Width, i)
+            e.Graphics.DrawString("Real", Myfont1bi, Brushes.Black, ff - e.Graphics.MeasureString("Real", Myfont1bi).Width, i)
+            e.Graphics.DrawString("Diferenca", Myfont1bi, Brushes.Black, wid - e.Graphics.MeasureString("Diferenca", Myfont1bi).Width, i)
             i = CInt(i + 1.5 * lineHeight)
 
             'imprimir os itens 
