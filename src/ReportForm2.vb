@@ -840,7 +840,7 @@ Public Class ReportForm2
         g = DataGrid
         ' The same row rules as Edit apply, on a row the grid still has. The id in column 0 must
         ' convert to a number, so the "Saldo Anterior" row deletes nothing.
-        If row_atual > 0 AndAlso row_atual < g.Rows.Count AndAlso Not (CStr(g.Item(row_atual, 0)) = String.Empty) AndAlso IsNumeric(g.Item(row_atual, 0)) Then
+        If row_atual > 0 AndAlso row_atual < g.Rows.Count AndAlso IsNumeric(g.Item(row_atual, 0)) Then
 
             Dim i_linha As Integer
             i_linha = CInt((g.Item(row_atual, 0)))
